@@ -1,0 +1,180 @@
+Imports System.Data.OleDb
+Imports System.String
+
+''' <summary>
+''' Runs statements and stored procedures on an OLE DB connection, rewriting Access-style SQL when
+''' the SQLServer setting is "True". Errors are logged and not rethrown, so callers cannot see a
+''' failure.
+''' </summary>
+Public Class CADOCommand
+
+
+    Private Command As OleDbCommand
+
+
+    ''' <summary>
+    ''' The specific "= True"/"= False" forms are handled before bare True/False. Access "#" date
+    ''' delimiters become single quotes.
+    ''' </summary>
+    Public Function ConvertToSQL(ByVal S As String) As String
+
+        S = Replace(S, "#", "'")
+        S = Replace(S, "= True", "= -1")
+        S = Replace(S, "=True", "= -1")
+        S = Replace(S, "=False", "= 0")
+        S = Replace(S, "= False", "= 0")
+        S = Replace(S, "True", "-1")
+        S = Replace(S, "False", "0")
+
+        ConvertToSQL = S
+
+    End Function
+
+    Public Sub Execute(ByVal SQLQ As String)
+
+        Try
+
+            If GetReg("SQLServer", "False") = "True" Then
+
+                SQLQ = ConvertToSQL(SQLQ)
+
+            End If
+
+            Command = New OleDbCommand(SQLQ, DB)
+
+            Command.ExecuteNonQuery()
+
+        Catch ex As Exception
+
+            ' This matches the provider's exact message text. Only then is the shared DTrans
+            ' rolled back and the statement run again; any other error is only logged.
+            If ex.Message = "ExecuteNonQuery requires the command to have a transaction when the connection assigned to the command is in a pending local transaction.  The Transaction property of the command has not been initialized." Then
+
+                DTrans.Rollback()
+                Execute(SQLQ)
+
+            Else
+
+                Console.WriteLine(ex.Message)
+                WriteEvent("CADOCommand.Execute: " & ex.Message & " SQL: " & SQLQ)
+                If DebugFlag = True Then MsgBox(ex.Message)
+
+            End If
+
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' ForceNoConvert lets callers pass SQL that is already in SQL Server syntax.
+    ''' </summary>
+    Public Sub Execute(ByVal SQLQ As String, ByRef Tran As OleDbTransaction, Optional ByVal ForceNoConvert As Boolean = False)
+
+        Try
+
+            If GetReg("SQLServer", "False") = "True" And ForceNoConvert = False Then
+
+                SQLQ = ConvertToSQL(SQLQ)
+
+            End If
+
+            Command = New OleDbCommand(SQLQ, DB, Tran)
+
+            Command.ExecuteNonQuery()
+
+        Catch eo As OleDbException
+
+            ' This error code is passed over silently, and the transaction stays open.
+            If eo.ErrorCode = -2147467259 Then
+                'Skip
+            Else
+                ' The rollback undoes every earlier statement the caller ran in Tran, not just
+                ' this one.
+                Tran.Rollback()
+                Console.WriteLine(eo.Message)
+
+                WriteEvent("CADOCommand.Execute: " & eo.Message & " SQL: " & SQLQ)
+
+            End If
+
+        Catch ex As Exception
+
+            Tran.Rollback()
+            Console.WriteLine(ex.Message)
+
+            WriteEvent("CADOCommand.Execute: " & ex.Message & " SQL: " & SQLQ)
+            If DebugFlag = True Then MsgBox(ex.Message)
+
+
+        End Try
+
+    End Sub
+
+    Public Sub Execute(ByVal SQLQ As String, ByRef DB2 As OleDbConnection)
+
+        Try
+
+            If GetReg("SQLServer", "False") = "True" Then
+
+                SQLQ = ConvertToSQL(SQLQ)
+
+            End If
+
+            Command = New OleDbCommand(SQLQ, DB2)
+
+            Command.ExecuteNonQuery()
+
+        Catch ex As Exception
+
+            If ex.Message = "ExecuteNonQuery requires the command to have a transaction when the connection assigned to the command is in a pending local transaction.  The Transaction property of the command has not been initialized." Then
+
+                DTrans.Rollback()
+                Execute(SQLQ)
+
+            Else
+
+                Console.WriteLine(ex.Message)
+                WriteEvent("CADOCommand.Execute: " & ex.Message & " SQL: " & SQLQ)
+                If DebugFlag = True Then MsgBox(ex.Message)
+
+            End If
+
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' OLE DB binds parameters by position, so ADOParameters must follow the procedure's parameter
+    ''' order. Names do not match them up, and no SQL conversion is applied.
+    ''' </summary>
+    Public Sub ExecuteStoredProcedure(ByVal StoredName As String, ByRef DC As OleDbConnection, ByRef ADOParameters As CADOParameters)
+
+        Dim Parameter As CADOParameter
+
+        Try
+
+            Command = New OleDbCommand
+
+            Command.CommandType = CommandType.StoredProcedure
+            Command.CommandText = StoredName
+
+            For Each Parameter In ADOParameters
+
+                Command.Parameters.AddWithValue(Parameter.Name, Parameter.Value)
+
+            Next
+
+            Command.Connection = DC
+            Command.ExecuteNonQuery()
+
+        Catch ex As Exception
+
+            Console.WriteLine(ex.Message)
+            WriteEvent("CADORecordset - " & StoredName & " Open: " & ex.Message)
+            If DebugFlag = True Then MsgBox(ex.Message)
+
+        End Try
+
+    End Sub
+
+End Class
