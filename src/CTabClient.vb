@@ -1557,7 +1557,7 @@ PROC_ERR:
         ABDelete.Visible = False
 
         If sender.sourcecontrol.name = IMList.Name Then
-            Pt = IMList.PointToClient(MousePosition)
+            Pt = IMList.PointToClient(Control.MousePosition)
             Item = IMList.HitTest(Pt.X, Pt.Y)
             ' Empty space and standard text thumbnails, whose tags start with P, get every
             ' exercise action disabled.
@@ -1614,7 +1614,7 @@ PROC_ERR:
             If TR.SelectedNodes(0).Text.Substring(0, 1) = "*" Then
                 ABBookmark.Text = "Remove Bookmark"
             End If
-            Pt = IMList.PointToClient(MousePosition)
+            Pt = IMList.PointToClient(Control.MousePosition)
             Item = IMList.HitTest(Pt.X, Pt.Y)
             If Item Is Nothing Then
                 S = TR.SelectedNodes(0).Tag.substring(0, InStr(TR.SelectedNodes(0).Tag, "|") - 1)
@@ -1648,7 +1648,7 @@ PROC_ERR:
 
         IMList.SelectAll(False)
         If Menu.SourceControl.Name = IMList.Name Then
-            Pt = IMList.PointToClient(MousePosition)
+            Pt = IMList.PointToClient(Control.MousePosition)
             Item = IMList.HitTest(Pt.X, Pt.Y)
             S = Item.Tag.Substring(0, InStr(Item.Tag, "|") - 1)
         Else

@@ -430,7 +430,7 @@ Partial Public Class CTabFavorite
             End If
 
             'Handles name
-            If FBase.ABSearchName_0.Checked Then
+            If FBase._ABSearchName_0.Checked Then
                 'Name Alphbabetical
                 If NameType <> "A" Then ChangeFlag = False
                 NameType = "A"

@@ -407,7 +407,7 @@ Partial Public Class CTabFavorite
         If GetReg("Kindred", "False") = "True" Or GetReg("Physio", "False") = "True" Then
             ' In these setups favourites belong to the Windows user. Quotes are doubled so the
             ' name stays inside the SQL literal.
-            S = S & " and UserId = '" & Replace(Security.Principal.WindowsIdentity.GetCurrent.Name.ToString, "'", "''") & "' "
+            S = S & " and UserId = '" & Replace(System.Security.Principal.WindowsIdentity.GetCurrent.Name.ToString, "'", "''") & "' "
         ElseIf CM.SelectedItem.[Code].ToString > -1 Then
             S = S & " and Practitioner_Code = " & CM.SelectedItem.[Code].ToString & " "
         End If

@@ -126,7 +126,7 @@ Partial Public Class CTabFavorite
                         Exit For
                     End If
                     Dim testColor As System.Drawing.Color = ImPic.Item(iloop).forecolor
-                    If testColor = Color.Red Then
+                    If testColor = System.Drawing.Color.Red Then
                         topicnumber = (iloop + StartCounter) - 1
                         Exit For
                     End If

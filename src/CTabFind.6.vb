@@ -421,7 +421,7 @@ ErrPBView_Click:
     Private Sub Im_DblClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
 
         If RBFindType.CheckedIndex = 3 Then
-            MoveSearchRow(TR.SelectedNode.Tag, -1)
+            MoveSearchRow(CStr(TR.SelectedNode.Tag), -1)
         Else
             MoveSearchRow(CType(LB.SelectedIndex, String), -1)
         End If

@@ -131,7 +131,7 @@ ExitHere:
             ImList.SelectAll(False)
             If sender.sourcecontrol.name = ImList.Name Then
 
-                Dim pos As Point = ImList.PointToClient(MousePosition)
+                Dim pos As Point = ImList.PointToClient(Control.MousePosition)
                 scanPnt = ImList.HitTest(pos.X, pos.Y)
                 If scanPnt Is Nothing Then
                     ABView.Enabled = False

@@ -1163,9 +1163,9 @@ Public Class CTabSpecial
 
         If Location = -1 Then
             ' Passing True asks for the common-name version when NameType is "C".
-            E = Exercises.AddExercise(DsExercises.Fields("Exercise_Counter").Value, DsExercises.Fields("Exercise_Code").Value, IIf(NameType = "C", True, False))
+            E = Exercises.AddExercise(DsExercises.Fields("Exercise_Counter").Value, DsExercises.Fields("Exercise_Code").Value, IIf(NameType = "C", True, False), "M")
         Else
-            E = Exercises.InsertExercise(DsExercises.Fields("Exercise_Counter").Value, DsExercises.Fields("Exercise_Code").Value, Location, IIf(NameType = "C", True, False))
+            E = Exercises.InsertExercise(DsExercises.Fields("Exercise_Counter").Value, DsExercises.Fields("Exercise_Code").Value, Location, IIf(NameType = "C", True, False), "M")
         End If
 
         E.Picture = DsExercises.Fields("Picture").Value & ".cmp"

@@ -227,7 +227,7 @@ L0:
 
 
     End Sub
-    Private Function GetLogo() As Image
+    Private Function GetLogo() As System.Drawing.Image
         Dim RS As New CADORecordset
 
         Dim Pic As String
@@ -281,7 +281,7 @@ L0:
         Dim g As Graphics = e.Graphics
 
         ' The logo query and decode run again for every page.
-        Dim objImage As Image = GetLogo()
+        Dim objImage As System.Drawing.Image = GetLogo()
 
         If Not objImage Is Nothing Then g.DrawImage(objImage, 5, 5, objImage.Width, objImage.Height)
 

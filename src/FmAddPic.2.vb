@@ -22,9 +22,9 @@ Partial Friend Class FmAddPic
     Private Sub PBPoint_Click(ByVal Size As Short)
         Dim MyColor As System.Drawing.Color
         If PBBlack.Pushed Then
-            MyColor = Color.Black
+            MyColor = System.Drawing.Color.Black
         Else
-            MyColor = Color.White
+            MyColor = System.Drawing.Color.White
         End If
         p = New Pen(MyColor, Size + 1)
         ' p2 is the same stroke scaled to image pixels. A 1200-pixel image shown 600 wide with

@@ -32,14 +32,14 @@ Partial Friend Class FmAddPic
 
             Case 5
                 ' Black Line.
-                p.Color = Color.Black
-                p2.Color = Color.Black
+                p.Color = System.Drawing.Color.Black
+                p2.Color = System.Drawing.Color.Black
                 PBWhite.Pushed = False
 
             Case 6
                 ' White Line.
-                p.Color = Color.White
-                p2.Color = Color.White
+                p.Color = System.Drawing.Color.White
+                p2.Color = System.Drawing.Color.White
                 PBBlack.Pushed = False
 
             Case 8, 9, 10, 11, 12, 13, 14
@@ -126,7 +126,7 @@ Partial Friend Class FmAddPic
             ' 4500. CInt rounds a fractional entry first, so 12.5 becomes 12 (banker's rounding)
             ' and then 1200.
             cmd.Angle = CInt(str) * 100
-            cmd.FillColor = RasterColor.FromGdiPlusColor(Color.White)
+            cmd.FillColor = RasterColor.FromGdiPlusColor(System.Drawing.Color.White)
             cmd.Flags = RotateCommandFlags.Resize
 
             cmd.Run(ImPic.Image)

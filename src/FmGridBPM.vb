@@ -13,7 +13,7 @@ Public Class FmGridBPM
         ' DateDiff("yyyy") counts year boundaries crossed, not full years, so one is taken off
         ' until this year's birthday arrives. Someone born in December and checked in June gets
         ' one less.
-        If Now < DateSerial(Year(Now), Month(BDate), Day(BDate)) Then MyAge = MyAge - 1
+        If Now < DateSerial(Year(Now), Month(BDate), DateAndTime.Day(BDate)) Then MyAge = MyAge - 1
         Age = MyAge
     End Function
 

@@ -218,7 +218,7 @@ Partial Friend Class FmPrint
 
         ' GridStart is today shifted by DateGridStart days, using the current culture's short
         ' date. For example, "-7" gives the date a week before today, and "0" gives today.
-        Exercises.GridStart = Format(DateAdd(DateInterval.Day, GetReg("DateGridStart", "0"), Now()),
+        Exercises.GridStart = Format(DateAdd(DateInterval.Day, CDbl(GetReg("DateGridStart", "0")), Now()),
                                                 "short date")
     End Sub
 

@@ -13,7 +13,7 @@ Public Class FmTargetHeart
 
         ' DateSerial rolls an out-of-range day forward, so a 29 February birthday counts as 1
         ' March in other years.
-        If Now < DateSerial(Year(Now), Month(BDate), Day(BDate)) Then
+        If Now < DateSerial(Year(Now), Month(BDate), DateAndTime.Day(BDate)) Then
             Temp = Temp - 1
         End If
 

@@ -56,7 +56,7 @@ Error_Renamed:
 
         ' The name is captured before the exercise can be advanced, so the error handler reports
         ' the exercise that was on screen when Next was pressed.
-        Dim sCurExercise As String = Exercise.Exercise_Name
+        Dim sCurExercise As String = Exercise.ExerciseName
 
         If Not ValidScreen() Then Exit Sub
 

@@ -2,29 +2,8 @@ Imports System.Globalization
 Imports System.Text.RegularExpressions
 Imports System.IO
 
-Partial Module Module1
+Partial Module MODULE11
 
-    Public FBase As FmBase
-    Public Security As CSecurity
-    Public IdleTimer As System.Timers.Timer
-    Public NetworkTimer As System.Timers.Timer
-
-    Public DBMPath As String
-
-    Public DB As System.Data.OleDb.OleDbConnection
-    Public DC As CADOCommand
-
-    Public DsPrint As CADORecordset
-    Public DsElastic As CADORecordset
-    Public DsMuscles As CADORecordset
-    Public DsRep As CADORecordset
-    Public DsTime As CADORecordset
-    Public DsTimes As CADORecordset
-    Public DsWeight As CADORecordset
-    Public DsLanguage As CADORecordset
-    Public DsPractitioner As CADORecordset
-    Public DsColors As CADORecordset
-    Public ManageExists As Boolean
 
     Public Sub Application_ThreadException(ByVal sender As Object, ByVal e As System.Threading.ThreadExceptionEventArgs)
         MsgBox("A fatal error has occured in the application. Unable to perform this action. For more details please see the windows application event log. It is recommended that you restart your application.", _
@@ -219,7 +198,7 @@ Partial Module Module1
         DsColors.Open(SQL, DB)
     End Sub
 
-    Public Function DeQuote(ByVal O As Object, ByVal SQuote As Boolean) As String
+    Public Function DeQuote(ByVal O As Object, Optional ByVal SQuote As Boolean = False) As String
         Dim I, J As Short, S As String
 
         ' Null and blank values both return an empty string.
@@ -378,7 +357,7 @@ L0:
         lngRet = GetDesktopWindow
 
         ' Use it when calling ShellExecute API to open the file
-        lngRet = ShellExecute(lngRet, vbNullString, strDoc, vbNullString, "C:\", SW_NORMAL)
+        lngRet = ShellExecute(lngRet, vbNullString, strDoc, vbNullString, "C:\", SW_SHOWNORMAL)
 
         'Display error message if returned value less than 32
         'Otherwise success!
@@ -456,7 +435,7 @@ L0:
     ''' Lookup order: ini beside the database, then ini beside the executable, then the registry
     ''' with Def. An empty ini value counts as missing.
     ''' </summary>
-    Public Function GetReg(ByRef Name As String, ByRef Def As String) As String
+    Public Function GetReg(ByRef Name As String, Optional ByRef Def As String = "") As String
         Dim S As String
         S = GetIni("ElteTo", Name, DBMPath & "ElteTo.ini")
         If S = "" Then
