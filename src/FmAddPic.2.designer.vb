@@ -652,6 +652,7 @@ Partial Class FmAddPic
         '
         Me.ImList.ImageStream = CType(resources.GetObject("ImList.ImageStream"), System.Windows.Forms.ImageListStreamer)
         Me.ImList.TransparentColor = System.Drawing.Color.Transparent
+        For i As Integer = 1 To 19 : Me.ImList.Images.Add(New System.Drawing.Bitmap(16, 16)) : Next 'blank images: the ImageStream is not in the files
         Me.ImList.Images.SetKeyName(0, "")
         Me.ImList.Images.SetKeyName(1, "")
         Me.ImList.Images.SetKeyName(2, "")

@@ -550,4 +550,97 @@ Partial Friend Class FmAddPic
 
     End Sub
 
+    ' Maps a point on the viewer to the image pixel under it.
+    Private Function ImagePoint(ByVal Pt As Point) As Point
+        Return Point.Round(New Transformer(ExPicture.Transform).PointToLogical(New PointF(Pt.X, Pt.Y)))
+    End Function
+
+    ''' <summary>
+    ''' The drawing tools: a right click offers cut, copy, paste and delete of the band selection;
+    ''' with the text tool a click writes the text asked for; the other tools start a stroke.
+    ''' </summary>
+    Private Sub ExPicture_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ExPicture.MouseDown
+        If ExPicture.Image Is Nothing Then Exit Sub
+        If e.Button = MouseButtons.Right Then
+            ABCut.Enabled = PBBand.Pushed And sr.Width > 0
+            ABCopy.Enabled = ABCut.Enabled
+            ABDelete.Enabled = ABCut.Enabled
+            ABPaste2.Enabled = CanPaste
+            MenuFloat2.Show(ExPicture, e.Location)
+        ElseIf PBText.Pushed Then
+            Dim S As String = InputBox("Enter the text:", Security.Title)
+            If S = "" Then Exit Sub
+            Dim G As Graphics = ExPicture.Image.CreateGdiPlusGraphics().Graphics
+            G.DrawString(S, New Font(f.FontFamily, f.Size * p2.Width / p.Width), New SolidBrush(p.Color), ImagePoint(e.Location))
+            G.Dispose()
+            ExPicture.Refresh()
+            PictureChanged = True
+        ElseIf PBPoint.Pushed Or PBLine.Pushed Or PBSquare.Pushed Or PBCircle.Pushed Or PBBand.Pushed Then
+            StartPoint = e.Location
+            EndPoint = e.Location
+            gp = New Drawing2D.GraphicsPath
+            gp2 = New Drawing2D.GraphicsPath
+            Drawing = True
+        End If
+    End Sub
+
+    Private Sub ExPicture_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ExPicture.MouseMove
+        If Not Drawing Then Exit Sub
+        If PBPoint.Pushed Then
+            gp.AddLine(EndPoint, e.Location)
+            gp2.AddLine(ImagePoint(EndPoint), ImagePoint(e.Location))
+            EndPoint = e.Location
+            ExPicture.CreateGraphics.DrawPath(p, gp)
+            Exit Sub
+        End If
+        EndPoint = e.Location
+        sr = New Rectangle(Math.Min(StartPoint.X, EndPoint.X), Math.Min(StartPoint.Y, EndPoint.Y), Math.Abs(EndPoint.X - StartPoint.X), Math.Abs(EndPoint.Y - StartPoint.Y))
+        ExPicture.Refresh()
+        Dim G As Graphics = ExPicture.CreateGraphics
+        If PBLine.Pushed Then G.DrawLine(p, StartPoint, EndPoint)
+        If PBSquare.Pushed Then G.DrawRectangle(p, sr)
+        If PBCircle.Pushed Then G.DrawEllipse(p, sr)
+        G.Dispose()
+    End Sub
+
+    Private Sub ExPicture_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ExPicture.MouseUp
+        If Not Drawing Then Exit Sub
+        Drawing = False
+        If PBBand.Pushed Then Exit Sub
+        Dim TL As Point = ImagePoint(sr.Location)
+        Dim Rc As New Rectangle(TL, New Size(ImagePoint(New Point(sr.Right, sr.Bottom)) - New Size(TL)))
+        Dim G As Graphics = ExPicture.Image.CreateGdiPlusGraphics().Graphics
+        If PBPoint.Pushed Then G.DrawPath(p2, gp2)
+        If PBLine.Pushed Then G.DrawLine(p2, ImagePoint(StartPoint), ImagePoint(EndPoint))
+        If PBSquare.Pushed Then G.DrawRectangle(p2, Rc)
+        If PBCircle.Pushed Then G.DrawEllipse(p2, Rc)
+        G.Dispose()
+        ExPicture.Refresh()
+        PictureChanged = True
+    End Sub
+
+    ''' <summary>
+    ''' The floating clip moves with the mouse, or is sized from its right and bottom handles.
+    ''' </summary>
+    Private Sub ImPic_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If e.Button <> MouseButtons.Left Then Exit Sub
+        StartPoint = e.Location
+        SizingX = e.X >= ImPic.Width - 8
+        SizingY = e.Y >= ImPic.Height - 8
+        Dragging = Not (SizingX Or SizingY)
+    End Sub
+
+    Private Sub ImPic_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If Dragging Then
+            ImPic.Left += e.X - StartPoint.X
+            ImPic.Top += e.Y - StartPoint.Y
+        ElseIf SizingX Or SizingY Then
+            If SizingX Then ImPic.Width = Math.Max(e.X, 10)
+            If SizingY Then ImPic.Height = Math.Max(e.Y, 10)
+            ImPic.Refresh()
+            DrawRectangles()
+        Else
+            Me.Cursor = IIf(e.X >= ImPic.Width - 8 Or e.Y >= ImPic.Height - 8, Cursors.SizeNWSE, Cursors.SizeAll)
+        End If
+    End Sub
 End Class

@@ -209,4 +209,22 @@ Partial Public Class FmAquatics
     Private Sub PBHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PBHelp.Click
         Help.ShowHelp(Me, HelpPath, "Converting_Exercises_to_Aquatic.htm")
     End Sub
+    ''' <summary>
+    ''' Keeps the slot's level in ExerLine (-1 while "Do Not Add Line" is checked) and shows it as
+    ''' a blue water line across the picture, at the scroll bar's height.
+    ''' </summary>
+    Private Sub DrawLine(ByVal Slot As Short)
+        Dim VS As VScrollBar = Me.Controls("VS" & Slot + 1)
+        Dim CB As Object = Me.Controls("CB" & Slot + 1)
+        Dim Img As Control = Me.Controls("IM" & Slot + 1)
+        Dim Ln As Control = Me.Controls("LN" & Slot + 1)
+        If Ln Is Nothing Then
+            Ln = New Label With {.Name = "LN" & Slot + 1, .BackColor = System.Drawing.Color.Blue}
+            Me.Controls.Add(Ln)
+            Ln.BringToFront()
+        End If
+        ExerLine(Slot, Page) = IIf(CB.Checked, -1, VS.Value)
+        Ln.SetBounds(Img.Left, Img.Top + Img.Height * VS.Value \ VS.Maximum, Img.Width, 2)
+        Ln.Visible = Img.Visible And Not CB.Checked
+    End Sub
 End Class

@@ -1433,6 +1433,7 @@ Partial Class FmBase
         '
         Me.ImIcons.ImageStream = CType(resources.GetObject("ImIcons.ImageStream"), System.Windows.Forms.ImageListStreamer)
         Me.ImIcons.TransparentColor = System.Drawing.Color.Transparent
+        For i As Integer = 1 To 21 : Me.ImIcons.Images.Add(New System.Drawing.Bitmap(16, 16)) : Next 'blank images: the ImageStream is not in the files
         Me.ImIcons.Images.SetKeyName(0, "iconundo.bmp")
         Me.ImIcons.Images.SetKeyName(1, "iconsettings.bmp")
         Me.ImIcons.Images.SetKeyName(2, "iconexit.bmp")

@@ -541,4 +541,72 @@ Partial Friend Class FmBase
         Exercises.Reorder()
         Exercises.RepopulateLB(LBSelect)
     End Sub
+    Private Sub ABChooseFacility_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim Ds As New CADORecordset
+        If GetReg("Kindred", "False") = "True" Then
+            GetKindredFacilityIds(Ds)
+            SetKindredFacility(Ds, CLng(sender.Tag))
+            SetKindredTitle()
+        Else
+            GetPhysioFacilityIds(Ds)
+            SetPhysioFacility(Ds, CStr(sender.Tag))
+            SetPhysioTitle(GetReg("Facility", ""))
+        End If
+        For Each M As MenuItem In ABChooseFacility.MenuItems
+            M.Checked = M Is sender
+        Next
+    End Sub
+
+    Private Sub SetKindredTitle()
+        SetPhysioTitle(GetReg("Facility", ""))
+    End Sub
+
+    Private Sub SetPhysioTitle(ByVal Facility As String)
+        Me.Text = Security.Title & IIf(Facility = "", "", " - " & Facility)
+    End Sub
+
+    ' The tip text and its marker are kept by FmWMsg.GetTip; the tips panel shows the same tip.
+    Private Sub GetTip(ByVal TNext As Boolean)
+        Dim Fm As New FmWMsg
+        Fm.GetTip(TNext)
+        EnTip.Text = Fm.LDescription.Text
+        Fm.Dispose()
+    End Sub
+
+    Private Sub PBNext_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PBNext.Click
+        GetTip(True)
+    End Sub
+
+    Private Sub PBPrev_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PBPrev.Click
+        GetTip(False)
+    End Sub
+
+    Private Sub PBVideo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PBVideo.Click
+        Dim Fm As New FmVideos
+        Fm.ShowDialog(Me)
+    End Sub
+
+    Private Sub PBHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PBHelp.Click
+        Help.ShowHelp(Me, HelpPath)
+    End Sub
+
+    Private Sub PBColor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PBColor.Click
+        Dim C As New FmColorPics
+        With Exercises.GetExercise(PBColor.Tag)
+            C.Exercise_Code = .Exercise_Code
+            C.Exercise_Counter = .Exercise_Counter
+            C.Exercise_Description = .ExerciseName
+        End With
+        C.ShowDialog(Me)
+    End Sub
+
+    Private Sub TimerRefresh_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerRefresh.Tick
+        TimerRefresh.Enabled = False
+        RefreshTabs()
+    End Sub
+
+    Private Sub ABAlsatix_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ABAlsatix.Click
+        Dim Fm As New FmAlsatix
+        Fm.ShowDialog(Me)
+    End Sub
 End Class

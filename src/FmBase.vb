@@ -21,6 +21,7 @@ Partial Friend Class FmBase
 
 		'This call is required by the Windows Form Designer.
 		InitializeComponent()
+		ABTelsatecTabs = ABTherabandTabs ' one menu item: the designer creates it under this name
 	End Sub
 	'Form overrides dispose to clean up the component list.
 	Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)

@@ -1204,6 +1204,13 @@ Namespace My.Resources
             End Get
         End Property
 
+        Friend ReadOnly Property TPTF_Exercise_32() As System.Drawing.Icon
+            Get
+                Dim obj As Object = ResourceManager.GetObject("TPTF_Exercise_32", resourceCulture)
+                Return CType(obj, System.Drawing.Icon)
+            End Get
+        End Property
+
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.
         '''</summary>
