@@ -1,5 +1,4 @@
 Imports System.Data.OleDb
-Imports System.String
 
 ''' <summary>
 ''' Runs statements and stored procedures on an OLE DB connection, rewriting Access-style SQL when
