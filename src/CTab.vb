@@ -9,7 +9,7 @@ Imports Infragistics.Win.UltraWinTabControl
 Public Class CTab
 
     Implements ITab
-    Public ReadOnly Property TPName() As String
+    Public ReadOnly Property TPName() As String Implements ITab.TPName
         Get
             TPName = TP.Name
         End Get
@@ -564,7 +564,7 @@ Public Class CTab
     ''' ClearFlag clears everything. SearchFlag searches again only when at least one criterion is
     ''' set.
     ''' </summary>
-    Public Sub ChangeSearchType(ByVal ClearFlag As Boolean, ByVal SearchFlag As Boolean)
+    Public Sub ChangeSearchType(ByVal ClearFlag As Boolean, ByVal SearchFlag As Boolean) Implements ITab.ChangeSearchType
         If SearchType = "L" Then
             LB.Visible = True
             IM.Visible = True
@@ -592,7 +592,7 @@ Public Class CTab
     ''' Also enables Undo. The FBase menu is refreshed only when this tab is selected in whichever
     ''' main tab control is visible.
     ''' </summary>
-    Public Sub Clear()
+    Public Sub Clear() Implements ITab.Clear
         CSearchGroups.ClearCriteria()
         IM.Visible = False
         PBIM.Visible = False
@@ -625,10 +625,10 @@ Public Class CTab
             End If
         End If
     End Sub
-    Public Function GetAcceptButton() As System.Windows.Forms.Button
+    Public Function GetAcceptButton() As System.Windows.Forms.Button Implements ITab.GetAcceptButton
         GetAcceptButton = PBSearch
     End Function
-    Public Sub LBFocus()
+    Public Sub LBFocus() Implements ITab.LBFocus
         LB.Focus()
     End Sub
     ''' <summary>
@@ -636,7 +636,7 @@ Public Class CTab
     ''' Setting Checked raises the CheckedChanged handlers, which may search. Hosts other than
     ''' FmBase are reset to list and anatomical.
     ''' </summary>
-    Public Sub MenuChange()
+    Public Sub MenuChange() Implements ITab.MenuChange
         Dim SameFlag As Boolean = True
         If Not ParentFBase Then
             SearchType = "L"
@@ -710,7 +710,7 @@ Public Class CTab
     ''' Accepts either a plain index or a letter-prefixed one such as "A12", whose first character
     ''' is dropped.
     ''' </summary>
-    Public Sub MoveSearchRow(ByVal S As String, Optional ByVal Location As Short = -1)
+    Public Sub MoveSearchRow(ByVal S As String, Optional ByVal Location As Short = -1) Implements ITab.MoveSearchRow
         If Demo Then
             DemoMessage()
         Else
@@ -802,7 +802,7 @@ ErrorHandler:
     ''' <summary>
     ''' Copies SearchType and NameType onto FmBase's menu items and toolbar check boxes.
     ''' </summary>
-    Public Sub RefreshMenu()
+    Public Sub RefreshMenu() Implements ITab.RefreshMenu
         If ParentFBase Then
             FBase.TBarMain.Buttons(10).Enabled = True
             FBase.TBarMain.Buttons(11).Enabled = True
@@ -857,13 +857,13 @@ ErrorHandler:
     ''' <summary>
     ''' Undo is one level: the criteria are restored and searched, and the flag is turned off.
     ''' </summary>
-    Public Sub Undo()
+    Public Sub Undo() Implements ITab.Undo
         CSearchGroups.Undo()
         Search()
         UndoFlag = False
         RefreshMenu()
     End Sub
-    Public Sub UpdateExercises(ByRef Exers As CExercises)
+    Public Sub UpdateExercises(ByRef Exers As CExercises) Implements ITab.UpdateExercises
         Exercises = Exers
     End Sub
     Private Sub PicturesClear()
@@ -2000,7 +2000,7 @@ skip:
     ''' Lays the tab out again for rectangle R: the list takes 67% of the width, the buttons are
     ''' centred in the rest, and the preview square sits below them.
     ''' </summary>
-    Public Sub Resize(ByVal R As Rectangle)
+    Public Sub Resize(ByVal R As Rectangle) Implements ITab.Resize
         Dim H As Integer
         Dim V As Integer
         Dim T As Integer

@@ -15,7 +15,7 @@ Imports Infragistics.Win.UltraWinEditors
 Public Class CTabClient
     Implements ITab
 
-    Public ReadOnly Property TPName() As String
+    Public ReadOnly Property TPName() As String Implements ITab.TPName
         Get
             TPName = TP.Name()
         End Get
@@ -919,7 +919,7 @@ PROC_ERR:
     ''' counter, e.g. "A12", or "P" plus Text_Counter. HistoryKey names the program whose saved
     ''' settings are copied, and Program defaults to "M".
     ''' </summary>
-    Public Sub MoveHistoryItem(ByVal S As String, ByVal Location As Short, ByVal HistoryKey As Long, Optional ByVal Program As String = "M") Implements ITab.MoveHistoryItem
+    Public Sub MoveHistoryItem(ByVal S As String, ByVal Location As Short, ByVal HistoryKey As Long, Optional ByVal Program As String = "M")
         Dim DsTemp As New CADORecordset
         Dim Exercise As String
         Dim Ex As CExercise
@@ -1796,7 +1796,7 @@ PROC_ERR:
         PBDelete_Click(Me, Nothing)
     End Sub
 
-    Public Sub Resize(ByVal R As System.Drawing.Rectangle)
+    Public Sub Resize(ByVal R As System.Drawing.Rectangle) Implements ITab.Resize
         IMList.Top = PBSearch.Top + PBSearch.Height + 5
         ' The list height is taken from R before TP is resized.
         IMList.Height = R.Height - IMList.Top - 5

@@ -282,7 +282,7 @@ Partial Public Class CTabFavorite
             Me.PBSearchCrit.Image = My.Resources._160x42ClickHeretoSearchforFavorites
         End If
     End Sub
-    Sub ChangeSearchType(ClearFlag As Boolean, SearchFlag As Boolean)
+    Sub ChangeSearchType(ClearFlag As Boolean, SearchFlag As Boolean) Implements ITab.ChangeSearchType
         'Clears the search entires and the found list when the search type is changed.
 
         If onLoad Then Exit Sub
@@ -314,7 +314,7 @@ Partial Public Class CTabFavorite
         End If
 
     End Sub
-    Sub Clear()
+    Sub Clear() Implements ITab.Clear
         'Clears the found list and clears the criteria.
 
         Dim IMTemp As RasterImageViewer
@@ -373,19 +373,19 @@ Partial Public Class CTabFavorite
         If Not Me.paneSearch.Visible Then Me.PBSearchCrit_Click(Me, Nothing)
 
     End Sub
-    Function GetAcceptButton() As Button
+    Function GetAcceptButton() As Button Implements ITab.GetAcceptButton
         'Used with Form Key Preview.
 
         GetAcceptButton = PBSearch
 
     End Function
-    Sub LBFocus()
+    Sub LBFocus() Implements ITab.LBFocus
         'Gives the indicated list box the focus.
 
         LB.Focus()
 
     End Sub
-    Sub MenuChange()
+    Sub MenuChange() Implements ITab.MenuChange
         'Changes the search type from the menu.
 
         Dim ChangeFlag As Boolean
@@ -470,7 +470,7 @@ Partial Public Class CTabFavorite
         End If
 
     End Sub
-    Sub MoveSearchRow(ByVal S As String, Optional ByVal Location As Short = -1)
+    Sub MoveSearchRow(ByVal S As String, Optional ByVal Location As Short = -1) Implements ITab.MoveSearchRow
         'Moves a line to the exercise grid from one of the picture or list searches.
 
         If Exercises.ExerciseCount > 75 Then

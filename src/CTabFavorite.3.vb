@@ -233,7 +233,7 @@ ErrHandler:
 		
 	End Sub
 	
-	Public Sub RefreshMenu()
+	Public Sub RefreshMenu() Implements ITab.RefreshMenu
 		'	Don't do anything if the parents FBase object is not loaded.
 		'	All that will happen is that we will get an error because the
 		'	parents objects are undefined.

@@ -1,19 +1,19 @@
 Partial Public Class CTabFavorite
-    Inherits ITab
+    Implements ITab
 
 
     ''' <summary>
     ''' Restores the previous search groups, then re-runs the search before clearing UndoFlag, so
     ''' the menu refresh sees no pending undo.
     ''' </summary>
-    Public Sub Undo()
+    Public Sub Undo() Implements ITab.Undo
         CSearchGroups.Undo()
         Search()
         UndoFlag = False
         RefreshMenu()
     End Sub
 
-    Public Sub UpdateExercises(ByRef Exers As CExercises)
+    Public Sub UpdateExercises(ByRef Exers As CExercises) Implements ITab.UpdateExercises
 
         Exercises = Exers
 

@@ -387,7 +387,7 @@ Partial Public Class CTabFavorite
         PBPic_Click(sender, Nothing)
     End Sub
 
-    Public Sub Resize(ByVal R As Rectangle)
+    Public Sub Resize(ByVal R As Rectangle) Implements ITab.Resize
 
         ' A zero width, e.g. while the window is minimised, skips layout to avoid negative sizes.
         If R.Width = Nothing Then Return

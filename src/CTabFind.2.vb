@@ -146,7 +146,7 @@ Partial Public Class CTabFind
         TP.Controls.Add(PHolder)
         PHolder.BringToFront()
     End Sub
-    Public Sub ChangeSearchType(ClearFlag As Boolean, SearchFlag As Boolean)
+    Public Sub ChangeSearchType(ClearFlag As Boolean, SearchFlag As Boolean) Implements ITab.ChangeSearchType
 
     End Sub
     ''' <summary>
@@ -179,10 +179,10 @@ Partial Public Class CTabFind
     ''' MoveSearchRow reads the exercise count from this object, so it must be set before any row is
     ''' moved.
     ''' </summary>
-    Public Sub UpdateExercises(ByRef Exers As CExercises)
+    Public Sub UpdateExercises(ByRef Exers As CExercises) Implements ITab.UpdateExercises
         Exercises = Exers
     End Sub
-    Public Sub RefreshMenu()
+    Public Sub RefreshMenu() Implements ITab.RefreshMenu
         ' Without FBase nothing on the menu is touched. Undo is always disabled for this tab.
         If Not IsFBase Then Exit Sub
         FBase.ABUndo.Enabled = False
@@ -255,7 +255,7 @@ Partial Public Class CTabFind
     ''' This is the reverse of RefreshMenu. It copies menu checks into SearchType, NameType and the
     ''' option sets. If no item in a group is checked, the previous value is kept.
     ''' </summary>
-    Public Sub MenuChange()
+    Public Sub MenuChange() Implements ITab.MenuChange
         If FBase.ABSearchList0.Checked Then
             SearchType = "L"
             RBListType.CheckedIndex = 0
@@ -275,7 +275,7 @@ Partial Public Class CTabFind
         End If
         ChangeSearchType()
     End Sub
-    Public Sub Undo()
+    Public Sub Undo() Implements ITab.Undo
     End Sub
 
     Private Sub Clear(ByVal ClearText As Boolean)
@@ -310,7 +310,7 @@ Partial Public Class CTabFind
     ''' <summary>
     ''' The public form also empties the search text.
     ''' </summary>
-    Public Sub Clear()
+    Public Sub Clear() Implements ITab.Clear
         Clear(True)
     End Sub
 
@@ -318,7 +318,7 @@ Partial Public Class CTabFind
     ''' The 75-exercise check runs before S is parsed, so nothing is routed once ExerciseCount is
     ''' over 75. S must not be empty: IsNumeric("") is False, and Substring(0, 1) then throws.
     ''' </summary>
-    Public Sub MoveSearchRow(ByVal S As String, Optional ByVal Location As Int16 = -1)
+    Public Sub MoveSearchRow(ByVal S As String, Optional ByVal Location As Int16 = -1) Implements ITab.MoveSearchRow
         If Exercises.ExerciseCount > 75 Then
             MsgBox("Unable to add more than 75 exercises to an exercise program.", MsgBoxStyle.OkOnly, Security.Title)
         ElseIf IsNumeric(S) Then

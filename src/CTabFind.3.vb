@@ -231,10 +231,10 @@ Err_MoveSearchRow:
 
     End Sub
 
-    Public Function GetAcceptButton() As Button
+    Public Function GetAcceptButton() As Button Implements ITab.GetAcceptButton
         Return PBSearch
     End Function
-    Public Sub LBFocus()
+    Public Sub LBFocus() Implements ITab.LBFocus
         LB.Focus()
     End Sub
 

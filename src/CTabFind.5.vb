@@ -5,7 +5,7 @@ Imports Leadtools.Codecs
 Imports System.Drawing
 
 Partial Public Class CTabFind
-    Inherits ITab
+    Implements ITab
 
 
 

@@ -9,7 +9,7 @@ Imports System.Math
 #End Region 
 
 Partial Public Class CTabFind
-    Inherits ITab
+    Implements ITab
 
 #Region "Declare Variables"
 

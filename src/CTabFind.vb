@@ -54,7 +54,7 @@ Partial Public Class CTabFind
     Private ABFavorite As MenuItem
     Private ABColor As MenuItem
     Private colorPics As Boolean = False
-    Public ReadOnly Property TPName() As String
+    Public ReadOnly Property TPName() As String Implements ITab.TPName
         Get
             TPName = TP.Name
         End Get

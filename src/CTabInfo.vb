@@ -18,7 +18,7 @@ Public Class CTabInfo
     Private PBPurchase As Button
     Private PPanel As Panel
 
-    ReadOnly Property TPName() As String
+    ReadOnly Property TPName() As String Implements ITab.TPName
         Get
             TPName = TP.Name
         End Get

@@ -7,7 +7,7 @@ Public Class CTabInfo5
     Private BForm As Object
     Private LText1, LText2, LText3 As Label
     Private LLink1, LLink2, LLink3, LLink4, LLink5, LLink6, LLink7 As LinkLabel
-    Public ReadOnly Property TPName As String
+    Public ReadOnly Property TPName As String Implements ITab.TPName
         Get
             TPName = TP.Name
         End Get

@@ -58,7 +58,7 @@ Public Class CTabProtocol
 	Private paneSearch As Infragistics.Win.Misc.UltraPanel
 	Private paneTP As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
 
-	Public ReadOnly Property TPName() As String
+	Public ReadOnly Property TPName() As String Implements ITab.TPName
 		Get
 			TPName = TP.Name
 		End Get
@@ -484,7 +484,7 @@ Public Class CTabProtocol
 	''' <summary>
 	''' Does nothing while the constructor runs; ClearFlag takes priority over SearchFlag.
 	''' </summary>
-	Public Sub ChangeSearchType(ByVal ClearFlag As Boolean, ByVal SearchFlag As Boolean)
+	Public Sub ChangeSearchType(ByVal ClearFlag As Boolean, ByVal SearchFlag As Boolean) Implements ITab.ChangeSearchType
 		If onLoad Then Exit Sub
 		If ClearFlag Then
 			Clear()
@@ -495,7 +495,7 @@ Public Class CTabProtocol
 		End If
 		
 	End Sub
-	Public Sub Clear()
+	Public Sub Clear() Implements ITab.Clear
 		CSearchGroups.ClearCriteria()
 		TR.Nodes.Clear()
 		IM.Visible = False
@@ -515,14 +515,14 @@ Public Class CTabProtocol
 	''' <summary>
 	''' PBSearch is returned as the accept button, so Enter runs Search.
 	''' </summary>
-	Public Function GetAcceptButton() As System.Windows.Forms.Button
+	Public Function GetAcceptButton() As System.Windows.Forms.Button Implements ITab.GetAcceptButton
 		GetAcceptButton = PBSearch
 	End Function
 	
-	Public Sub LBFocus()
+	Public Sub LBFocus() Implements ITab.LBFocus
 		TR.Focus()
 	End Sub
-	Public Sub MenuChange()
+	Public Sub MenuChange() Implements ITab.MenuChange
 		If ParentFBase = False Then
 			NameType = "A"
 			ChangeSearchType(False, False)
@@ -542,7 +542,7 @@ Public Class CTabProtocol
 	''' <summary>
 	''' Location -1 appends; any other value inserts at that list position.
 	''' </summary>
-	Public Sub MoveSearchRow(ByVal S As String, Optional ByVal Location As Short = -1)
+	Public Sub MoveSearchRow(ByVal S As String, Optional ByVal Location As Short = -1) Implements ITab.MoveSearchRow
 		
 		MoveProtocolRow(S, Location)
 	End Sub
@@ -693,7 +693,7 @@ Public Class CTabProtocol
 	''' Copies this tab's state into the FBase menus. Search-list items are disabled and unchecked
 	''' on this tab.
 	''' </summary>
-	Public Sub RefreshMenu()
+	Public Sub RefreshMenu() Implements ITab.RefreshMenu
 		''These menus options are always available
 		FBase.ABUndo.Enabled = UndoFlag
 		FBase.ABBW.Enabled = True
@@ -725,7 +725,7 @@ Public Class CTabProtocol
 		
 	End Sub
 	
-	Public Sub Undo()
+	Public Sub Undo() Implements ITab.Undo
 		CSearchGroups.Undo()
 		' Undo is single-step: the menu stays disabled until the next Clear.
 		UndoFlag = False
@@ -733,7 +733,7 @@ Public Class CTabProtocol
 		RefreshMenu()
 	End Sub
 	
-	Public Sub UpdateExercises(ByRef Exers As CExercises)
+	Public Sub UpdateExercises(ByRef Exers As CExercises) Implements ITab.UpdateExercises
 		Exercises = Exers
 	End Sub
 	
@@ -1519,7 +1519,7 @@ Public Class CTabProtocol
 		PBIM_Click(Me, Nothing)
 	End Sub
 	
-	Public Sub Resize(ByVal R As Rectangle)
+	Public Sub Resize(ByVal R As Rectangle) Implements ITab.Resize
 		' A zero width leaves the layout unchanged.
 		If R.Width = 0 Then Exit Sub
 		

@@ -85,7 +85,7 @@ Public Class CTabSpecial
     Private onLoad As Boolean
 
 #Region "Properties"
-    Public ReadOnly Property TPName() As String
+    Public ReadOnly Property TPName() As String Implements ITab.TPName
         Get
             Dim NewTPName As String = TP.Name
             Return NewTPName
@@ -946,7 +946,7 @@ Public Class CTabSpecial
 
 #Region "Update Interface Methods"
 
-    Public Sub ChangeSearchType(ByVal ClearFlag As Boolean, ByVal SearchFlag As Boolean)
+    Public Sub ChangeSearchType(ByVal ClearFlag As Boolean, ByVal SearchFlag As Boolean) Implements ITab.ChangeSearchType
         ' Runs only after the constructor finishes; see onLoad.
         If onLoad Then Return
 
@@ -976,7 +976,7 @@ Public Class CTabSpecial
         End If
     End Sub
 
-    Public Sub Clear()
+    Public Sub Clear() Implements ITab.Clear
 
         Dim Img As Leadtools.WinForms.RasterImageViewer
         Dim PB As Button
@@ -1036,17 +1036,17 @@ Public Class CTabSpecial
 
     End Sub
 
-    Public Function GetAcceptButton() As Button
+    Public Function GetAcceptButton() As Button Implements ITab.GetAcceptButton
         GetAcceptButton = PBSearch
     End Function
 
-    Public Sub LBFocus()
+    Public Sub LBFocus() Implements ITab.LBFocus
 
         LB.Focus()
 
     End Sub
 
-    Public Sub MenuChange()
+    Public Sub MenuChange() Implements ITab.MenuChange
 
         ' Stays True only if neither the list style nor the name style changed. That lets the
         ' method skip re-laying out after saving the defaults.
@@ -1115,7 +1115,7 @@ Public Class CTabSpecial
     End Sub
 
     'Enters the exercise into the database if it is found
-    Public Sub MoveSearchRow(ByVal S As String, Optional ByVal Location As Short = -1)
+    Public Sub MoveSearchRow(ByVal S As String, Optional ByVal Location As Short = -1) Implements ITab.MoveSearchRow
         ' S is either a plain row index, as dragged from LB_MouseDown or ImPic_MouseDown, or one
         ' leading character followed by the index, which is stripped here. For example, "A7"
         ' becomes 7.
@@ -1209,7 +1209,7 @@ ErrorHandler:
         Resume Next
     End Sub
 
-    Public Sub RefreshMenu()
+    Public Sub RefreshMenu() Implements ITab.RefreshMenu
 
         If Not ParentFBase Then
             Exit Sub
@@ -1252,7 +1252,7 @@ ErrorHandler:
 
     End Sub
 
-    Public Sub Undo()
+    Public Sub Undo() Implements ITab.Undo
 
         ' Restores the criteria CSearchGroups kept, then disables the Undo menu item.
         CSearchGroups.Undo()
@@ -1264,7 +1264,7 @@ ErrorHandler:
 
     End Sub
 
-    Public Sub UpdateExercises(ByRef Exers As CExercises)
+    Public Sub UpdateExercises(ByRef Exers As CExercises) Implements ITab.UpdateExercises
         Exercises = Exers
     End Sub
 
@@ -3003,7 +3003,7 @@ ErrorHandler:
 
 #Region "Resize Methods"
 
-    Public Sub Resize(ByVal R As Rectangle)
+    Public Sub Resize(ByVal R As Rectangle) Implements ITab.Resize
         Dim Offset As Short
 
         ' A zero width, as when minimised, leaves the layout unchanged.

@@ -651,7 +651,7 @@ ErrorHandler:
     ''' <summary>
     ''' S is the list index that LB_MouseDown sends as drag data.
     ''' </summary>
-    Public Sub MoveSearchRow(ByVal S As String, Optional ByVal Location As Int16 = -1)
+    Public Sub MoveSearchRow(ByVal S As String, Optional ByVal Location As Int16 = -1) Implements ITab.MoveSearchRow
         Dim I As Int16 = CInt(S)
         MoveStandardRow(I, Location)
     End Sub

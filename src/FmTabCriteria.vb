@@ -130,7 +130,7 @@ Public Class FmTabCriteria
 		SQL = SQL & "CriteriaId from TabCriteria where TabId = " & TabId & ")"
 		RS.Open(SQL, DB, False)
 		Do While Not RS.EOF
-			S += RS.Fields("Criteria").Value & ","
+			S += "[" & RS.Fields("Criteria").Value & "],"
 			RS.MoveNext()
 		Loop 
 		' With no rows S stays empty and the defaults of CSGroups remain.
@@ -207,12 +207,12 @@ Public Class FmTabCriteria
 		DC.Execute(SQL)
 		' Each pass takes the name ending in "Flag" nearest the front of S. For "(Infant_Flag =
 		' 1...", InStr gives 9, so E = 11 (the 0-based "g"). The walk goes back to "(" and the
-		' delimiter is dropped, giving "Infant_Flag". Each name must follow a space or "(".
+		' delimiter is dropped, giving "Infant_Flag". Each name must follow a space, "(" or "[".
 		Do While InStr(S, "Flag") <> 0
 			E = InStr(S, "Flag") + 2
 			Ix = E
 			C = ""
-			Do While Not (C.StartsWith(" ") Or C.StartsWith("("))
+			Do While Not (C.StartsWith(" ") Or C.StartsWith("(") Or C.StartsWith("["))
 				C = S.Substring(Ix, 1) + C
 				Ix = Ix - 1
 			Loop 

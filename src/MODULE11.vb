@@ -401,7 +401,7 @@ Partial Module MODULE11
         Path = New WebClient
 
         Try
-            UpdateFile = New System.IO.StreamReader(Path.OpenRead("http://www.vendor.example/demo/pro6upg.txt"))
+            UpdateFile = New System.IO.StreamReader(Path.OpenRead(GetReg("UpdateWeb", "http://www.vendor.example/demo/") & "pro6upg.txt"))
 
 
             ProductCode = UpdateFile.ReadToEnd()
@@ -427,7 +427,7 @@ Partial Module MODULE11
                     If MsgBox("A new version is available on the internet. Would you like to upgrade your software?", vbYesNo, Security.Title) = vbYes Then
                         Dim Fm As New FmDownloadProgress
                         'Add download file
-                        Fm.Source = "http://www.vendor.example/demo/pro6upg.exe"
+                        Fm.Source = GetReg("UpdateWeb", "http://www.vendor.example/demo/") & "pro6upg.exe"
                         Fm.Target = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\pro6upg.exe"
 
                         Fm.ShowDialog()
