@@ -134,7 +134,7 @@ Public Class FmAddTab3
         End If
         SaveTab.TabCriteria = Criteria
         SaveTab.TabExclusiveCriteria = CSGroups.GetExclusiveCriteria
-        Dim FmMV As New FmAddTab5
+        Dim FmMV As New FmAddTab4
         FmMV.SaveTab = SaveTab
         FmMV.Owner = FBase
         Me.Hide()

@@ -182,7 +182,8 @@ UpdateError:
 	End Sub
 
 	Private Sub PBLeftRight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PBLeftRight.Click
-		Dim Fm As New FmLeftRight()
+		Dim Fm As New FmLeftRightCustom()
+		Fm.Exercises = FBase.Exercises
 		Fm.ShowDialog()
 	End Sub
 
