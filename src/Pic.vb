@@ -106,35 +106,13 @@ Module PIC
     Private Const HORZSIZE As Integer = 4
     Private Const VERTSIZE As Integer = 6
 
-    Public Declare Auto Function SendMessage Lib "user32.dll" Alias "SendMessage" (ByVal hWnd As IntPtr, ByVal Msg As UInteger, ByVal wParam As Integer, ByRef lParam As CopyData) As Integer
-    Public Declare Function GetDesktopWindow Lib "user32" () As Integer
-    Public Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hwnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
-    Private Declare Function GetPrivateProfileString Lib "kernel32.dll" Alias "GetPrivateProfileStringA" _
-   (ByVal lpApplicationName As String, ByVal lpKeyName As String, _
-   ByVal lpDefault As String, ByVal lpReturnedString As System.Text.StringBuilder, _
-   ByVal nSize As Integer, ByVal lpFileName As String) As Integer
-
-    'API statement to write a profile string to inifile
-    Private Declare Function WritePrivateProfileString Lib "kernel32.dll" Alias "WritePrivateProfileStringA" _
-    (ByVal lpApplicationName As String, ByVal lpKeyName As String, _
-    ByVal lpString As String, ByVal lpFileName As String) As Integer
-    Public Declare Function GetDeviceCaps Lib "gdi32.dll" (ByVal hDc As IntPtr, ByVal funct As Integer) As Integer
-    Public Declare Auto Function CreateDC Lib "gdi32" (ByVal lpDriverName As String, ByVal lpDeviceName As String, ByVal lpOutput As String, ByVal lpInitData As IntPtr) As IntPtr
-    Public Declare Function DeleteDC Lib "gdi32.dll" (ByRef hDC As IntPtr) As Boolean
-
     Public Declare Function SetWindowsHookEx Lib "user32" Alias "SetWindowsHookExA" (ByVal hook As HookType, ByVal callback As HookProc, ByVal hMod As IntPtr, ByVal dwThreadId As Integer) As Integer
     Public Declare Function GetCurrentThreadId Lib "kernel32.dll" () As UInteger
     Public Declare Function UnhookWindowsHookEx Lib "user32.dll" (ByVal hhk As IntPtr) As IntPtr
     Public Declare Function CallNextHookEx Lib "user32.dll" (ByVal hhk As IntPtr, ByVal nCode As Integer, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As IntPtr
 
     Public Declare Function GetWindow Lib "user32.dll" (ByVal hwnd As IntPtr, ByVal nIndex As Integer) As Integer
-    Public Declare Function GetWindowText Lib "user32.dll" Alias "GetWindowTextA" (ByVal hWnd As IntPtr, ByVal text As System.Text.StringBuilder, ByVal maxLength As Integer) As Integer
-    Public Declare Function IsWindow Lib "user32" (ByVal hWnd As IntPtr) As Boolean
-    Public Declare Function SetForegroundWindow Lib "user32" (ByVal hWnd As IntPtr) As Boolean
-    Public Declare Function IsIconic Lib "user32" (ByVal hWnd As IntPtr) As Boolean
-    Public Declare Function ShowWindow Lib "user32" (ByVal hWnd As IntPtr, ByVal nCmdShow As Long) As Long
     Public Declare Function WSetFocus Lib "user32" Alias "SetFocus" (ByVal hWnd As IntPtr) As IntPtr
-    Public Declare Function FindWindow Lib "user32" Alias "FindWindowA" (ByVal lpClassWindow As String, ByVal lpWindowName As String) As IntPtr
     Public Declare Function GetWindowLong Lib "user32" Alias "GetWindowLongA" (ByVal hwnd As Long, ByVal nIndex As Long) As Long
     Public Declare Sub CopyMemory Lib "kernel32" Alias "RtlMoveMemory" (ByVal Destination As Integer, ByVal Source As IntPtr, ByVal Length As Integer)
     Public Declare Function lstrcpy Lib "kernel32" Alias "lstrcpyA" (ByVal lpString1 As String, ByVal lpString2 As String) As Integer
