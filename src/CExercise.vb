@@ -1715,6 +1715,26 @@ Public Class CExercise
         End If
 
     End Function
+    Public Function GetImage() As Drawing.Image
+        Return GetPrintImage(False)
+    End Function
+    Public Function GetExportImage() As Drawing.Image
+        Return GetPrintImage(True)
+    End Function
+    ' The line drawing as GetPicture shows it: the "L" file for a left side, else the picture flipped.
+    Private Function GetPrintImage(ByVal Export As Boolean) As Drawing.Image
+        Dim PicName As String = Picture
+        Dim Flip As Boolean = False
+        If Left() = True Then
+            PicName = Picture.Substring(0, 6) & "L" & Picture.Substring(7)
+            If Not System.IO.File.Exists(PicPath & PicName) Then
+                PicName = Picture
+                Flip = True
+            End If
+        End If
+        GetPrintImage = If(Export, PIC.GetExportImage(PicPath & PicName), PIC.GetImage(PicPath & PicName))
+        If Flip AndAlso GetPrintImage IsNot Nothing Then GetPrintImage.RotateFlip(System.Drawing.RotateFlipType.RotateNoneFlipX)
+    End Function
     Public Sub GetPicture(ByRef ImPic As Leadtools.WinForms.RasterImageViewer)
         If Left() = True Then
             Dim PicName As String

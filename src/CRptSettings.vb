@@ -128,25 +128,25 @@ Public Class CRptSettings
             Call InsertPages(Page, rptCombined, rpt)
         End If
         If rptExercises1 = True Then
-            rpt = New rptExercises1
+            rpt = New RPExercises1
             rpt.RptSettings = Me
             rpt.Exercises = Exercises
             Call InsertPages(Page, rptCombined, rpt)
         End If
         If rptExercises2 = True Then
-            rpt = New rptExercises2
+            rpt = New RPExercises2
             rpt.RptSettings = Me
             rpt.Exercises = Exercises
             Call InsertPages(Page, rptCombined, rpt)
         End If
         If rptExercises3 = True Then
-            rpt = New rptExercises3
+            rpt = New RPExercises3
             rpt.RptSettings = Me
             rpt.Exercises = Exercises
             Call InsertPages(Page, rptCombined, rpt)
         End If
         If rptExercises4 = True Then
-            rpt = New rptExercises4
+            rpt = New RPExercises4
             rpt.RptSettings = Me
             rpt.Exercises = Exercises
             Call InsertPages(Page, rptCombined, rpt)
@@ -158,13 +158,13 @@ Public Class CRptSettings
             Call InsertPages(Page, rptCombined, rpt)
         End If
         If rptExercises9 = True Then
-            rpt = New rptExercises9
+            rpt = New RPExercises9
             rpt.RptSettings = Me
             rpt.Exercises = Exercises
             Call InsertPages(Page, rptCombined, rpt)
         End If
         If rptExercises12 = True Then
-            rpt = New rptExercises12
+            rpt = New RPExercises12
             rpt.RptSettings = Me
             rpt.Exercises = Exercises
             Call InsertPages(Page, rptCombined, rpt)
@@ -226,7 +226,7 @@ Public Class CRptSettings
             If ColorReports = True Then
                 rpt = New RPGrid
             Else
-                rpt = New rptGrid
+                rpt = New RPGrid
             End If
             rpt.RptSettings = Me
             rpt.Exercises = Exercises
@@ -236,7 +236,7 @@ Public Class CRptSettings
             If ColorReports = True Then
                 rpt = New RPGrid
             Else
-                rpt = New rptGrid
+                rpt = New RPGrid
             End If
             rpt.BPM = True
             rpt.RptSettings = Me
@@ -272,7 +272,7 @@ Public Class CRptSettings
             If ColorReports = True Then
                 rpt = New RPDateGrid
             Else
-                rpt = New rptDateGrid
+                rpt = New RPDateGrid
             End If
             rpt.RptSettings = Me
             rpt.Exercises = Exercises
@@ -287,14 +287,14 @@ Public Class CRptSettings
             If ColorReports = True Then
                 rpt = New RPChart
             Else
-                rpt = New rptChart
+                rpt = New RPChart
             End If
             rpt.RptSettings = Me
             rpt.Exercises = Exercises
             Call InsertPages(Page, rptCombined, rpt)
         End If
         If rptChart = True Then
-            rpt = New rptChart
+            rpt = New RPChart
             rpt.RptSettings = Me
             rpt.Exercises = Exercises
             ' RptSettings is Me here, so this clears Pictures on this settings object itself.
@@ -306,7 +306,7 @@ Public Class CRptSettings
             If ColorReports = True Then
                 rpt = New RPSite
             Else
-                rpt = New rptSite
+                rpt = New RPSite
             End If
             rpt.RptSettings = Me
             rpt.Exercises = Exercises

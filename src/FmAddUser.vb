@@ -7,23 +7,7 @@ Public Class FmAddUser
 
     Public UserId As String = ""
 
-    Private Function Query(ByVal SQL As String, ByVal ParamArray V() As Object) As DataTable
-        Dim DA As New OleDbDataAdapter(SQL, DB)
-        For Each X As Object In V
-            DA.SelectCommand.Parameters.AddWithValue("?", X)
-        Next
-        Query = New DataTable
-        DA.Fill(Query)
-    End Function
 
-    Private Sub Exec(ByVal SQL As String, ByVal ParamArray V() As Object)
-        If GetReg("SQLServer", "False") = "True" Then SQL = DC.ConvertToSQL(SQL)
-        Dim Cmd As New OleDbCommand(SQL, DB)
-        For Each X As Object In V
-            Cmd.Parameters.AddWithValue("?", X)
-        Next
-        Cmd.ExecuteNonQuery()
-    End Sub
 
     Private Sub FmAddUser_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If UserId = "" Then

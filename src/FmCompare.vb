@@ -8,14 +8,6 @@ Public Class FmCompare
 
     Private Counter As Integer = -1
 
-    Private Function Query(ByVal SQL As String, ByVal ParamArray V() As Object) As DataTable
-        Dim DA As New OleDbDataAdapter(SQL, DB)
-        For Each X As Object In V
-            DA.SelectCommand.Parameters.AddWithValue("?", X)
-        Next
-        Query = New DataTable
-        DA.Fill(Query)
-    End Function
 
     Private Sub FmCompare_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The combo index is the language code, as FmView assumes of DsLanguage.

@@ -55,17 +55,13 @@ Partial Class FmDef
     End Sub
 
     Private Sub PBSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PBSave.Click
-        Dim Cmd As New OleDb.OleDbCommand("UPDATE Exercise_Text SET Sets = ?, Repetitions = ?, Repetition_Code = ?, Times_Code = ?, " _
-            & "Rest = ?, Rest_Code = ?, Hold = ?, Hold_Code = ?, Rate = ?, Rate2 = ?, Rate_Code = ? WHERE EXISTS (SELECT * FROM Exercise " _
-            & "WHERE Exercise.Exercise_Counter = Exercise_Text.Exercise_Counter and Exercise.Exercise_Code = Exercise_Text.Exercise_Code and " _
-            & DefFlag & " = True)", DB)
-        For Each V As Object In New Object() {Val(EnSets.Text), Val(EnRepetitions.Text), CmRepetitions.SelectedIndex + 1, CmTimes.SelectedIndex + 1,
-                IIf(CBRest.Checked, Val(EnRest.Text), 0), IIf(CBRest.Checked, CMRest.SelectedIndex + 1, 0),
-                IIf(CBHold.Checked, Val(EnHold.Text), 0), IIf(CBHold.Checked, CMHold.SelectedIndex + 1, 0),
-                IIf(CBRate.Checked, Val(EnRate.Text), 0), IIf(CBRate.Checked, Val(EnRate2.Text), 0), IIf(CBRate.Checked, CmRate.SelectedIndex + 1, 0)}
-            Cmd.Parameters.AddWithValue("?", V)
-        Next
-        Cmd.ExecuteNonQuery()
+        Exec("UPDATE Exercise_Text SET Sets = ?, Repetitions = ?, Repetition_Code = ?, Times_Code = ?, Rest = ?, Rest_Code = ?, " _
+            & "Hold = ?, Hold_Code = ?, Rate = ?, Rate2 = ?, Rate_Code = ? WHERE EXISTS (SELECT * FROM Exercise WHERE " _
+            & "Exercise.Exercise_Counter = Exercise_Text.Exercise_Counter and Exercise.Exercise_Code = Exercise_Text.Exercise_Code and " _
+            & DefFlag & " = True)", Val(EnSets.Text), Val(EnRepetitions.Text), CmRepetitions.SelectedIndex + 1, CmTimes.SelectedIndex + 1,
+            IIf(CBRest.Checked, Val(EnRest.Text), 0), IIf(CBRest.Checked, CMRest.SelectedIndex + 1, 0),
+            IIf(CBHold.Checked, Val(EnHold.Text), 0), IIf(CBHold.Checked, CMHold.SelectedIndex + 1, 0),
+            IIf(CBRate.Checked, Val(EnRate.Text), 0), IIf(CBRate.Checked, Val(EnRate2.Text), 0), IIf(CBRate.Checked, CmRate.SelectedIndex + 1, 0))
         Me.Close()
     End Sub
 

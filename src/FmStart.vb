@@ -26,7 +26,11 @@ Partial Class FmStart
         ' Not the bare title: a second copy looks for FmBase by that title (Sub Main).
         Text = Security.Title & " - Log In"
         LTitle.Text = Security.Title
+        OpenData()
+    End Sub
 
+    ''' <summary>What the start does behind the licence check, before the log-in.</summary>
+    Public Sub OpenData()
         DBMPath = GetReg("DBMPath", Application.StartupPath & "\data\")
         If Not DBMPath.EndsWith("\") Then DBMPath &= "\"
         PicPath = GetReg("PicPath", Application.StartupPath & "\pics\")
@@ -84,7 +88,7 @@ Partial Class FmStart
         If Visible And Not FirstStart Then BeginInvoke(New MethodInvoker(AddressOf ShowLogin))
     End Sub
 
-    Private Sub ShowLogin()
+    Friend Sub ShowLogin()
         If GetReg("PPassword", "False") = "True" Then
             EnPassword.Text = ""
             PLogin.Visible = True
@@ -180,23 +184,7 @@ Partial Class FmStart
         Return True
     End Function
 
-    Private Function Command(ByVal SQL As String, ByVal V() As Object) As OleDbCommand
-        If GetReg("SQLServer", "False") = "True" Then SQL = DC.ConvertToSQL(SQL)
-        Command = New OleDbCommand(SQL, DB)
-        For Each X As Object In V
-            Command.Parameters.AddWithValue("?", X)
-        Next
-    End Function
 
-    Private Function Query(ByVal SQL As String, ByVal ParamArray V() As Object) As DataTable
-        Dim DA As New OleDbDataAdapter
-        DA.SelectCommand = Command(SQL, V)
-        Query = New DataTable
-        DA.Fill(Query)
-    End Function
 
-    Private Sub Exec(ByVal SQL As String, ByVal ParamArray V() As Object)
-        Command(SQL, V).ExecuteNonQuery()
-    End Sub
 
 End Class

@@ -536,4 +536,26 @@ L0:
     End Function
 
 
+    ''' <summary>
+    ''' Runs SQL on DB with its ? placeholders bound in order to V (converted first in SQL Server
+    ''' mode): Query returns the rows, Exec runs a statement.
+    ''' </summary>
+    Private Function ParamCommand(ByVal SQL As String, ByVal V() As Object) As OleDb.OleDbCommand
+        If GetReg("SQLServer", "False") = "True" Then SQL = DC.ConvertToSQL(SQL)
+        ParamCommand = New OleDb.OleDbCommand(SQL, DB)
+        For Each X As Object In V
+            ParamCommand.Parameters.AddWithValue("?", X)
+        Next
+    End Function
+
+    Public Function Query(ByVal SQL As String, ByVal ParamArray V() As Object) As DataTable
+        Dim DA As New OleDb.OleDbDataAdapter
+        DA.SelectCommand = ParamCommand(SQL, V)
+        Query = New DataTable
+        DA.Fill(Query)
+    End Function
+
+    Public Sub Exec(ByVal SQL As String, ByVal ParamArray V() As Object)
+        ParamCommand(SQL, V).ExecuteNonQuery()
+    End Sub
 End Module
