@@ -37,22 +37,60 @@ Public Module Fixture
         FStart.OpenData()
     End Sub
 
-    ''' <summary>Runs Action, answering the first modal form of type T that it opens with Answer.</summary>
-    Public Sub Answer(Of T As Form)(ByVal Action As Action, ByVal Reply As Action(Of T))
-        Dim Done As Boolean = False
+    ''' <summary>
+    ''' Runs Action; each form that it opens and shows (dialogs, message boxes) gets the next of
+    ''' Replies, which must close it. Returns the texts of the message boxes that were answered.
+    ''' </summary>
+    Public Function Answer(ByVal Action As Action, ByVal ParamArray Replies() As Action(Of Form)) As List(Of String)
+        Dim Seen As New List(Of Form)(Application.OpenForms.Cast(Of Form))
+        Dim Texts As New List(Of String)
+        Dim Queue As New Queue(Of Action(Of Form))(Replies)
         Dim Timer As New Windows.Forms.Timer With {.Interval = 100}
         AddHandler Timer.Tick, Sub()
-                                   Dim F As T = Application.OpenForms.OfType(Of T).FirstOrDefault
-                                   If F IsNot Nothing AndAlso F.Visible And Not Done Then
-                                       Done = True
-                                       Timer.Stop()
-                                       Reply(F)
-                                   End If
+                                   For Each F As Form In Application.OpenForms.Cast(Of Form).ToArray
+                                       If F.Visible And Not Seen.Contains(F) And Queue.Count > 0 Then
+                                           Seen.Add(F)
+                                           If IsMessageBox(F) Then Texts.Add(MessageText(F))
+                                           Queue.Dequeue()(F)
+                                       End If
+                                   Next
                                End Sub
         Timer.Start()
-        Action()
-        Timer.Dispose()
-    End Sub
+        Try
+            Action()
+        Finally
+            Timer.Dispose()
+        End Try
+        Assert.True(Queue.Count = 0, "Not every expected dialog opened; answered: " & String.Join(" | ", Texts))
+        Return Texts
+    End Function
+
+    ''' <summary>A reply that presses the button with this text (without its &amp;).</summary>
+    Public Function Press(ByVal Text As String) As Action(Of Form)
+        Return Sub(F As Form)
+                   Dim B As Button = AllControls(F).OfType(Of Button).First(Function(X) X.Text.Replace("&", "") = Text)
+                   B.PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>A reply that closes the form.</summary>
+    Public ReadOnly Close As Action(Of Form) = Sub(F As Form) F.Close()
+
+    Public Function AllControls(ByVal C As Control) As IEnumerable(Of Control)
+        Return C.Controls.Cast(Of Control).SelectMany(Function(X) (New Control() {X}).Concat(AllControls(X)))
+    End Function
+
+    Public Function IsMessageBox(ByVal F As Form) As Boolean
+        Return F.GetType.Name = "MessageBoxForm"
+    End Function
+
+    ' The text of a message box, kept in a private field of the framework's form.
+    Private Function MessageText(ByVal F As Form) As String
+        For Each Fi As Reflection.FieldInfo In F.GetType.GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            If Fi.FieldType Is GetType(String) AndAlso Fi.Name.ToLower.Contains("text") Then Return Fi.GetValue(F)
+        Next
+        Return F.Text
+    End Function
 
     ''' <summary>Lets the forms handle what is waiting (layout, timers, events).</summary>
     Public Sub Pump()
