@@ -18,9 +18,9 @@ Partial Class RPExercises9
     Private LCopyright As GrapeCity.ActiveReports.SectionReportModel.Label
     Private LWarning As GrapeCity.ActiveReports.SectionReportModel.TextBox
     ' One picture, title and sets/reps box per column of the row.
-    Private ImPic(Cols - 1) As GrapeCity.ActiveReports.SectionReportModel.Picture
-    Private EnExerTitle(Cols - 1) As GrapeCity.ActiveReports.SectionReportModel.TextBox
-    Private EnPerform(Cols - 1) As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Private ImPic() As GrapeCity.ActiveReports.SectionReportModel.Picture
+    Private EnExerTitle() As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Private EnPerform() As GrapeCity.ActiveReports.SectionReportModel.TextBox
     Private Line As GrapeCity.ActiveReports.SectionReportModel.Line
 
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)

@@ -6,19 +6,23 @@ Imports GrapeCity.ActiveReports
 ''' </summary>
 Partial Public Class RPExercises9
 
-    Private Const Cols As Short = 3
-    Private Const ColWidth As Single = 2.583!
-    Private Const RowHeight As Single = 2.95!
-    Private Const PicHeight As Single = 1.7!
+    Private ReadOnly Cols As Short, ColWidth As Single, RowHeight As Single, PicHeight As Single
 
     Public rptSettings As CRptSettings
     Public Exercises As CExercises
-    Private Row(Cols - 1) As CExercise
+    Private Row() As CExercise
     Private Counter As Short = 0
     Private Page As Short = 1
 
     Public Sub New()
+        Me.New(3, 2.583!, 2.95!, 1.7!)
+    End Sub
+
+    ''' <summary>The same layout with another number of columns (RPExercises12).</summary>
+    Protected Sub New(ByVal Cols As Short, ByVal ColWidth As Single, ByVal RowHeight As Single, ByVal PicHeight As Single)
         MyBase.New()
+        Me.Cols = Cols : Me.ColWidth = ColWidth : Me.RowHeight = RowHeight : Me.PicHeight = PicHeight
+        ReDim Row(Cols - 1), ImPic(Cols - 1), EnExerTitle(Cols - 1), EnPerform(Cols - 1)
         InitializeComponent()
     End Sub
 

@@ -7,8 +7,8 @@ Partial Class rptPicSummary
     Private LTitle As GrapeCity.ActiveReports.SectionReportModel.Label
     Private LPage As GrapeCity.ActiveReports.SectionReportModel.Label
     ' One thumbnail and its number and name per column of the row.
-    Private ImPic(Cols - 1) As GrapeCity.ActiveReports.SectionReportModel.Picture
-    Private EnName(Cols - 1) As GrapeCity.ActiveReports.SectionReportModel.TextBox
+    Private ImPic() As GrapeCity.ActiveReports.SectionReportModel.Picture
+    Private EnName() As GrapeCity.ActiveReports.SectionReportModel.TextBox
 
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         MyBase.Dispose(disposing)
@@ -42,7 +42,7 @@ Partial Class rptPicSummary
             Me.ImPic(I).Width = ColWidth - 0.1!
             Me.ImPic(I).Height = PicHeight
             Me.EnName(I) = New GrapeCity.ActiveReports.SectionReportModel.TextBox()
-            Me.EnName(I).Style = "font-size: 7pt; text-align: center"
+            Me.EnName(I).Style = "font-size: " & NameSize & "pt; text-align: center"
             Me.EnName(I).Left = Me.ImPic(I).Left
             Me.EnName(I).Top = PicHeight + 0.07!
             Me.EnName(I).Width = Me.ImPic(I).Width

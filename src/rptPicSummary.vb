@@ -6,9 +6,7 @@ Imports GrapeCity.ActiveReports
 ''' </summary>
 Partial Public Class rptPicSummary
 
-    Private Const Cols As Short = 5
-    Private Const ColWidth As Single = 1.55!
-    Private Const PicHeight As Single = 1.3!
+    Private ReadOnly Cols As Short, ColWidth As Single, PicHeight As Single, NameSize As Single
 
     Public rptSettings As CRptSettings
     Private DsList As CADORecordset
@@ -16,7 +14,14 @@ Partial Public Class rptPicSummary
     Private Page As Short = 1
 
     Public Sub New()
+        Me.New(5, 1.55!, 1.3!, 7)
+    End Sub
+
+    ''' <summary>The same summary with fewer, larger thumbnails (rptPicSummary2 and 3).</summary>
+    Protected Sub New(ByVal Cols As Short, ByVal ColWidth As Single, ByVal PicHeight As Single, ByVal NameSize As Single)
         MyBase.New()
+        Me.Cols = Cols : Me.ColWidth = ColWidth : Me.PicHeight = PicHeight : Me.NameSize = NameSize
+        ReDim ImPic(Cols - 1), EnName(Cols - 1)
         InitializeComponent()
     End Sub
 
