@@ -142,8 +142,14 @@ Public Class CSearchGroups
         Return Join(Parts, " and ")
     End Function
 
+    ''' <summary>The conditions of the boxes and, for a search tab, its stored filter and exclusions (Tabs.Criteria, ExclusiveCriteria).</summary>
     Public Function GetSearchCriteria() As String
-        Return GetCriteria()
+        Dim Parts As New List(Of String) From {GetCriteria()}
+        For Each R As DataRow In DsTabs.DataTable.Select("TabId = " & TabId)
+            Parts.Add(Trim(R("Criteria") & ""))
+            Parts.Add(Trim(R("ExclusiveCriteria") & ""))
+        Next
+        Return Join(Parts, " and ")
     End Function
 
     Public Function GetExclusiveCriteria() As String

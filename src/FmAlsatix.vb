@@ -58,7 +58,7 @@ Public Class FmAlsatix
             Next
             FBase.Exercises.Last_Name = DsTemp.Fields("CLIENTLAST").value + ", " + DsTemp.Fields("CLIENTFIRST").value
             FBase.Exercises.Practitioner_Name = DsTemp.Fields("ProviderNameDisplay").value
-            FBase.Exercises.StringHolder = DsTemp.Fields("CSN").value + "|" + DsTemp.Fields("MRN").value + "|" + DsTemp.Fields("PROVIDERID").value
+            FBase.Exercises.StringHolder = DsTemp.Fields("CSN").value + "|" + DsTemp.Fields("MRN").value & "|" & DsTemp.Fields("PROVIDERID").value
             Me.Close()
         End If
 

@@ -165,7 +165,9 @@ Partial Public Class FmAquatics
     End Sub
     Private Sub VS_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles VS5.Scroll, VS4.Scroll, VS3.Scroll, VS1.Scroll, VS2.Scroll, VS8.Scroll, VS7.Scroll, VS6.Scroll
         ' The slot comes from the control name: "VS3" gives "3", minus 1, so slot 2. This only
-        ' works while the names stay VS1 to VS8 with a single digit.
+        ' works while the names stay VS1 to VS8 with a single digit. Scroll comes before Value
+        ' takes the new position, so it is set here for DrawLine to read.
+        sender.Value = e.NewValue
         DrawLine(sender.name.substring(2, 1) - 1)
     End Sub
     Private Sub CB_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CB8.CheckedChanged, CB7.CheckedChanged, CB6.CheckedChanged, CB5.CheckedChanged, CB4.CheckedChanged, CB3.CheckedChanged, CB2.CheckedChanged, CB1.CheckedChanged

@@ -1459,7 +1459,7 @@ Partial Class FmBase
         'CmPerPage
         '
         Me.CmPerPage.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.CmPerPage.Items.AddRange(New Object() {"1 - page", "2 - page", "3 - page", "4 - page", "6 - page", "9 - page", "12-page"})
+        Me.CmPerPage.Items.AddRange(New Object() {"1 - page", "2 - page", "3 - page", "4 - page", "6 - page", "9 - page", "12-page", "Color"})
         Me.CmPerPage.Location = New System.Drawing.Point(472, 120)
         Me.CmPerPage.Name = "CmPerPage"
         Me.CmPerPage.Size = New System.Drawing.Size(68, 21)

@@ -37,8 +37,8 @@ Friend Partial Class FmBase
             Exercise = Exercises.AddExercise(CShort(CInt(Ex.Trim.Substring(1))), Ex.Trim.Substring(0, 1), IIf(_ABSearchName_1.Checked, True, False), "M", -1) 'Adds the exercise to the Collection
             Exercise.GetFromDB(True)
             If Exercise.Picture = "" Then 'If the user doesn't have access to the exercise it removes it from the collection.
-                ' This takes the exercise just added to be the last entry in the collection.
-                Exercises.RemoveAt(Exercises.GetCount - 1)
+                ' The exercise just added is the last of the workout group.
+                Exercises.PM.Remove(CShort(Exercises.PM.Count - 1))
             Else
                 LBSelect.Items.Add(Exercise.Exercise_Description)
                 LBSelect.SelectedIndex = LBSelect.Items.Count - 1

@@ -526,6 +526,7 @@ Partial Friend Class FmBase
                 Ex = Exercises.GetExercise(LBSelect.SelectedIndex)
             End If
             Ex.Program = T
+            Exercises.ChangeExercise(LBSelect.SelectedIndex, T)
             ' "U" adds the "Warm Up - " prefix and "M" shows no prefix. Any other code is labelled
             ' "Cool Down - ".
             If T = "U" Then

@@ -156,7 +156,7 @@ Partial Friend Class FmBase
 
 					KDb.Open()
 
-					DsKindred.Open(sSql, KDb, CBool(""))
+					DsKindred.Open(sSql, KDb, True)
 				Catch ex As Exception
 					Console.WriteLine(ex.Message)
 					WriteEvent("Kindred Open SQLContract in FmBase: " & ex.Message)
@@ -295,9 +295,11 @@ Partial Friend Class FmBase
 		If GetReg("Color", "False") = "True" Then
 			ABColor.Checked = True
 			ABBW.Checked = False
+			CBColor.Checked = True
 		Else
 			ABColor.Checked = False
 			ABBW.Checked = True
+			CBBW.Checked = True
 		End If
 
 

@@ -230,13 +230,12 @@ Partial Friend Class FmBase
             MsgBox("Education Topics may not be moved.", MsgBoxStyle.OkOnly, Security.Title)
         Else
             Exercises.MoveUp(LBSelect.SelectedIndex)
-            ' Inserting the copy above the selection moves the original to old+1, and
-            ' SelectedIndex follows it. So the next two lines read the shifted index. For example,
-            ' with row 4 selected, the copy goes to 3, SelectedIndex reads 5, row 5 is removed and
-            ' row 3 is selected.
-            LBSelect.Items.Insert(LBSelect.SelectedIndex - 1, LBSelect.Text)
-            index = LBSelect.SelectedIndex - 2
-            LBSelect.Items.RemoveAt(LBSelect.SelectedIndex)
+            ' The index is read before the insert, since whether SelectedIndex follows the shifted
+            ' original differs between list boxes. With row 4 selected, the copy goes to 3, row 5
+            ' (the original) is removed and row 3 is selected.
+            index = LBSelect.SelectedIndex - 1
+            LBSelect.Items.Insert(index, LBSelect.Text)
+            LBSelect.Items.RemoveAt(index + 2)
             LBSelect.SelectedIndex = index
         End If
 

@@ -37,7 +37,7 @@ Public Class FmFacilities
     End Sub
 
     Private Sub FmFacilities_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim S As String = "", S1 As String, Mode As String = ""
+        Dim S As String = "", S1 As String, Mode As Boolean = True
         If GetReg("Kindred", "False") = "True" Then
             Ds.MoveFirst()
             Do Until Ds.EOF

@@ -166,7 +166,7 @@ Friend Class FmPatEd
         ' "PE10057.TX".
         Number = "0000" & Trim(Str(Math.Abs(ViewStand)))
         Number = CheckNew & Number.Substring(Len(Number) - 4, 4)
-        Number = "PE" & Number & ".TX"
+        Number = "PE" & Number & ".tx"
         FileName = PicPath & Number
         If Dir(FileName, FileAttribute.Normal) = "" Then
             Result = CShort(MsgBox("This Education Topic does not exist for this language. Would you like to add it?", MsgBoxStyle.YesNo, Security.Title))
@@ -426,7 +426,7 @@ ErrorHandler:
         ' topics replace this with the name stored in Standard_Text.
         Dim TPic As String = "00000" & Trim(Str(Math.Abs(ViewStand)))
         TPic = TPic.Substring(Len(TPic) - 5, 5)
-        TPic = "PE" & TPic & ".TX"
+        TPic = "PE" & TPic & ".tx"
         FileName = PicPath & TPic
 
         If ViewStand > 0 Then

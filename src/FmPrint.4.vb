@@ -451,7 +451,7 @@ Partial Class FmPrint
 	''' A row with pyramids shows "PYR" for its sets and reps: they are set in FmPyramids and may
 	''' not be typed over. The pyramid buttons reset the cells and raise this again for every row.
 	''' </summary>
-	Private Sub Grid_InitializeRow(ByVal sender As Object, ByVal e As InitializeRowEventArgs) Handles Grid0.InitializeRow, Grid1.InitializeRow, Grid2.InitializeRow, Grid3.InitializeRow
+	Private Sub Grid_InitializeRow(ByVal sender As Object, ByVal e As InitializeRowEventArgs) Handles Grid0.InitializeRow, Grid1.InitializeRow, Grid2.InitializeRow
 		Dim Edit As Activation = IIf(e.Row.Cells("GRSets").Text = "PYR", Activation.NoEdit, Activation.AllowEdit)
 		e.Row.Cells("GRSets").Activation = Edit
 		e.Row.Cells("GRReps").Activation = Edit

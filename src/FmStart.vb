@@ -94,7 +94,6 @@ Partial Class FmStart
             PLogin.Visible = True
             EnUser.Focus()
         Else
-            GlobalUserType = ""
             StartMain()
         End If
     End Sub

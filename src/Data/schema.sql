@@ -242,6 +242,12 @@ INSERT INTO ListCode (ListCode, Code, LanguageCode, Description, SubList, [Defau
   (8, 1, 0, 'once a day', 0, -1, 7, -1, NULL, 1), (8, 2, 0, 'twice a day', 0, 0, 14, -1, NULL, 2),
   (8, 3, 0, '3 times a week', 0, 0, 3, -1, NULL, 3),
   (9, 1, 0, 'repetitions', 0, -1, 0, -1, NULL, 1), (9, 2, 0, 'seconds', 0, 0, 0, -1, NULL, 2),
+  (10, 1, 0, 'Home Exercise Program', 0, 0, 0, -1, NULL, 1), (10, 2, 0, 'Page', 0, 0, 0, -1, NULL, 2),
+  (10, 3, 0, 'Date', 0, 0, 0, -1, NULL, 3), (10, 4, 0, 'Issued By:', 0, 0, 0, -1, NULL, 4),
+  (10, 5, 0, 'Signature:', 0, 0, 0, -1, NULL, 5),
+  (10, 6, 0, 'Stop any exercise that causes pain and call your therapist.', 0, 0, 0, -1, NULL, 6),
+  (10, 7, 0, 'Printed with Exercise Pro.', 0, 0, 0, -1, NULL, 7), (10, 14, 0, 'Special Instructions:', 0, 0, 0, -1, NULL, 14),
+  (10, 22, 0, 'Comments:', 0, 0, 0, -1, NULL, 22), (10, 29, 0, 'Check elastic bands for tears before each use.', 0, 0, 0, -1, NULL, 29),
   (10, 8, 0, 'Do', 0, 0, 0, -1, NULL, 8), (10, 9, 0, 'set', 0, 0, 0, -1, NULL, 9),
   (10, 10, 0, 'sets', 0, 0, 0, -1, NULL, 10), (10, 11, 0, 'of', 0, 0, 0, -1, NULL, 11),
   (10, 15, 0, 'Perform', 0, 0, 0, -1, NULL, 15), (10, 16, 0, 'repetition every', 0, 0, 0, -1, NULL, 16),
@@ -253,19 +259,28 @@ INSERT INTO ListCode (ListCode, Code, LanguageCode, Description, SubList, [Defau
   (12, 1, 0, 'Yellow', 0, -1, 0, -1, NULL, 1), (12, 2, 0, 'Red', 0, 0, 0, -1, NULL, 2),
   (12, 3, 0, 'Green', 0, 0, 0, -1, NULL, 3);
 
--- Search tabs: one criteria tab (1) with two categories and five criteria, the protocol and topic tabs.
+-- Search tabs: one criteria tab (1) with two categories and five criteria, the protocol and topic tabs, Find,
+-- the library tab (-19) with one module library (2, not shown as a tab of its own), Favorites and one tab
+-- of each other collection (Active Care 5, Expert 8, Thera-Band 33).
 INSERT INTO Tabs (TabId, Name, Description, TabOrder, TabOrder2, ProFlag, ActiveFlag, ExpertFlag, TherabandFlag,
   VisibleFlag, Criteria, ExclusiveCriteria, DropDownFlag, MusclesFlag, PictureFlag, ProtocolFlag, MusclesGroupFlag,
   DefaultSearchType, DefaultNameType, DefaultSearchType2, DefaultNameType2, ModuleCode) VALUES
   (1, 'Body Area', 'Exercises by body area and type', 1, 1, -1, -1, -1, -1, -1, '', '', 0, 0, -1, 0, 0, 'N', 'A', 'N', 'A', NULL),
   (-13, 'Protocols', 'Protocols', 2, 2, -1, -1, -1, -1, -1, '', '', 0, 0, 0, -1, 0, 'L', 'A', 'L', 'A', NULL),
-  (-6, 'Education Topics', 'Education topics', 3, 3, -1, -1, -1, -1, -1, '', '', 0, 0, 0, 0, 0, 'L', 'A', 'L', 'A', NULL);
-INSERT INTO SearchCategory (CategoryId, Name, Exclusive, CategoryOrder) VALUES (1, 'Body Area', 0, 1), (2, 'Type', 0, 2);
+  (-6, 'Education Topics', 'Education topics', 3, 3, -1, -1, -1, -1, -1, '', '', 0, 0, 0, 0, 0, 'L', 'A', 'L', 'A', NULL),
+  (-1, 'Find', 'Find by name or number', 0, 0, -1, -1, -1, -1, -1, '', '', 0, 0, 0, 0, 0, 'L', 'A', 'L', 'A', NULL),
+  (-19, 'Library', 'Free exercises and module libraries', 4, 4, -1, -1, -1, -1, -1, '', '', 0, 0, -1, 0, 0, 'N', 'A', 'N', 'A', NULL),
+  (-17, 'Favorites', 'Favourite exercises', 5, 5, -1, -1, -1, -1, -1, '', '', 0, 0, 0, 0, 0, 'L', 'A', 'L', 'A', NULL),
+  (2, 'Isometric Library', 'A module library of the library tab', 6, 6, -1, -1, -1, -1, 0, '', '', 0, 0, -1, 0, 0, 'N', 'A', 'N', 'A', NULL),
+  (5, 'Spine', 'Tab of the Active Care collection', 7, 7, 0, -1, 0, 0, -1, '', '', 0, 0, -1, 0, 0, 'N', 'A', 'N', 'A', NULL),
+  (8, 'Wellness', 'Tab of the Expert collection', 8, 8, 0, 0, -1, 0, -1, '', '', 0, 0, -1, 0, 0, 'N', 'A', 'N', 'A', NULL),
+  (33, 'Thera-Band®', 'Tab of the Thera-Band collection', 9, 9, 0, 0, 0, -1, -1, '', '', 0, 0, -1, 0, 0, 'N', 'A', 'N', 'A', NULL);
+INSERT INTO SearchCategory (CategoryId, Name, Exclusive, CategoryOrder) VALUES (1, 'Body Area', 0, 1), (2, 'Exercise Type', 0, 2);
 INSERT INTO SearchCriteria (CriteriaId, CategoryId, Name, Criteria, CriteriaOrder, NotActive, NotExpert) VALUES
   (1, 1, 'Face', 'Face_Flag', 1, 0, 0), (2, 1, 'Cervical', 'Cervical_Flag', 2, 0, 0),
   (3, 2, 'Stretching', 'Stretch_Flag', 1, 0, 0), (4, 2, 'Isometrics', 'Isometrics_Flag', 2, 0, 0),
   (5, 2, 'Resisted', 'Resisted_Flag', 3, 0, 0);
-INSERT INTO TabCriteria (TabId, CriteriaId) VALUES (1, 1), (1, 2), (1, 3), (1, 4), (1, 5);
+INSERT INTO TabCriteria (TabId, CriteriaId) VALUES (1, 1), (1, 2), (1, 3), (1, 4), (1, 5), (2, 1), (2, 2), (2, 4), (5, 2), (8, 4), (33, 5);
 
 INSERT INTO Practitioner (Practitioner_Code, Practitioner_Name, Office_Code, Email, DeleteFlag, PractitionerType,
   PractitionerLogin, PractitionerPassword, Question) VALUES
@@ -288,16 +303,20 @@ INSERT INTO Exercise_Text (Exercise_Counter, Exercise_Code, Language_Code, Exerc
   (2, 'E', 0, 'Sit tall. Draw your chin straight back without tipping your head.', '', 2, 10, 1, 0, 1, '', 1, 30, 1, 5, 1, 0, 0, 1, '1900-01-01 00:00:00'),
   (3, 'E', 0, 'Place your fist under your chin and slowly open your mouth against its resistance.', '', 1, 10, 1, 0, 2, '', 1, 0, 1, 5, 1, 0, 0, 1, '1900-01-01 00:00:00');
 INSERT INTO Picture (Exercise_Counter, Exercise_Code, Picture_Seq, Picture, OldPicture, Alignment, SearchPic, Update_Date) VALUES
-  (1, 'E', 0, 'blank', 'blank', 'H', -1, '1900-01-01 00:00:00'),
-  (2, 'E', 0, 'blank', 'blank', 'H', -1, '1900-01-01 00:00:00'),
-  (3, 'E', 0, 'blank', 'blank', 'V', -1, '1900-01-01 00:00:00');
+  (1, 'E', 0, 'Blank', 'Blank', 'H', -1, '1900-01-01 00:00:00'),
+  (2, 'E', 0, 'Blank', 'Blank', 'H', -1, '1900-01-01 00:00:00'),
+  (3, 'E', 0, 'Blank', 'Blank', 'V', -1, '1900-01-01 00:00:00'),
+  (2, 'E', 1, 'blank.cmp', 'blank.cmp', 'H', 0, '1900-01-01 00:00:00'),
+  (2, 'E', 2, 'blank.cmp', 'blank.cmp', 'H', 0, '1900-01-01 00:00:00');
+-- Exercise 2 has the two colour photos above (Picture_Seq > 0), shown through its picture button (HasVideo).
+UPDATE Exercise SET HasVideo = -1 WHERE Exercise_Counter = 2 AND Exercise_Code = 'E';
 INSERT INTO MELink (Muscle_Number, Exercise_Counter, Exercise_Code) VALUES (1, 1, 'E'), (1, 2, 'E'), (2, 3, 'E');
 INSERT INTO ExerciseCriteria (ExerciseCriteriaId, Description) VALUES (1, 'Home program');
 INSERT INTO ExerciseCriteriaLink (Exercise_Counter, Exercise_Code, ExerciseCriteriaId) VALUES (1, 'E', 1), (2, 'E', 1);
 
 -- One education topic (TX document PicPath/topic1.tx) and one protocol (header Exercise row 'P' 1, lines in Protocol).
 INSERT INTO Standard_Text (Text_Counter, Language_Code, Description, FileName, Office_Code, Update_Date, Exercise_Flag, Posture_Flag) VALUES
-  (1, 0, 'Good sitting posture', 'topic1.tx', 'MASTER', '1900-01-01 00:00:00', -1, -1);
+  (1, 0, 'Good sitting posture', 'topic1', 'MASTER', '1900-01-01 00:00:00', -1, -1);
 INSERT INTO Exercise (Exercise_Counter, Exercise_Code, Exercise_Short_Description, Exercise_Description, CommonName,
   Office_Code, Update_Date, Module0, Cervical_Flag) VALUES
   (1, 'P', 'Neck', 'Neck pain protocol', 'Neck pain protocol', 'MASTER', '1900-01-01 00:00:00', -1, -1);
@@ -315,3 +334,22 @@ INSERT INTO Expert_Tips (ID, Description, CurrentID) VALUES
   (1, 'Double-click an exercise to add it to the program.', -1),
   (2, 'Save a program to the client history to print it again later.', 0);
 INSERT INTO Modules ([Module], Name, Description) VALUES (0, 'Base', 'Base exercise library'), (1, 'Base', 'Base exercise library, part 2');
+
+-- Client history: its tab (-7); two saved programs (Smith active, Jones inactive); Smith's holds an exercise and the topic.
+INSERT INTO Tabs (TabId, Name, Description, TabOrder, TabOrder2, ProFlag, ActiveFlag, ExpertFlag, TherabandFlag,
+  VisibleFlag, Criteria, ExclusiveCriteria, DropDownFlag, MusclesFlag, PictureFlag, ProtocolFlag, MusclesGroupFlag,
+  DefaultSearchType, DefaultNameType, DefaultSearchType2, DefaultNameType2, ModuleCode) VALUES
+  (-7, 'Client History', 'Client history', 7, 7, -1, -1, -1, -1, -1, '', '', 0, 0, 0, 0, 0, 'L', 'A', 'L', 'A', NULL);
+INSERT INTO History (History_Key, First_Name, Last_Name, Practitioner_Name, [Date], [Language], Comment, ChartComment,
+  Office_Code, GridStart, GridDays, ClientId, Email, Inactive, ClientGuid) VALUES
+  (1, 'Ann', 'Smith', 'Pat Therapist', '2024-03-04 10:00:00', 0, 'Twice daily', '', 'MASTER', '2024-03-04 00:00:00', 0, 0, '', 0, NULL),
+  (2, 'Bob', 'Jones', 'Lee Aide', '2024-03-05 11:00:00', 0, '', '', 'MASTER', '2024-03-05 00:00:00', 0, 0, '', -1, NULL);
+INSERT INTO History_Detail (History_Key, Exercise_Counter, Exercise_Code, Program, ProgramOrder, Standard_Flag,
+  Exercise_Text, Exercise_Special_Instructions, Sets, Repetitions, Repetition_Units, Repetitions_Code, Repetitions_Flag,
+  Times_Units, Weight, Weight_Units, Hold, Hold_Units, Rest, Rest_Units, Rate, Rate2, Rate_Units) VALUES
+  (1, 1, 'E', 'M', 1, 0, 'Sit tall. Slowly turn your head to one side until you feel a stretch, then to the other side.', '', '1', '10', 'repetitions', 1, 0, 'once a day', '', 'lbs', '10', 'seconds', '0', 'seconds', '0', '0', 'seconds'),
+  (1, 1, 'S', 'M', 2, -1, '', '', '', '', '', 0, 0, '', '', '', '', '', '', '', '', '', ''),
+  (2, 3, 'E', 'M', 1, 0, 'Place your fist under your chin and slowly open your mouth against its resistance.', '', '1', '10', 'repetitions', 1, 0, '3 times a week', '', 'lbs', '5', 'seconds', '0', 'seconds', '0', '0', 'seconds');
+
+-- Offices for Matrix mode: CLINIC under the top office MASTER (protocol promotion).
+INSERT INTO Facility (FacilityId, ParentId, GarvizaCode) VALUES (1, NULL, 'MASTER'), (2, 1, 'CLINIC');

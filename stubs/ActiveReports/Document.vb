@@ -248,10 +248,16 @@ Namespace GrapeCity.ActiveReports.Document.Section
     Friend Class GdiCanvas
         Inherits Canvas
         ReadOnly G As Graphics, KX, KY As Single
-        Sub New(g As Graphics)
+        ' A printer page is drawn in points: Mono's print surface drops or shifts text drawn in pixels or 1/100 inch.
+        Sub New(g As Graphics, Optional printer As Boolean = False)
             Me.G = g
-            g.PageUnit = GraphicsUnit.Pixel
-            KX = g.DpiX : KY = g.DpiY
+            If printer Then
+                g.PageUnit = GraphicsUnit.Point
+                KX = 72 : KY = 72
+            Else
+                g.PageUnit = GraphicsUnit.Pixel
+                KX = g.DpiX : KY = g.DpiY
+            End If
             g.SmoothingMode = SmoothingMode.AntiAlias
             g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias
         End Sub

@@ -455,9 +455,9 @@ Namespace GrapeCity.ActiveReports.Printing
             MyBase.OnPrintPage(e)
             If _i > _last Then e.HasMorePages = False : Return
             Dim g = e.Graphics
-            g.PageUnit = GraphicsUnit.Pixel
-            g.TranslateTransform(-e.PageSettings.HardMarginX / 100.0! * g.DpiX, -e.PageSettings.HardMarginY / 100.0! * g.DpiY)
-            _doc.Pages(_i).Render(New GdiCanvas(g))
+            g.PageUnit = GraphicsUnit.Point
+            g.TranslateTransform(-e.PageSettings.HardMarginX * 0.72!, -e.PageSettings.HardMarginY * 0.72!)
+            _doc.Pages(_i).Render(New GdiCanvas(g, True))
             _i += 1
             e.HasMorePages = _i <= _last
         End Sub

@@ -4,6 +4,9 @@ Namespace TXTextControl.Proofing
     Public Class TXSpellChecker
         Inherits System.ComponentModel.Component
         Public ReadOnly Property Dictionaries As New DictionaryCollection
+        Public Sub New()
+            Dictionaries.Add(New SpellDictionary) ' the checker's own built-in dictionary
+        End Sub
     End Class
 
     Public Class SpellDictionary
