@@ -337,7 +337,7 @@ Namespace TXTextControl
         End Function
 
         Private Sub SavePdf(path As String)
-            PdfFonts.Init()
+            PdfFontResolver.Install()
             Dim doc As New PdfDocument
             Dim style = If(Font.Bold, XFontStyle.Bold, XFontStyle.Regular) Or If(Font.Italic, XFontStyle.Italic, XFontStyle.Regular)
             Dim f As New XFont(Font.FontFamily.Name, Font.SizeInPoints, style, New XPdfFontOptions(PdfFontEncoding.Unicode))
@@ -459,36 +459,6 @@ Namespace TXTextControl
             End While
             MessageBox.Show(n & " occurrence(s) replaced.", "Replace")
         End Sub
-    End Class
-
-    ''' <summary>Resolves font families to TrueType files through fontconfig, for PDFsharp off Windows.</summary>
-    Friend Class PdfFonts
-        Implements PdfSharp.Fonts.IFontResolver
-
-        Friend Shared Sub Init()
-            If Environment.OSVersion.Platform <> PlatformID.Unix OrElse PdfSharp.Fonts.GlobalFontSettings.FontResolver IsNot Nothing Then Return
-            Try
-                PdfSharp.Fonts.GlobalFontSettings.FontResolver = New PdfFonts
-            Catch ex As InvalidOperationException
-            End Try
-        End Sub
-
-        Public Function ResolveTypeface(familyName As String, isBold As Boolean, isItalic As Boolean) As PdfSharp.Fonts.FontResolverInfo Implements PdfSharp.Fonts.IFontResolver.ResolveTypeface
-            Dim file = ""
-            Try
-                Using p = Process.Start(New ProcessStartInfo("fc-match", "-f %{file} """ & familyName & ":fontformat=TrueType" & If(isBold, ":bold", "") & If(isItalic, ":italic", "") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                    file = p.StandardOutput.ReadToEnd().Trim()
-                    p.WaitForExit()
-                End Using
-            Catch ex As System.ComponentModel.Win32Exception
-            End Try
-            If file = "" OrElse Not System.IO.File.Exists(file) Then file = Directory.GetFiles("/usr/share/fonts", "*.ttf", SearchOption.AllDirectories).First()
-            Return New PdfSharp.Fonts.FontResolverInfo(file)
-        End Function
-
-        Public Function GetFont(faceName As String) As Byte() Implements PdfSharp.Fonts.IFontResolver.GetFont
-            Return System.IO.File.ReadAllBytes(faceName)
-        End Function
     End Class
 
 End Namespace
