@@ -168,16 +168,14 @@ Public Class CTabInfo
 
     Private Sub LEmail_LinkClick(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs)
 
-        Process.Start("mailto:Sales@vendorco.example")
-        ' If Process.Start throws, for example when no mail handler is registered, the exception
-        ' leaves the handler and the link is not marked visited.
+        StartDoc("mailto:Sales@vendorco.example")
         LEmail.LinkVisited = True
 
     End Sub
 
     Private Sub LWebsite_LinkClick(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs)
 
-        Process.Start("http://vendorco.example/telsatec.htm")
+        StartDoc("http://vendorco.example/telsatec.htm")
         LWebsite.LinkVisited = True
 
     End Sub
@@ -185,7 +183,7 @@ Public Class CTabInfo
     Private Sub PBPurchase_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
 
         ' Opens the same page as the website link, but the button keeps no visited state.
-        Process.Start("http://vendorco.example/telsatec.htm")
+        StartDoc("http://vendorco.example/telsatec.htm")
 
     End Sub
     Public Sub Undo() Implements Zentemex.ITab.Undo

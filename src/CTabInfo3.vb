@@ -1019,7 +1019,7 @@ Public Class CTabInfo3
         ' This address is kept separately from the one in the label text. If the label's address
         ' changes, change this one to match, or the click opens a different page than the one
         ' shown.
-        System.Diagnostics.Process.Start("http://www.thera-bandacademy.com/askanexpert/insurance.asp")
+        StartDoc("http://www.thera-bandacademy.com/askanexpert/insurance.asp")
         LWebsite.LinkVisited = True
     End Sub
     ''' <summary>

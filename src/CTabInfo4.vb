@@ -140,28 +140,28 @@ Public Class CTabInfo4
     End Sub
 
     Private Sub LEmail_LinkClick(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        System.Diagnostics.Process.Start("mailto:sales@fitsysco.example")
+        StartDoc("mailto:sales@fitsysco.example")
         LEmail.LinkVisited = True
     End Sub
 
     Private Sub LWebsite_LinkClick(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        System.Diagnostics.Process.Start("http://www.fitsysco.example/")
+        StartDoc("http://www.fitsysco.example/")
         LWebsite.LinkVisited = True
     End Sub
 
     Private Sub LText1_LinkClick(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        System.Diagnostics.Process.Start("http://www.fitsysco.example/csitip/shopping_Cart/view_Cart.asp?ProductId=Pro-1&ProductType=Pro&Price=499&ProductDesc=Exercise Pro Software")
+        StartDoc("http://www.fitsysco.example/csitip/shopping_Cart/view_Cart.asp?ProductId=Pro-1&ProductType=Pro&Price=499&ProductDesc=Exercise Pro Software")
         LText1.LinkVisited = True
     End Sub
 
     Private Sub LText2_LinkClick(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        System.Diagnostics.Process.Start("http://www.fitsysco.example/ExercisePro.htm")
+        StartDoc("http://www.fitsysco.example/ExercisePro.htm")
         LText2.LinkVisited = True
     End Sub
 
 
     Private Sub PBPurchase_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        System.Diagnostics.Process.Start("http://fitsysco.example/partner.htm")
+        StartDoc("http://fitsysco.example/partner.htm")
     End Sub
 
 

@@ -191,40 +191,38 @@ Public Class CTabInfo5
     Private Sub Llink1_LinkClick(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
         If Security.Program = "E" Then
             If Security.Title = "Exercise Expert V6" Then
-                Process.Start(PicPath & "searching_and_printing.exe")
+                StartDoc(PicPath & "searching_and_printing.exe")
             Else
-                Process.Start(PicPath & "search_and_printing.mp4")
+                StartDoc(PicPath & "search_and_printing.mp4")
             End If
         Else
-            Process.Start(PicPath & "search_and_print.exe")
+            StartDoc(PicPath & "search_and_print.exe")
         End If
-        ' This runs only after Process.Start returns. If starting the file throws, the link stays
-        ' unvisited.
         LLink1.LinkVisited = True
     End Sub
     Private Sub Llink2_LinkClick(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
         If Security.Program = "E" Then
             If Security.Title = "Exercise Expert V6" Then
-                Process.Start(PicPath & "adding_exercises_modules_and_editing_content.exe")
+                StartDoc(PicPath & "adding_exercises_modules_and_editing_content.exe")
             Else
-                Process.Start(PicPath & "adding_exercises.mp4")
+                StartDoc(PicPath & "adding_exercises.mp4")
 
             End If
         Else
-            Process.Start(PicPath & "adding_exercises_and_editing_content.exe")
+            StartDoc(PicPath & "adding_exercises_and_editing_content.exe")
         End If
         LLink2.LinkVisited = True
     End Sub
     Private Sub Llink3_LinkClick(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
         If Security.Program = "E" Then
             If Security.Title = "Exercise Expert V6" Then
-                Process.Start(PicPath & "setting_and_admin.exe")
+                StartDoc(PicPath & "setting_and_admin.exe")
             Else
-                Process.Start(PicPath & "setting_and_admin2.mp4")
+                StartDoc(PicPath & "setting_and_admin2.mp4")
             End If
 
         Else
-            Process.Start(PicPath & "settings_admin_logo.exe")
+            StartDoc(PicPath & "settings_admin_logo.exe")
         End If
         LLink3.LinkVisited = True
 
@@ -232,13 +230,13 @@ Public Class CTabInfo5
     Private Sub Llink4_LinkClick(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
         If Security.Program = "E" Then
             If Security.Title = "Exercise Expert V6" Then
-                Process.Start(PicPath & "protocols_and_client_history.exe")
+                StartDoc(PicPath & "protocols_and_client_history.exe")
             Else
-                Process.Start(PicPath & "client_history.mp4")
+                StartDoc(PicPath & "client_history.mp4")
             End If
 
         Else
-            Process.Start(PicPath & "client_history_and_protocols.exe")
+            StartDoc(PicPath & "client_history_and_protocols.exe")
         End If
         LLink4.LinkVisited = True
     End Sub
@@ -251,7 +249,7 @@ Public Class CTabInfo5
             If Security.Title = "Exercise Expert V6" Then
                 StartDoc(GetReg("PicPath", "d:\exerpro\") & "exexpertGSG6.pdf")
             Else
-                Process.Start(PicPath & "making_protcols.mp4")
+                StartDoc(PicPath & "making_protcols.mp4")
             End If
 
         Else
@@ -268,7 +266,7 @@ Public Class CTabInfo5
         LLink6.LinkVisited = True
     End Sub
     Private Sub Llink7_LinkClick(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        Process.Start("mailto:Support@helpdesk.example")
+        StartDoc("mailto:Support@helpdesk.example")
         LLink7.LinkVisited = True
     End Sub
     '************************************************************************

@@ -2325,9 +2325,9 @@ ErrorHandler:
     Private Sub LModule2_LinkClick(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs)
         ' Which page opens depends on the SupplierWeb registry value.
         If GetReg("SupplierWeb", "www.fitwellsupply.example").ToUpper.Contains("FITWELLSUPPLY") Then
-            System.Diagnostics.Process.Start("http://www.fitwellsupply.example/exercise-expert-exercise-list.aspx")
+            StartDoc("http://www.fitwellsupply.example/exercise-expert-exercise-list.aspx")
         Else
-            System.Diagnostics.Process.Start("http://www.ptreseller.example/exercise-expert-modules")
+            StartDoc("http://www.ptreseller.example/exercise-expert-modules")
         End If
         LModule2.LinkVisited = True
     End Sub

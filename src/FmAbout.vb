@@ -47,7 +47,7 @@ Friend Class FmAbout
         Me.Close()
     End Sub
     Private Sub LLabel_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LLabel.LinkClicked
-        System.Diagnostics.Process.Start("http://www.bioexsys.example/support-license_info.aspx")
+        StartDoc("http://www.bioexsys.example/support-license_info.aspx")
         LLabel.LinkVisited = True
     End Sub
 End Class

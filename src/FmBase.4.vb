@@ -58,24 +58,24 @@ Friend Partial Class FmBase
     Private Sub ABTutSearch_Click(sender As Object, e As EventArgs) Handles ABTutSearch.Click, ABTutSearch2.Click
         If Security.Program = "E" Then
             If Security.Title = "Exercise Expert V6" Then
-                System.Diagnostics.Process.Start(PicPath & "searching_and_printing.exe")
+                StartDoc(PicPath & "searching_and_printing.exe")
             Else
-                System.Diagnostics.Process.Start(PicPath & "search_and_printing.mp4")
+                StartDoc(PicPath & "search_and_printing.mp4")
             End If
         Else
-            System.Diagnostics.Process.Start(PicPath & "search_and_print.exe")
+            StartDoc(PicPath & "search_and_print.exe")
         End If
     End Sub
 
     Private Sub ABTutHistory_Click(sender As Object, e As EventArgs) Handles ABTutHistory.Click, ABTutHistory2.Click
         If Security.Program = "E" Then
             If Security.Title = "Exercise Expert V6" Then
-                System.Diagnostics.Process.Start(PicPath & "protocols_and_client_history.exe")
+                StartDoc(PicPath & "protocols_and_client_history.exe")
             Else
-                System.Diagnostics.Process.Start(PicPath & "client_history.mp4")
+                StartDoc(PicPath & "client_history.mp4")
             End If
         Else
-            System.Diagnostics.Process.Start(PicPath & "client_history_and_protocols.exe")
+            StartDoc(PicPath & "client_history_and_protocols.exe")
         End If
 
     End Sub
@@ -83,12 +83,12 @@ Friend Partial Class FmBase
     Private Sub ABTutAdd_Click(sender As Object, e As EventArgs) Handles ABTutAdd.Click, ABTutAdd2.Click
         If Security.Program = "E" Then
             If Security.Title = "Exercise Expert V6" Then
-                System.Diagnostics.Process.Start(PicPath & "adding_exercises_modules_and_editing_content.exe")
+                StartDoc(PicPath & "adding_exercises_modules_and_editing_content.exe")
             Else
-                System.Diagnostics.Process.Start(PicPath & "adding_exercises.mp4")
+                StartDoc(PicPath & "adding_exercises.mp4")
             End If
         Else
-            System.Diagnostics.Process.Start(PicPath & "adding_exercises_and_editing_content.exe")
+            StartDoc(PicPath & "adding_exercises_and_editing_content.exe")
         End If
 
     End Sub
@@ -96,20 +96,20 @@ Friend Partial Class FmBase
     Private Sub ABTutSet_Click(sender As Object, e As EventArgs) Handles ABTutSet.Click, ABTutSet2.Click
         If Security.Program = "E" Then
             If Security.Title = "Exercise Expert V6" Then
-                System.Diagnostics.Process.Start(PicPath & "setting_and_admin.exe")
+                StartDoc(PicPath & "setting_and_admin.exe")
             Else
-                System.Diagnostics.Process.Start(PicPath & "setting_and_admin2.mp4")
+                StartDoc(PicPath & "setting_and_admin2.mp4")
             End If
         Else
-            System.Diagnostics.Process.Start(PicPath & "settings_admin_logo.exe")
+            StartDoc(PicPath & "settings_admin_logo.exe")
         End If
     End Sub
 
     Private Sub ABVidEMR_Click(sender As Object, e As EventArgs) Handles ABVidEMR.Click, ABVidEMR2.Click
         If Security.Program = "E" Then
-            System.Diagnostics.Process.Start(PicPath & "making_protcols.mp4")
+            StartDoc(PicPath & "making_protcols.mp4")
         Else
-            System.Diagnostics.Process.Start(PicPath & "emr_integration_and_networking.exe")
+            StartDoc(PicPath & "emr_integration_and_networking.exe")
         End If
     End Sub
 

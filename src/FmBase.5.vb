@@ -229,10 +229,10 @@ Partial Friend Class FmBase
         End If
     End Sub
     Private Sub ABWeb_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ABWeb.Click
-        Call Process.Start("http://" & GetReg("SupplierWeb", "www.vendor.example"))
+        Call StartDoc("http://" & GetReg("SupplierWeb", "www.vendor.example"))
     End Sub
     Private Sub ABTechSupport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ABTechSupport.Click
-        Call Process.Start(GetReg("SupplierSupport", "http://www.vendor.example/support.aspx"))
+        Call StartDoc(GetReg("SupplierSupport", "http://www.vendor.example/support.aspx"))
     End Sub
     Private Sub ABReview_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ABReview.Click
         Dim ANumber As String

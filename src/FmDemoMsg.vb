@@ -62,9 +62,9 @@ Public Class FmDemoMsg
     Private Sub PBVideo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PBVideo.Click
 
         If Security.Program = "E" Then
-            Process.Start(PicPath & "searching_and_printing.exe")
+            StartDoc(PicPath & "searching_and_printing.exe")
         Else
-            Process.Start(PicPath & "search_and_print.exe")
+            StartDoc(PicPath & "search_and_print.exe")
         End If
     End Sub
 
@@ -74,7 +74,7 @@ Public Class FmDemoMsg
     End Sub
 
     Private Sub LLink_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LLink.LinkClicked
-        System.Diagnostics.Process.Start("http://www.bioexsystems.example")
+        StartDoc("http://www.bioexsystems.example")
         LLink.LinkVisited = True
     End Sub
 End Class

@@ -12,30 +12,30 @@ Public Class FmVideos
         ' under PicPath is opened.
         If RBTutorial.CheckedIndex = 0 Then
             If Security.Program = "E" Then
-                System.Diagnostics.Process.Start(PicPath & "searching_and_printing.exe")
+                StartDoc(PicPath & "searching_and_printing.exe")
             Else
-                System.Diagnostics.Process.Start(PicPath & "search_and_print.exe")
+                StartDoc(PicPath & "search_and_print.exe")
             End If
         ElseIf RBTutorial.CheckedIndex = 1 Then
             If Security.Program = "E" Then
-                System.Diagnostics.Process.Start(PicPath & "adding_exercises_modules_and_editing_content.exe")
+                StartDoc(PicPath & "adding_exercises_modules_and_editing_content.exe")
             Else
-                System.Diagnostics.Process.Start(PicPath & "adding_exercises_and_editing_content.exe")
+                StartDoc(PicPath & "adding_exercises_and_editing_content.exe")
             End If
         ElseIf RBTutorial.CheckedIndex = 2 Then
             If Security.Program = "E" Then
-                System.Diagnostics.Process.Start(PicPath & "setting_and_admin.exe")
+                StartDoc(PicPath & "setting_and_admin.exe")
             Else
-                System.Diagnostics.Process.Start(PicPath & "settings_admin_logo.exe")
+                StartDoc(PicPath & "settings_admin_logo.exe")
             End If
         ElseIf RBTutorial.CheckedIndex = 3 Then
             If Security.Program = "E" Then
-                System.Diagnostics.Process.Start(PicPath & "protocols_and_client_history.exe")
+                StartDoc(PicPath & "protocols_and_client_history.exe")
             Else
-                System.Diagnostics.Process.Start(PicPath & "client_history_and_protocols.exe")
+                StartDoc(PicPath & "client_history_and_protocols.exe")
             End If
         Else
-            System.Diagnostics.Process.Start(PicPath & "emr_integration_and_networking.exe")
+            StartDoc(PicPath & "emr_integration_and_networking.exe")
         End If
     End Sub
 

@@ -174,7 +174,7 @@ L0:
     End Sub
 
     Private Sub LLink_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LLink.LinkClicked
-        System.Diagnostics.Process.Start("http://www.bioexsystems.example/ExpertList.htm")
+        StartDoc("http://www.bioexsystems.example/ExpertList.htm")
         LLink.LinkVisited = True
     End Sub
 

@@ -633,9 +633,32 @@ Public Class AdminTests
     End Sub
 
     <Fact>
+    Public Sub WebSupportTutorialsAndTheTabsLinksOpenOnTheDesktop()
+        Start()
+        Dim Log As String = Recorder()
+        FBase.ABWeb.PerformClick()
+        FBase.ABTechSupport.PerformClick()
+        ' Program E's tutorials are videos beside the pictures.
+        Security.Program = "E"
+        For Each V As String In {"search_and_printing.mp4", "client_history.mp4"}
+            File.WriteAllText(PicPath & V, "")
+        Next
+        FBase.ABTutHistory.PerformClick()
+        ' The first link of each information tab and the library tab's purchase link.
+        For Each T In FBase.TBMain2.Tabs.Cast(Of Infragistics.Win.UltraWinTabControl.UltraTab).Where(Function(X) X.TabPage.Name = "TPInfo" OrElse X.Text = "Library")
+            Dim L As LinkLabel = AllControls(T.TabPage).OfType(Of LinkLabel).First
+            GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(L, {New LinkLabelLinkClickedEventArgs(L.Links(0))})
+        Next
+        For Each S As String In {"http://www.vendor.example", "support.aspx", "client_history.mp4", "telsatec.htm", "insurance.asp", "fitsysco.example", "search_and_printing.mp4", "fitwellsupply.example"}
+            Assert.True(Opened(Log, S), S)
+        Next
+        FBase.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub UpdateCheckReadsTheVersionFromTheUpdateAddress()
         Dim Port As Integer = 18000 + New Random().Next(1000)
-        Dim Version As String = "99.0.0.0"
+        Dim Version As String = "6.052"
         Using L As New HttpListener
             L.Prefixes.Add("http://127.0.0.1:" & Port & "/")
             L.Start()
@@ -655,7 +678,8 @@ Public Class AdminTests
             Start("UpdateWeb=http://127.0.0.1:" & Port & "/upd/")
             ' A newer version asks to upgrade (Yes would download it and end the program).
             Assert.Equal({"A new version is available on the internet. Would you like to upgrade your software?"}, Answer(Sub() FBase.ABCheckForUpdate.PerformClick(), Press("No")))
-            Version = "0.0.0.1"
+            ' The program is version 6.0.5.1, as About shows it: 6.051.
+            Version = "6.051"
             Assert.Equal({"You already have the latest version."}, Answer(Sub() FBase.ABCheckForUpdate.PerformClick(), Press("OK")))
             L.Stop()
         End Using
