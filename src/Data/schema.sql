@@ -261,7 +261,8 @@ INSERT INTO ListCode (ListCode, Code, LanguageCode, Description, SubList, [Defau
 
 -- Search tabs: one criteria tab (1) with two categories and five criteria, the protocol and topic tabs, Find,
 -- the library tab (-19) with one module library (2, not shown as a tab of its own), Favorites and one tab
--- of each other collection (Active Care 5, Expert 8, Thera-Band 33).
+-- of each other collection (Active Care 5, Expert 8, Thera-Band 33); then the information tabs (-10, -16), the
+-- reimbursement form (-15) and the video tutorials (-18).
 INSERT INTO Tabs (TabId, Name, Description, TabOrder, TabOrder2, ProFlag, ActiveFlag, ExpertFlag, TherabandFlag,
   VisibleFlag, Criteria, ExclusiveCriteria, DropDownFlag, MusclesFlag, PictureFlag, ProtocolFlag, MusclesGroupFlag,
   DefaultSearchType, DefaultNameType, DefaultSearchType2, DefaultNameType2, ModuleCode) VALUES
@@ -274,7 +275,11 @@ INSERT INTO Tabs (TabId, Name, Description, TabOrder, TabOrder2, ProFlag, Active
   (2, 'Isometric Library', 'A module library of the library tab', 6, 6, -1, -1, -1, -1, 0, '', '', 0, 0, -1, 0, 0, 'N', 'A', 'N', 'A', NULL),
   (5, 'Spine', 'Tab of the Active Care collection', 7, 7, 0, -1, 0, 0, -1, '', '', 0, 0, -1, 0, 0, 'N', 'A', 'N', 'A', NULL),
   (8, 'Wellness', 'Tab of the Expert collection', 8, 8, 0, 0, -1, 0, -1, '', '', 0, 0, -1, 0, 0, 'N', 'A', 'N', 'A', NULL),
-  (33, 'Thera-Band®', 'Tab of the Thera-Band collection', 9, 9, 0, 0, 0, -1, -1, '', '', 0, 0, -1, 0, 0, 'N', 'A', 'N', 'A', NULL);
+  (33, 'Thera-Band®', 'Tab of the Thera-Band collection', 9, 9, 0, 0, 0, -1, -1, '', '', 0, 0, -1, 0, 0, 'N', 'A', 'N', 'A', NULL),
+  (-10, 'More Exercises from ElteTo', 'Product information, purchase and contact links', 10, 10, -1, 0, 0, 0, -1, '', '', 0, 0, 0, 0, 0, 'L', 'A', 'L', 'A', NULL),
+  (-15, 'Client Reimbursement', 'Client product order and reimbursement form', 11, 11, -1, 0, 0, 0, -1, '', '', 0, 0, 0, 0, 0, 'L', 'A', 'L', 'A', NULL),
+  (-16, 'More Exercises from Fitsysco', 'Information and links', 12, 12, -1, 0, 0, 0, -1, '', '', 0, 0, 0, 0, 0, 'L', 'A', 'L', 'A', NULL),
+  (-18, 'Learn How to Use', 'Video tutorials and support', 13, 13, -1, 0, 0, 0, -1, '', '', 0, 0, 0, 0, 0, 'L', 'A', 'L', 'A', NULL);
 INSERT INTO SearchCategory (CategoryId, Name, Exclusive, CategoryOrder) VALUES (1, 'Body Area', 0, 1), (2, 'Exercise Type', 0, 2);
 INSERT INTO SearchCriteria (CriteriaId, CategoryId, Name, Criteria, CriteriaOrder, NotActive, NotExpert) VALUES
   (1, 1, 'Face', 'Face_Flag', 1, 0, 0), (2, 1, 'Cervical', 'Cervical_Flag', 2, 0, 0),

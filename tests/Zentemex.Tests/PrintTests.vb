@@ -287,4 +287,29 @@ Public Class PrintTests
         Answer(Sub() FBase.ABPrintWorksheet.PerformClick(), PrintOK)
         Assert.Contains("Exercise No.", Printed(Before))
     End Sub
+
+    <Fact>
+    Public Sub ReimbursementTabPrintsTheClientsProductsAndTheirTotal()
+        OpenProgram()
+        FStart.ShowLogin()
+        Pump()
+        FBase.TBMain2.SelectedTab = FBase.TBMain2.Tabs.Cast(Of Infragistics.Win.UltraWinTabControl.UltraTab).First(Function(X) X.Text.Trim = "Client Reimbursement")
+        Dim Page As Control = FBase.TBMain2.SelectedTab.TabPage
+        ' Facility, practitioner and client, then each product's quantity and amount.
+        Dim Boxes As TextBox() = AllControls(Page).OfType(Of TextBox).ToArray
+        Dim Texts As String() = {"Main Street Clinic", "Pat Therapist", "Jane Client", "2", "12.50", "1", "7.25"}
+        For I As Integer = 0 To Texts.Length - 1
+            Boxes(I).Text = Texts(I)
+        Next
+        For Each Product As String In {"Thera-Band® Exercise Band", "Thera-Band® Exercise Tubing"}
+            AllControls(Page).OfType(Of CheckBox).First(Function(X) X.Text = Product).Checked = True
+        Next
+        Dim Before As DateTime = Now.AddSeconds(-1)
+        Answer(Sub() AllControls(Page).OfType(Of Button).First(Function(X) X.Text = "Print").PerformClick(), PrintOK)
+        Dim Text As String = Printed(Before)
+        For Each S As String In {"Client: Jane Client", "Thera-Band® Exercise Band", "Thera-Band® Exercise Tubing", "12.50", "7.25", "19.75"}
+            Assert.Contains(S, Text)
+        Next
+        FBase.Dispose()
+    End Sub
 End Class
