@@ -881,18 +881,11 @@ Public Class CExercises
     End Function
 
     ''' <summary>
-    ''' Rebuilds the list box only when the main group holds a topic.
+    ''' Rebuilds the list box when a cool-down or topic group exists: the tabs append a new row at
+    ''' the end of the list, while Exercises holds it above those groups.
     ''' </summary>
     Public Sub CheckOrder(ByRef LB As ListBox)
-        Dim I As Short
-
-        If PM Is Nothing Then Exit Sub
-        For I = 0 To PM.Count - 1
-            If PM.IsTopic(I) Then
-                RepopulateLB(LB)
-                Exit For
-            End If
-        Next I
+        If Not PC Is Nothing Or Not PT Is Nothing Then RepopulateLB(LB)
     End Sub
     Public Function HasElastic() As Boolean
         Dim EP As CExercisePrograms

@@ -153,16 +153,12 @@ Partial Friend Class FmBase
         ElseIf Exercises.IsTopic(LBSelect.SelectedIndex + 1) Then
             MsgBox("Exercises may not be moved below Education Topics.", MsgBoxStyle.OkOnly, Security.Title)
         Else
-            ' Exercises is moved first so it stays in step with the list box rows, which are
-            ' addressed by the same index.
+            ' Exercises moves a row only within its group (warm-up, workout, cool-down), so the list
+            ' is rebuilt from it, and the selection follows the row only when it moved.
             Exercises.MoveDown(LBSelect.SelectedIndex)
-            ' The copy goes below the next row, which leaves SelectedIndex unchanged. Removing the
-            ' original then pulls the copy up one. For example, with row 3 selected, the copy goes
-            ' to 5, row 3 is removed and the copy ends at 4.
-            LBSelect.Items.Insert(LBSelect.SelectedIndex + 2, LBSelect.Text)
             index = LBSelect.SelectedIndex + 1
-            LBSelect.Items.RemoveAt(LBSelect.SelectedIndex)
-            LBSelect.SelectedIndex = index
+            Exercises.RepopulateLB(LBSelect)
+            If Exercises.GetProgram(index) = Exercises.GetProgram(index - 1) Then LBSelect.SelectedIndex = index
         End If
 
     End Sub
@@ -229,14 +225,11 @@ Partial Friend Class FmBase
         ElseIf Exercises.IsTopic(LBSelect.SelectedIndex) Then
             MsgBox("Education Topics may not be moved.", MsgBoxStyle.OkOnly, Security.Title)
         Else
+            ' As in PBDown_Click, the row stays in its group and the list is rebuilt from Exercises.
             Exercises.MoveUp(LBSelect.SelectedIndex)
-            ' The index is read before the insert, since whether SelectedIndex follows the shifted
-            ' original differs between list boxes. With row 4 selected, the copy goes to 3, row 5
-            ' (the original) is removed and row 3 is selected.
             index = LBSelect.SelectedIndex - 1
-            LBSelect.Items.Insert(index, LBSelect.Text)
-            LBSelect.Items.RemoveAt(index + 2)
-            LBSelect.SelectedIndex = index
+            Exercises.RepopulateLB(LBSelect)
+            If Exercises.GetProgram(index) = Exercises.GetProgram(index + 1) Then LBSelect.SelectedIndex = index
         End If
 
     End Sub

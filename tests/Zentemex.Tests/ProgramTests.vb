@@ -61,6 +61,23 @@ Public Class ProgramTests
         Assert.Equal("C", FBase.Exercises.GetProgram(1))
         FBase.ABWarmup.PerformClick()
         Assert.Equal({"Warm Up - Cervical rotation stretch", "Cervical retraction isometric"}, Program)
+        ' A row stays in its group: an added exercise goes above the cool-down, Up and Down do not
+        ' carry a row into another group, and Remove takes the row shown.
+        FBase.LBSelect.SelectedIndex = 1
+        FBase.ABCoolDown.PerformClick()
+        Raise(LB, "OnDoubleClick")
+        Dim Groups = {"Warm Up - Cervical rotation stretch", "Cervical retraction isometric", "Cool Down - Cervical retraction isometric"}
+        Assert.Equal(Groups, Program)
+        FBase.LBSelect.SelectedIndex = 0
+        FBase.PBDown.PerformClick()
+        Assert.Equal(0, FBase.LBSelect.SelectedIndex)
+        FBase.LBSelect.SelectedIndex = 2
+        FBase.PBUp.PerformClick()
+        Assert.Equal(Groups, Program)
+        FBase.LBSelect.SelectedIndex = 0
+        FBase.PBDelete.PerformClick()
+        Assert.Equal({"Cervical retraction isometric", "Cool Down - Cervical retraction isometric"}, Program)
+        Assert.Equal("M", FBase.Exercises.GetProgram(0))
         FBase.Dispose()
     End Sub
 
@@ -79,6 +96,12 @@ Public Class ProgramTests
         Assert.Equal({"Education Topics may not be moved."}, Answer(Sub() FBase.PBUp.PerformClick(), Press("OK")))
         FBase.LBSelect.SelectedIndex = 1
         Assert.Equal({"Exercises may not be moved below Education Topics."}, Answer(Sub() FBase.PBDown.PerformClick(), Press("OK")))
+        ' An exercise added after the topics is shown above them, where the program holds it.
+        LB = AllControls(Start("Body Area", "Cervical", False)).OfType(Of ListBox).First
+        LB.SelectedIndex = 0
+        Raise(LB, "OnDoubleClick")
+        Assert.Equal({"Cervical rotation stretch", "Cervical retraction isometric", "Cervical retraction isometric", "Good sitting posture", "Good sitting posture"}, Program)
+        Assert.True(FBase.Exercises.IsTopic(3))
         FBase.Dispose()
     End Sub
 
