@@ -148,9 +148,12 @@ Namespace Infragistics.Win.UltraWinEditors
         Protected Overrides Sub OnLayout(ByVal e As LayoutEventArgs)
             MyBase.OnLayout(e)
             If _rbs Is Nothing Then Return
-            Dim h As Integer = Font.Height + 2, x As Integer = 0, y As Integer = 0, colW As Integer = 0
+            ' The items take the size of Appearance.FontData when one is given.
+            Dim f As Font = If(Appearance.FontData.SizeInPoints > 0, New Font(Font.FontFamily, Appearance.FontData.SizeInPoints, Font.Style), Font)
+            Dim h As Integer = f.Height + 2, x As Integer = 0, y As Integer = 0, colW As Integer = 0
             For Each rb As RadioButton In _rbs
-                Dim w As Integer = TextRenderer.MeasureText(rb.Text, Font).Width + 24
+                rb.Font = f
+                Dim w As Integer = TextRenderer.MeasureText(rb.Text, f).Width + 24
                 If y > 0 AndAlso y + h > ClientSize.Height Then x += colW + _spacingH : y = 0 : colW = 0
                 rb.SetBounds(x, y, w, h)
                 colW = Math.Max(colW, w)

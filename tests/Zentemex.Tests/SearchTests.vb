@@ -64,7 +64,9 @@ Public Class SearchTests
                        ' With text in the box a new find type searches at once, so the box is emptied first.
                        Ctl(Of TextBox)(P, "EnFind-1").Text = ""
                        Ctl(Of RadioButton)(P, "List").Checked = True
-                       Ctl(Of RadioButton)(P, Type).Checked = True
+                       Dim Item = Ctl(Of RadioButton)(P, Type)
+                       Assert.True(Item.Parent.ClientRectangle.Contains(Item.Bounds), Type & " is out of sight")
+                       Item.Checked = True
                        Ctl(Of TextBox)(P, "EnFind-1").Text = Text
                        Ctl(Of Button)(P, "PBSearch-1").PerformClick()
                    End Sub
