@@ -109,17 +109,15 @@ Public Class FmShowTabs
          Exit Sub
       End If
 
-      ' Move the tab up.
-      Dim b As Boolean = LBTabs.GetItemChecked(LBTabs.SelectedIndex - 1)
-      ' The item above is copied below the selection and the original removed. Insert does not
-      ' carry the check, hence b. Example: selected 3, item 2 goes to 4, removing 2 leaves the
-      ' selection at 2.
-      LBTabs.Items.Insert(LBTabs.SelectedIndex + 1, LBTabs.Items(LBTabs.SelectedIndex - 1))
-      LBTabs.SetItemChecked(LBTabs.SelectedIndex + 1, b)
-      LBTabs.Items.RemoveAt(LBTabs.SelectedIndex - 1)
+      ' Move the tab up: the tab and its check are taken out and put back one row higher.
+      i = LBTabs.SelectedIndex - 1
+      Dim t As Object = LBTabs.SelectedItem
+      Dim b As Boolean = LBTabs.GetItemChecked(i + 1)
+      LBTabs.Items.RemoveAt(i + 1)
+      LBTabs.Items.Insert(i, t)
+      LBTabs.SetItemChecked(i, b)
 
       ' And set the order to reflect the change.
-      i = LBTabs.SelectedIndex
       SetOrder()
       ' RefreshTabs clears the list, which loses the selection.
       LBTabs.SelectedIndex = i
@@ -139,17 +137,15 @@ Public Class FmShowTabs
          Exit Sub
       End If
 
-      ' Move the tab down.
-      Dim b As Boolean = LBTabs.GetItemChecked(LBTabs.SelectedIndex + 1)
-      ' Inserting before the selection shifts it down by one, so SelectedIndex - 1 is the new
-      ' copy. Example: selected 2, item 3 goes in at 2, selection becomes 3, original at 4 is
-      ' removed.
-      LBTabs.Items.Insert(LBTabs.SelectedIndex, LBTabs.Items(LBTabs.SelectedIndex + 1))
-      LBTabs.SetItemChecked(LBTabs.SelectedIndex - 1, b)
-      LBTabs.Items.RemoveAt(LBTabs.SelectedIndex + 1)
+      ' Move the tab down: the tab and its check are taken out and put back one row lower.
+      i = LBTabs.SelectedIndex + 1
+      Dim t As Object = LBTabs.SelectedItem
+      Dim b As Boolean = LBTabs.GetItemChecked(i - 1)
+      LBTabs.Items.RemoveAt(i - 1)
+      LBTabs.Items.Insert(i, t)
+      LBTabs.SetItemChecked(i, b)
 
       ' And set the order to reflect the change.
-      i = LBTabs.SelectedIndex
       SetOrder()
       LBTabs.SelectedIndex = i
 

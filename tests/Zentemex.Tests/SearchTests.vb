@@ -206,11 +206,15 @@ Public Class SearchTests
                                                           LB.SetItemChecked(LB.Items.IndexOf("Library"), False)
                                                           LB.SelectedItem = "Favorites"
                                                           Ctl(Of Button)(F, "PBUp").PerformClick()
+                                                          LB.SelectedItem = "Body Area"
+                                                          Ctl(Of Button)(F, "PBUp").PerformClick()
+                                                          ' The selection goes with the tab, so Find moves down twice.
+                                                          LB.SelectedItem = "Find"
+                                                          Ctl(Of Button)(F, "PBDown").PerformClick()
+                                                          Ctl(Of Button)(F, "PBDown").PerformClick()
                                                           Ctl(Of Button)(F, "PBOk").PerformClick()
                                                       End Sub)
-        Dim Names = TabNames()
-        Assert.DoesNotContain("Library", Names)
-        Assert.Equal(Array.IndexOf(Names, "Ed. Topics") + 1, Array.IndexOf(Names, "Favorites"))
+        Assert.Equal({"Body Area", "Protocols", "Ed. Topics", "Find", "Favorites", "Client History "}, TabNames())
         Assert.False(CBool(Query("select VisibleFlag from Tabs where TabId = -19").Rows(0)(0)))
     End Sub
 
