@@ -1462,6 +1462,8 @@ ErrorHandler:
             Temp = Temp & " and (Office_Code = 'MASTER' or Office_Code = '" & GetReg("Office", "MASTER").Replace("'", "''") & "') "
         ElseIf GetReg("Physio", "False") = "True" Then
             Temp = Temp & " and (Office_Code = 'MASTER' or Office_Code = '" & GetReg("Office", "MASTER").Replace("'", "''") & "') "
+        ElseIf GetReg("Matrix", "False") = "True" Then
+            Temp = Temp & " and Office_Code in (" & GetMatrixOffice() & ") "
         End If
 
         If GlobalVideo Then

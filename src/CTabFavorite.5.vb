@@ -423,6 +423,8 @@ Partial Public Class CTabFavorite
 
         If (GetReg("Kindred", "False") = "True" Or GetReg("Physio", "False") = "True") Then 'get rid of this to allow courses to be shared among offices...in theory
         S = S & " and (Office_Code = 'MASTER' or Office_Code = '" & Replace(GetReg("Office", "MASTER"), "'", "''") & "') "
+        ElseIf GetReg("Matrix", "False") = "True" Then
+        S = S & " and Office_Code in (" & GetMatrixOffice() & ") "
 		End If
 
 		' ORDER BY must stay last, after all filter clauses.

@@ -142,6 +142,10 @@ Partial Public Class CTabFind : Implements ITab
             ' Doubling single quotes keeps the office code inside its SQL literal.
             S = S & "Office_Code in ('MASTER', '" & Replace(GetReg("Office", "MASTER"), "'", "''") & "') and "
 
+        ElseIf GetReg("Matrix", "False") = "True" Then
+
+            S = S & "Office_Code in (" & GetMatrixOffice() & ") and "
+
         End If
 
         S = S & "(" & FreeTextSQL("Exercise_Short_Description", EN.Text)
@@ -419,6 +423,7 @@ Partial Public Class CTabFind : Implements ITab
 
         ' Doubling single quotes keeps the office code inside its SQL literal.
         If GetReg("Kindred", "False") = "True" Or GetReg("Physio", "False") = "True" Then S = S & " and Office_Code in ('MASTER', '" & Replace(GetReg("Office", "MASTER"), "'", "''") & "') "
+        If GetReg("Matrix", "False") = "True" Then S = S & " and Office_Code in (" & GetMatrixOffice() & ") "
 
         If RBFindType.CheckedIndex = 0 Then 'Exercise Name
 

@@ -885,6 +885,8 @@ Public Class CTabProtocol
 			' Single quotes in the Office registry value are doubled before it goes into the SQL
 			' literal.
 			Searches_Renamed = Searches_Renamed & "and Office_Code in ('MASTER', '" & Replace(GetReg("Office", "MASTER"), "'", "''") & "') "
+		ElseIf GetReg("Matrix", "False") = "True" Then
+			Searches_Renamed = Searches_Renamed & "and Office_Code in (" & GetMatrixOffice() & ") "
 		End If
 		
 		

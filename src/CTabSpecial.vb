@@ -2242,6 +2242,8 @@ ErrorHandler:
             If GetReg(Temp, "False") = "True" Then
                 SQLStatement = SQLStatement & " and (Office_Code = 'MASTER' or Office_Code = '"
                 SQLStatement = SQLStatement & Replace(GetReg("Office", "MASTER"), "'", "''") & "') "
+            ElseIf GetReg("Matrix", "False") = "True" Then
+                SQLStatement = SQLStatement & " and Office_Code in (" & GetMatrixOffice() & ") "
             End If
         End If
 

@@ -85,6 +85,46 @@ Public Class SearchTests
     End Sub
 
     <Fact>
+    Public Sub MatrixFiltersLimitTheSearchesToTheTickedOffices()
+        ' A neck exercise and a neck protocol, each a favourite, of this office and of an office outside its line.
+        OpenProgram("Matrix=True" & vbLf & "Office=CLINIC" & vbLf)
+        For Each R In {"4 E CLINIC", "5 E OTHER", "2 P CLINIC", "3 P OTHER"}.Select(Function(X) X.Split(" "c))
+            Exec("Insert into Exercise (Exercise_Counter, Exercise_Code, Exercise_Short_Description, Exercise_Description, Office_Code, Module0, Cervical_Flag) Values (?, ?, 'Neck', ?, ?, -1, -1)", CInt(R(0)), R(1), "Cervical " & R(2), R(2))
+            Exec("Insert into Picture (Exercise_Counter, Exercise_Code, Picture_Seq, Picture, Alignment) Values (?, ?, 0, 'Blank', 'H')", CInt(R(0)), R(1))
+            Exec("Insert into Favorites (Practitioner_Code, Exercise_Counter, Exercise_Code) Values (-1, ?, ?)", CInt(R(0)), R(1))
+        Next
+        FStart.ShowLogin()
+        FBase.ABElteTo.PerformClick()
+        FBase.ABProfessional.PerformClick()
+        ' With only "Show Clinic Exercises" ticked, every search finds only this office's rows.
+        Dim Search = Function(Tab As String, Find As String) As String()
+                         Dim P = SelectTab(Tab)
+                         If Find <> "" Then
+                             Ctl(Of TextBox)(P, "EnFind-1").Text = ""
+                             Ctl(Of RadioButton)(P, Find).Checked = True
+                             Ctl(Of TextBox)(P, "EnFind-1").Text = "cervical"
+                         ElseIf Tab <> "Favorites" Then
+                             Ctl(Of CheckBox)(P, "Cervical").Checked = True
+                         End If
+                         AllControls(P).OfType(Of RadioButton).FirstOrDefault(Function(X) X.Text = "List")?.PerformClick()
+                         AllControls(P).OfType(Of Button).First(Function(X) X.AccessibleDescription = "Search").PerformClick()
+                         Dim Tree = AllControls(P).OfType(Of TreeView).FirstOrDefault(Function(X) X.Visible)
+                         If Tree IsNot Nothing Then Return Tree.Nodes.Cast(Of TreeNode).Select(Function(N) N.Text).ToArray
+                         Return Items(P)
+                     End Function
+        Assert.Equal({"Cervical CLINIC"}, Search("Body Area", ""))
+        Assert.Equal({"Cervical CLINIC"}, Search("Library", ""))
+        Assert.Equal({"Cervical CLINIC"}, Search("Favorites", ""))
+        Assert.Equal({"Neck - Cervical CLINIC"}, Search("Protocols", ""))
+        Assert.Equal({"Cervical CLINIC"}, Search("Find", "Anatomical Name"))
+        Assert.Equal({"Neck - Cervical CLINIC"}, Search("Find", "Protocols"))
+        ' With none ticked the filters ask for one.
+        FBase.ABClinic.PerformClick()
+        Assert.Equal({"You must select at least one search criteria under the Facility Menu setting.", "No exercises with this search criteria found."},
+                     Answer(Sub() Search("Body Area", ""), Press("OK"), Press("OK")))
+    End Sub
+
+    <Fact>
     Public Sub LibraryTabSearchesTheFreeExercisesAndTheChosenModuleLibrary()
         Dim P = OpenTab("Library")
         Ctl(Of RadioButton)(P, "List").Checked = True
