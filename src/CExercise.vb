@@ -1734,6 +1734,13 @@ Public Class CExercise
         End If
         GetPrintImage = If(Export, PIC.GetExportImage(PicPath & PicName), PIC.GetImage(PicPath & PicName))
         If Flip AndAlso GetPrintImage IsNot Nothing Then GetPrintImage.RotateFlip(System.Drawing.RotateFlipType.RotateNoneFlipX)
+        ' The water line set in FmAquatics (-1: none): blue across the picture at AquaLine of the scroll
+        ' bar's Maximum (100) of its height, as thick for the picture as FmAquatics' 2 pixels on 133.
+        If AquaLine <> -1 AndAlso GetPrintImage IsNot Nothing Then
+            Using g As Graphics = Graphics.FromImage(GetPrintImage)
+                g.FillRectangle(Brushes.Blue, 0, GetPrintImage.Height * AquaLine \ 100, GetPrintImage.Width, Math.Max(2, GetPrintImage.Height * 2 \ 133))
+            End Using
+        End If
     End Function
     Public Sub GetPicture(ByRef ImPic As Leadtools.WinForms.RasterImageViewer)
         If Left() = True Then

@@ -232,15 +232,23 @@ Public Class ProgramTests
                           Answer(Sub() P.PBAquatic.PerformClick(), Sub(F As Form)
                                                                        Dim A As FmAquatics = F
                                                                        Assert.False(A.IM3.Visible)
-                                                                       Raise(A.VS1, "OnScroll", New ScrollEventArgs(ScrollEventType.ThumbPosition, 50, 80))
+                                                                       Raise(A.VS1, "OnScroll", New ScrollEventArgs(ScrollEventType.ThumbPosition, 50, 30))
                                                                        Dim Ln = A.Controls("LN1")
-                                                                       Assert.Equal(A.IM1.Top + A.IM1.Height * 80 \ A.VS1.Maximum, Ln.Top)
+                                                                       Assert.Equal(A.IM1.Top + A.IM1.Height * 30 \ A.VS1.Maximum, Ln.Top)
                                                                        A.CB2.Checked = True
                                                                        Assert.False(A.Controls("LN2").Visible)
                                                                        A.PBNext.PerformClick()
                                                                    End Sub)
-                          Assert.Equal(80, P.Exercises.GetExercise(0).AquaLine)
+                          Assert.Equal(30, P.Exercises.GetExercise(0).AquaLine)
                           Assert.Equal(-1, P.Exercises.GetExercise(1).AquaLine)
+                          ' The pictures the reports print and export: the line across at 30 % of the height, none for "Do Not Add Line".
+                          Dim BlueRows = Function(I As Bitmap) Enumerable.Range(0, I.Height).Where(Function(Y) {0, I.Width \ 2, I.Width - 1}.All(Function(X) I.GetPixel(X, Y).ToArgb = Color.Blue.ToArgb)).ToArray
+                          For Each Image As Bitmap In {P.Exercises.GetExercise(0).GetImage, P.Exercises.GetExercise(0).GetExportImage}
+                              Assert.Equal(Image.Height * 30 \ 100, BlueRows(Image).First)
+                              Assert.InRange(BlueRows(Image).Length, 2, Image.Height \ 50)
+                          Next
+                          Assert.Empty(BlueRows(P.Exercises.GetExercise(1).GetImage))
+                          Assert.Empty(BlueRows(P.Exercises.GetExercise(1).GetExportImage))
                       End Sub)
     End Sub
 
