@@ -39,6 +39,7 @@ Partial Friend Class FmPrint
         ' In demo mode, nothing is audited, saved, exported or sent after the preview.
         If (FmPreview.CancelFlag = False) And (Security.Demo = False) Then
             Audit.Add("Exercise Program printed for " & CmClient.Text & ".")
+            Exercises.PrintTopics(TX)
             If CBDoNotSave.Checked = False Then
                 SaveHistoryInformation()
                 ' History is saved before the PDF so its number can be part of the file name.
@@ -63,6 +64,7 @@ Partial Friend Class FmPrint
                 Dim report As GrapeCity.ActiveReports.SectionReport = FmPreview.RptSettings.GetReport()
                 Dim PdfExporter As PdfExport = New PdfExport()
                 PdfExporter.Export(report.Document, StringHolder)
+                SaveTopics(StringHolder, True)
 
                 If Not HL7 Is Nothing Then
                     HL7.GenerateMsg(StringHolder)
@@ -160,20 +162,7 @@ Partial Friend Class FmPrint
                 PdfExporter.Export(RptSettings.GetReport().Document, StringHolder)
             End If
 
-            If RptSettings.HasReports() = False And Exercises.HasTopic() Then   'If only Education Topics print then rename to StringHolder
-                Exercises.ExportTopics(StringHolder, False, TX, TX2)
-            ElseIf Exercises.HasTopic() Then  'Else create file with Education Topics.
-                ' Drops ".pdf" and appends "Topic.pdf". For example, "C:\P\x.pdf" becomes
-                ' "C:\P\xTopic.pdf".
-                TopicFileName = StringHolder.Substring(0, StringHolder.Length - 4) + "Topic.pdf"
-                Exercises.ExportTopics(TopicFileName, False, TX, TX2)
-                Dim files As New System.Collections.Generic.List(Of Byte())
-                If Exercises.HasExercise() Then files.Add(System.IO.File.ReadAllBytes(StringHolder))
-                files.Add(System.IO.File.ReadAllBytes(TopicFileName))
-                ' The merged file overwrites the report PDF, with the exercise pages first and the
-                ' topic pages after them.
-                System.IO.File.WriteAllBytes(StringHolder, CPdfMerger.MergeFiles(files))
-            End If
+            SaveTopics(StringHolder, RptSettings.HasReports())
 
             If HL7 IsNot Nothing Then
                 HL7.GenerateMsg(StringHolder)
@@ -278,6 +267,26 @@ Partial Friend Class FmPrint
         Else
             ClearScreen()
             Me.Close()
+        End If
+    End Sub
+
+    ' Puts the topics into the PDF StringHolder: alone when no report printed, else merged after the
+    ' report's pages.
+    Private Sub SaveTopics(ByVal StringHolder As String, ByVal HasReports As Boolean)
+        Dim TopicFileName As String
+        If HasReports = False And Exercises.HasTopic() Then   'If only Education Topics print then rename to StringHolder
+            Exercises.ExportTopics(StringHolder, False, TX, TX2)
+        ElseIf Exercises.HasTopic() Then  'Else create file with Education Topics.
+            ' Drops ".pdf" and appends "Topic.pdf". For example, "C:\P\x.pdf" becomes
+            ' "C:\P\xTopic.pdf".
+            TopicFileName = StringHolder.Substring(0, StringHolder.Length - 4) + "Topic.pdf"
+            Exercises.ExportTopics(TopicFileName, False, TX, TX2)
+            Dim files As New System.Collections.Generic.List(Of Byte())
+            If Exercises.HasExercise() Then files.Add(System.IO.File.ReadAllBytes(StringHolder))
+            files.Add(System.IO.File.ReadAllBytes(TopicFileName))
+            ' The merged file overwrites the report PDF, with the exercise pages first and the
+            ' topic pages after them.
+            System.IO.File.WriteAllBytes(StringHolder, CPdfMerger.MergeFiles(files))
         End If
     End Sub
 

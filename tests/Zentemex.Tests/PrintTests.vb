@@ -136,10 +136,12 @@ Public Class PrintTests
 
     <Fact>
     Public Sub PreviewPrintsAndSavesButNotInTheDemo()
-        OpenWithProgram()
+        Dim Dir As String = Path.GetTempPath & "tpreview" & Guid.NewGuid.ToString("N")
+        Directory.CreateDirectory(Dir)
+        OpenWithProgram("SavePDFDirectory=" & Dir, True)
         Dim Keys As Integer = Query("Select * from History").Rows.Count
         Dim Before As DateTime = Now.AddSeconds(-1)
-        Answer(Sub() FBase.PBPrint.PerformClick(), PrintScreen("PBPreview"),
+        Answer(Sub() FBase.PBPrint.PerformClick(), PrintScreen("PBPreview"), Press("OK"),
                Sub(F As Form)
                    Dim V As FmPreview = F
                    Assert.True(V.Viewer1.PageCount > 0)
@@ -148,7 +150,12 @@ Public Class PrintTests
                                                        V.Close()
                                                    End Sub))
                End Sub, PrintOK)
-        AssertProgram(Printed(Before))
+        Dim Text As String = Printed(Before)
+        AssertProgram(Text)
+        Assert.Contains("Sit tall with your back against the chair", Text)   ' the topic's own print job
+        Text = PdfText(Directory.GetFiles(Dir, "*Smith.pdf").Single)
+        AssertProgram(Text)
+        Assert.Contains("Sit tall with your back against the chair", Text)   ' the topic, merged after the exercises
         Assert.Equal(Keys + 1, Query("Select * from History").Rows.Count)
 
         OpenWithProgram()
