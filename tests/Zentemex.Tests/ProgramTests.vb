@@ -312,6 +312,16 @@ Public Class ProgramTests
         Assert.Equal(2, FBase.Exercises.GetCount)
         Assert.True(TargethWndFlag)
         Assert.Equal(New IntPtr(4242), TargethWnd)
+        ' A second start hands "E1,E2" to this copy's main window as WM_COPYDATA (Module1.Main); Mono's
+        ' XplatUI.SendMessage delivers the message to the window's WndProc by its handle.
+        FBase.ABClear.PerformClick()
+        Dim CD As New PIC.CopyData With {.lpData = Runtime.InteropServices.Marshal.StringToHGlobalAuto("E1,E2"), .cbData = 5 * Runtime.InteropServices.Marshal.SystemDefaultCharSize}
+        Dim LParam As IntPtr = Runtime.InteropServices.Marshal.AllocHGlobal(Runtime.InteropServices.Marshal.SizeOf(CD))
+        Runtime.InteropServices.Marshal.StructureToPtr(CD, LParam, False)
+        Dim M As Message = Message.Create(FBase.Handle, PIC.WM_COPYDATA, New IntPtr(4343), LParam)
+        GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethod("SendMessage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static, Nothing, {GetType(Message).MakeByRefType}, Nothing).Invoke(Nothing, {M})
+        Assert.Equal({"Cervical rotation stretch", "Cervical retraction isometric"}, Program)
+        Assert.Equal(New IntPtr(4343), TargethWnd)
         FBase.Dispose()
     End Sub
 
