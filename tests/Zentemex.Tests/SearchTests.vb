@@ -254,7 +254,8 @@ Public Class SearchTests
                                                           Ctl(Of Button)(F, "PBDown").PerformClick()
                                                           Ctl(Of Button)(F, "PBOk").PerformClick()
                                                       End Sub)
-        Assert.Equal({"Body Area", "Protocols", "Ed. Topics", "Find", "Favorites", "Client History "}, TabNames())
+        Assert.Equal({"Body Area", "Protocols", "Ed. Topics", "Find", "Favorites", "Client History ", "More Exercises from ElteTo   ", "Client Reimbursement   ",
+                      "More Exercises from Fitsysco   ", "Learn How to Use Exercise Pro V6       "}, TabNames())
         Assert.False(CBool(Query("select VisibleFlag from Tabs where TabId = -19").Rows(0)(0)))
     End Sub
 
