@@ -56,7 +56,7 @@ Partial Friend Class FmBase
                 End If
                 Dim dOldestDate As Date = CDate("1/1/2100")
                 Dim iCount As Short = 0
-                Dim fa As String() = System.IO.Directory.GetFiles(sFile, "Backup*.mdb")
+                Dim fa As String() = System.IO.Directory.GetFiles(sFile, "backup*.mdb")
                 For Each strFile As String In fa
                     Dim dModified As Date
                     ' Only backup1, backup2 and backup3 are counted; once all three exist, the one

@@ -58,6 +58,14 @@ Public Class AdminTests
         Assert.Equal("U", GlobalUserType)
         Assert.NotSame(First, FBase)
         Assert.True(FBase.Visible)
+        ' Two more exits with the backup due write backup2 and backup3 beside backup1.
+        For Each N As Integer In {2, 3}
+            SetReg("Backup", Now.AddDays(-1))
+            FBase.ABLogout.PerformClick()
+            Pump()
+            Assert.True(File.Exists(DBMPath & "backup/backup" & N & ".mdb"))
+            LogIn("bob", "b2")
+        Next
         FBase.Dispose()
     End Sub
 
