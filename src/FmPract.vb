@@ -201,8 +201,9 @@ ErrHandler:
 		Sele = "Delete from Practitioner Where Practitioner_Code = " & CStr(DsPractitioner.Fields("Practitioner_Code").value)
 		DC.Execute(Sele)
 		DsPractitioner.Requery()
-		' The item is removed after the requery so the list and recordset stay in the same order.
-		LBPract.Items.RemoveAt(LBPract.SelectedIndex)
+		' The list is filled again from the re-sorted recordset, so both stay in the same order.
+		LBPract.Items.Clear()
+		FmPract_Load(Me, New System.EventArgs())
 		System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
 		DeleteFlag = False
 	End Sub

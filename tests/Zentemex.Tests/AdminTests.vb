@@ -132,19 +132,25 @@ Public Class AdminTests
                                                                                                      Texts.AddRange(Answer(Sub() Fill("Dr Who", "bad@")(A), Press("OK")))
                                                                                                      Fill("Dr Who", "who@example.com")(A)
                                                                                                  End Sub)
+                                                            Answer(Sub() P.PBAdd.PerformClick(), Fill("Zoe", ""))
                                                             P.LBPract.SelectedIndex = 1
                                                             Answer(Sub() P.PBEdit.PerformClick(), Fill("Dr Watson", ""))
-                                                            P.LBPract.SelectedIndex = 0
+                                                            P.LBPract.SelectedIndex = 2
                                                             Answer(Sub() P.PBDelete.PerformClick(), Press("Yes"))
+                                                            ' After the delete, Edit opens the person selected.
+                                                            P.LBPract.SelectedItem = "Pat Therapist"
+                                                            Answer(Sub() P.PBEdit.PerformClick(), Sub(A As Form)
+                                                                                                      Texts.Add(CType(A, FmAddPra).EnEmail.Text)
+                                                                                                      Fill("Pat Smith", "pat@example.com")(A)
+                                                                                                  End Sub)
                                                             P.PBCancel.PerformClick()
                                                         End Sub)
-        Assert.Equal({"If you decide to enter an email address it must be valid."}, Texts)
-        Dim T As DataTable = Query("Select Practitioner_Name, Email, Office_Code from Practitioner")
-        Assert.Equal(1, T.Rows.Count)
-        Assert.Equal("Dr Watson", T.Rows(0)(0))
-        Assert.Equal("", T.Rows(0)(1) & "")
-        Assert.Equal("MASTER", T.Rows(0)(2))
-        Assert.Equal(1, DsPractitioner.RecordCount)
+        Assert.Equal({"If you decide to enter an email address it must be valid.", "pat.therapist@example.com"}, Texts)
+        Dim T As DataTable = Query("Select Practitioner_Name, Email, Office_Code from Practitioner order by Practitioner_Name")
+        Assert.Equal(2, T.Rows.Count)
+        Assert.Equal({"Dr Watson", "", "MASTER"}, T.Rows(0).ItemArray.Select(Function(X) X & ""))
+        Assert.Equal({"Pat Smith", "pat@example.com"}, {T.Rows(1)(0), T.Rows(1)(1)})
+        Assert.Equal(2, DsPractitioner.RecordCount)
         FBase.Dispose()
     End Sub
 
