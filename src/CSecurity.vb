@@ -155,13 +155,17 @@ Public NotInheritable Class CSecurity
             Exit Function
         End If
 
+        ' The copy's fields are kept and put back on each refusal, so a refused code changes nothing.
+        Dim OldSerial As String = SerialNumber, OldExpire As Date = ExpireDate, OldModules As ULong = Modules, OldVersion As Short = Version
         SerialNumber = GetSerial(Result)
         ExpireDate = GetExpireDate(Result)
         If ExpireDate = Date.MinValue Then
+            SerialNumber = OldSerial : ExpireDate = OldExpire
             Register = False
             Exit Function
         ElseIf ExpireDate <> "1/1/1900" And Now > ExpireDate Then
             MsgBox("This demonstration copy of " & Title & " expired on " & Format(ExpireDate, "short date") & ". Contact " & GetReg("Supplier", "ElteTo Systems, Inc.") & " at " & GetReg("SupplierPhone", "(800)555-0199") & " to order.", MsgBoxStyle.OkOnly, Title)
+            SerialNumber = OldSerial : ExpireDate = OldExpire
             Register = False
             Exit Function
         ElseIf ExpireDate <> "1/1/1900" And Now <= ExpireDate Then
@@ -171,6 +175,7 @@ Public NotInheritable Class CSecurity
         Modules = GetModules(Result)
         Version = GetVersion()
         If Not VerifyCode(Result) Then
+            SerialNumber = OldSerial : ExpireDate = OldExpire : Modules = OldModules : Version = OldVersion
             Register = False
             Exit Function
         End If

@@ -578,6 +578,8 @@ Public Class AdminTests
     Public Sub RegistrationRefusesEveryCode()
         Start()
         Security.Demo = True
+        ' A made-up code long enough to be read as a serial number and expiry.
+        Dim Made As String = "0123-4567-89AB-CDEF-0123-4567-89AB-CDEF"
         Dim Texts As New List(Of String)
         Dim Code = Sub(R As FmSerial, C As String)
                        R.EnCode.Text = C
@@ -588,17 +590,22 @@ Public Class AdminTests
                                                           Assert.Contains("demonstration copy", R.Label1.Text)
                                                           Code(R, "")
                                                           Code(R, "ABCD-1234-EFGH")
+                                                          Code(R, Made)
                                                           R.PBCancel.PerformClick()
                                                       End Sub)
+        ' A refused code leaves the copy's serial number and expiry as they were.
+        Assert.Equal("", Security.SerialNumber)
+        Assert.Equal(#1/1/1900#, Security.ExpireDate)
         Answer(Sub() FBase.ABRegNewMod.PerformClick(), Sub(F As Form)
                                                            Dim R As FmSerial = F
                                                            Assert.Equal("Enter your registration code to activate your additional module(s).", R.Label1.Text)
                                                            Code(R, "1234")
+                                                           Code(R, Made)
                                                            R.PBCancel.PerformClick()
                                                        End Sub)
         Assert.Equal("A registration code must be entered.", Texts(0))
-        Assert.StartsWith("Invalid Code.", Texts(1))
-        Assert.StartsWith("Invalid Code.", Texts(2))
+        Assert.Equal(5, Texts.Count)
+        Assert.All(Texts.Skip(1), Sub(T) Assert.StartsWith("Invalid Code.", T))
         Assert.True(Security.Demo)
         FBase.Dispose()
     End Sub
