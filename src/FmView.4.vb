@@ -527,12 +527,6 @@ ErrorHandler:
 
         CancelFlag = True
 
-        'if a different language was initially selected, rechange
-
-        If StartLanguage > -1 And StartLanguage <> CMLanguage.SelectedIndex Then
-            Exercise.Language_Code = StartLanguage
-        End If
-
         'Manage Translation Screen Here
 
         If GetReg("Translate", "False") = "True" Then
@@ -546,6 +540,11 @@ ErrorHandler:
             If Not DsTranslate Is Nothing Then DsTranslate.Close()
         End If
 
+        'if a different language was initially selected, rechange (after the translation is saved)
+
+        If StartLanguage > -1 And StartLanguage <> CMLanguage.SelectedIndex Then
+            Exercise.Language_Code = StartLanguage
+        End If
 
         Me.Close()
 

@@ -297,6 +297,13 @@ Public Class ExerciseTests
                                 V.PBCancel.PerformClick()
                             End Sub))
         Assert.Equal({"Siéntese derecho.", Text(1)("Exercise_Text"), "repeticiones"}, Shown)
+        ' Cancel saves the translation typed, here of exercise 2, the one left.
+        Answer(Sub() FBase.ABTranslate.PerformClick(),
+            Work(Of FmView)(Sub(V)
+                                V.EnText.Text = "Lleve el mentón hacia atrás."
+                                V.PBCancel.PerformClick()
+                            End Sub))
+        Assert.Equal("Lleve el mentón hacia atrás.", Query("select Exercise_Text from Exercise_Text where Exercise_Code = 'E' and Exercise_Counter = 2 and Language_Code = 1").Rows(0)(0))
     End Sub
 
     ' Sends a mouse event (Down, Move or Up) to a control at X, Y.
