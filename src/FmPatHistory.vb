@@ -69,7 +69,7 @@ Err_Renamed:
 			SaveFile.Title = "Specify where to save the archive file:"
 			SaveFile.ValidateNames = True
 			
-			SaveFile.ShowDialog()
+			If SaveFile.ShowDialog() = DialogResult.Cancel Then GoTo Exit_Renamed
 			' An empty file name leaves the form open without closing it.
 			If SaveFile.FileName = "" Then GoTo Exit_Renamed
 			

@@ -140,6 +140,15 @@ Public Class HistoryTests
     Public Sub ArchiveMovesTheDateRangeToAFileAndRestoreBringsItBack()
         Start()
         Dim Archive As String = Folder & "Archive.dat"
+        ' A cancelled save dialog archives nothing.
+        Answer(Sub() FBase.ABPatientHistory.PerformClick(),
+               Sub(F As Form)
+                   Find(Of UltraDateTimeEditor)(F, "EnStart").Value = #3/1/2024#
+                   Find(Of UltraDateTimeEditor)(F, "EnEnd").Value = #3/5/2024#
+                   Later(F, "PBOk", True)
+               End Sub, Press("Cancel"))
+        Assert.Equal(1, Query("select * from History where Last_Name = 'Smith'").Rows.Count)
+        Assert.Equal(2, Query("select * from History_Detail where History_Key = 1").Rows.Count)
         Answer(Sub() FBase.ABPatientHistory.PerformClick(),
                Sub(F As Form)
                    Find(Of UltraDateTimeEditor)(F, "EnStart").Value = #3/1/2024#
