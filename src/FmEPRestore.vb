@@ -110,8 +110,10 @@ Friend Class FmEPRestore
 					BackRecordSet.MoveNext()
 				End If 
 				If RecordSet.EOF And Not BackRecordSet.EOF Then
-					LBList.Items.Add(Trim(BackRecordSet.Fields("Exercise_Short_Description").Value) & " - " & Trim(BackRecordSet.Fields("Exercise_Description").Value) & Space(100) & Str(BackRecordSet.Fields(0).Value))
-					Exit Do
+					Do While Not BackRecordSet.EOF
+						LBList.Items.Add(Trim(BackRecordSet.Fields("Exercise_Short_Description").Value) & " - " & Trim(BackRecordSet.Fields("Exercise_Description").Value) & Space(100) & Str(BackRecordSet.Fields(0).Value))
+						BackRecordSet.MoveNext()
+					Loop 
 				End If 
 			Loop 
 		End If 

@@ -236,16 +236,20 @@ Public Class HistoryTests
     Public Sub DeletedProtocolIsRestoredFromTheBackup()
         Start()
         Directory.CreateDirectory(Folder & "backup")
+        Exec("insert into Exercise (Exercise_Counter, Exercise_Code, Exercise_Short_Description, Exercise_Description) values (2, 'P', 'Knee', 'Knee protocol'), (3, 'P', 'Hip', 'Hip protocol')")
         File.Copy(Folder & "velviza4.mdb", Folder & "backup/velviza4.mdb")
         Exec("delete from Exercise where Exercise_Code = 'P'")
         Exec("delete from Protocol")
+        Dim Listed As String() = Nothing
         Dim Texts = Answer(Sub() FBase.ABRestoreProt.PerformClick(),
                            Sub(F As Form)
                                Dim L = Find(Of ListBox)(F, "LBList")
-                               Assert.StartsWith("Neck - Neck pain protocol", L.Items(0).ToString)
+                               Listed = L.Items.Cast(Of Object).Select(Function(X) Split(X.ToString)(0)).ToArray
                                L.SelectedIndex = 0
                                Later(F, "PBRestore")
                            End Sub, Press("Yes"), Press("OK"))
+        ' Every protocol deleted since the backup is listed.
+        Assert.Equal({"Neck", "Knee", "Hip"}, Listed)
         Assert.Equal("Successfully restored data.", Texts.Last)
         Assert.Equal("Neck pain protocol", Query("select Exercise_Description from Exercise where Exercise_Code = 'P' and Exercise_Counter = 1").Rows(0)(0))
         Assert.Equal(3, Query("select * from Protocol where Protocol_Counter = 1").Rows.Count)
