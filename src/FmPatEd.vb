@@ -304,6 +304,8 @@ ErrorHandler:
         Next MenuLang
 
         Dim CTopicP As New CTopic(ViewStand)
+        ' The editor's own file is printed, as a new topic has no Standard_Text row until it closes.
+        CTopicP.FileName = System.IO.Path.GetFileNameWithoutExtension(FileName)
 
         CTopicP.Language_Code = CurLang
         CTopicP.Print(True, TXMain, "")

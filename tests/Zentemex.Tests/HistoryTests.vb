@@ -259,6 +259,7 @@ Public Class HistoryTests
     Public Sub TopicIsWrittenFoundViewedExportedAndDeleted()
         Dim P = Start("TPEducationTopics")
         Dim Texts As New List(Of String)
+        Dim Before As DateTime = Now
         Answer(Sub() FBase.ABNewPatEd.PerformClick(),
                Sub(F As Form)
                    Find(Of TextBox)(F, "EnName").Text = "Shoulder care"
@@ -267,10 +268,17 @@ Public Class HistoryTests
                           Sub(E As Form)
                               Find(Of TXTextControl.TextControl)(E, "TXMain").Text = "Keep your shoulders relaxed and down."
                               Texts.AddRange(Answer(Sub() MenuItem(E.Menu.MenuItems, "Save").PerformClick(), Press("OK")))
-                              E.Close()
+                              ' The new topic prints before its editor has closed (printing closes it).
+                              Try
+                                  Answer(Sub() MenuItem(E.Menu.MenuItems, "Print...").PerformClick(), Accept)
+                              Catch Ex As Exception
+                                  Texts.Add(Ex.Message)
+                                  E.Close()
+                              End Try
                           End Sub)
                End Sub)
         Assert.Equal({"Education Topic Saved."}, Texts)
+        Assert.Contains("Keep your shoulders relaxed", Printed(Before, "Keep your shoulders relaxed"))
         Assert.Equal("PE00002", Query("select FileName from Standard_Text where Description = 'Shoulder care'").Rows(0)(0))
 
         Dim LB = AllControls(P).OfType(Of ListBox).First
