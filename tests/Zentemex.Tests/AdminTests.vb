@@ -58,6 +58,14 @@ Public Class AdminTests
         Assert.Equal("U", GlobalUserType)
         Assert.NotSame(First, FBase)
         Assert.True(FBase.Visible)
+        ' Two more exits with the backup due write backup2 and backup3 beside backup1.
+        For Each N As Integer In {2, 3}
+            SetReg("Backup", Now.AddDays(-1))
+            FBase.ABLogout.PerformClick()
+            Pump()
+            Assert.True(File.Exists(DBMPath & "backup/backup" & N & ".mdb"))
+            LogIn("bob", "b2")
+        Next
         FBase.Dispose()
     End Sub
 
@@ -124,19 +132,25 @@ Public Class AdminTests
                                                                                                      Texts.AddRange(Answer(Sub() Fill("Dr Who", "bad@")(A), Press("OK")))
                                                                                                      Fill("Dr Who", "who@example.com")(A)
                                                                                                  End Sub)
+                                                            Answer(Sub() P.PBAdd.PerformClick(), Fill("Zoe", ""))
                                                             P.LBPract.SelectedIndex = 1
                                                             Answer(Sub() P.PBEdit.PerformClick(), Fill("Dr Watson", ""))
-                                                            P.LBPract.SelectedIndex = 0
+                                                            P.LBPract.SelectedIndex = 2
                                                             Answer(Sub() P.PBDelete.PerformClick(), Press("Yes"))
+                                                            ' After the delete, Edit opens the person selected.
+                                                            P.LBPract.SelectedItem = "Pat Therapist"
+                                                            Answer(Sub() P.PBEdit.PerformClick(), Sub(A As Form)
+                                                                                                      Texts.Add(CType(A, FmAddPra).EnEmail.Text)
+                                                                                                      Fill("Pat Smith", "pat@example.com")(A)
+                                                                                                  End Sub)
                                                             P.PBCancel.PerformClick()
                                                         End Sub)
-        Assert.Equal({"If you decide to enter an email address it must be valid."}, Texts)
-        Dim T As DataTable = Query("Select Practitioner_Name, Email, Office_Code from Practitioner")
-        Assert.Equal(1, T.Rows.Count)
-        Assert.Equal("Dr Watson", T.Rows(0)(0))
-        Assert.Equal("", T.Rows(0)(1) & "")
-        Assert.Equal("MASTER", T.Rows(0)(2))
-        Assert.Equal(1, DsPractitioner.RecordCount)
+        Assert.Equal({"If you decide to enter an email address it must be valid.", "pat.therapist@example.com"}, Texts)
+        Dim T As DataTable = Query("Select Practitioner_Name, Email, Office_Code from Practitioner order by Practitioner_Name")
+        Assert.Equal(2, T.Rows.Count)
+        Assert.Equal({"Dr Watson", "", "MASTER"}, T.Rows(0).ItemArray.Select(Function(X) X & ""))
+        Assert.Equal({"Pat Smith", "pat@example.com"}, {T.Rows(1)(0), T.Rows(1)(1)})
+        Assert.Equal(2, DsPractitioner.RecordCount)
         FBase.Dispose()
     End Sub
 
@@ -564,6 +578,8 @@ Public Class AdminTests
     Public Sub RegistrationRefusesEveryCode()
         Start()
         Security.Demo = True
+        ' A made-up code long enough to be read as a serial number and expiry.
+        Dim Made As String = "0123-4567-89AB-CDEF-0123-4567-89AB-CDEF"
         Dim Texts As New List(Of String)
         Dim Code = Sub(R As FmSerial, C As String)
                        R.EnCode.Text = C
@@ -574,17 +590,22 @@ Public Class AdminTests
                                                           Assert.Contains("demonstration copy", R.Label1.Text)
                                                           Code(R, "")
                                                           Code(R, "ABCD-1234-EFGH")
+                                                          Code(R, Made)
                                                           R.PBCancel.PerformClick()
                                                       End Sub)
+        ' A refused code leaves the copy's serial number and expiry as they were.
+        Assert.Equal("", Security.SerialNumber)
+        Assert.Equal(#1/1/1900#, Security.ExpireDate)
         Answer(Sub() FBase.ABRegNewMod.PerformClick(), Sub(F As Form)
                                                            Dim R As FmSerial = F
                                                            Assert.Equal("Enter your registration code to activate your additional module(s).", R.Label1.Text)
                                                            Code(R, "1234")
+                                                           Code(R, Made)
                                                            R.PBCancel.PerformClick()
                                                        End Sub)
         Assert.Equal("A registration code must be entered.", Texts(0))
-        Assert.StartsWith("Invalid Code.", Texts(1))
-        Assert.StartsWith("Invalid Code.", Texts(2))
+        Assert.Equal(5, Texts.Count)
+        Assert.All(Texts.Skip(1), Sub(T) Assert.StartsWith("Invalid Code.", T))
         Assert.True(Security.Demo)
         FBase.Dispose()
     End Sub

@@ -140,6 +140,15 @@ Public Class HistoryTests
     Public Sub ArchiveMovesTheDateRangeToAFileAndRestoreBringsItBack()
         Start()
         Dim Archive As String = Folder & "Archive.dat"
+        ' A cancelled save dialog archives nothing.
+        Answer(Sub() FBase.ABPatientHistory.PerformClick(),
+               Sub(F As Form)
+                   Find(Of UltraDateTimeEditor)(F, "EnStart").Value = #3/1/2024#
+                   Find(Of UltraDateTimeEditor)(F, "EnEnd").Value = #3/5/2024#
+                   Later(F, "PBOk", True)
+               End Sub, Press("Cancel"))
+        Assert.Equal(1, Query("select * from History where Last_Name = 'Smith'").Rows.Count)
+        Assert.Equal(2, Query("select * from History_Detail where History_Key = 1").Rows.Count)
         Answer(Sub() FBase.ABPatientHistory.PerformClick(),
                Sub(F As Form)
                    Find(Of UltraDateTimeEditor)(F, "EnStart").Value = #3/1/2024#
@@ -227,16 +236,20 @@ Public Class HistoryTests
     Public Sub DeletedProtocolIsRestoredFromTheBackup()
         Start()
         Directory.CreateDirectory(Folder & "backup")
+        Exec("insert into Exercise (Exercise_Counter, Exercise_Code, Exercise_Short_Description, Exercise_Description) values (2, 'P', 'Knee', 'Knee protocol'), (3, 'P', 'Hip', 'Hip protocol')")
         File.Copy(Folder & "velviza4.mdb", Folder & "backup/velviza4.mdb")
         Exec("delete from Exercise where Exercise_Code = 'P'")
         Exec("delete from Protocol")
+        Dim Listed As String() = Nothing
         Dim Texts = Answer(Sub() FBase.ABRestoreProt.PerformClick(),
                            Sub(F As Form)
                                Dim L = Find(Of ListBox)(F, "LBList")
-                               Assert.StartsWith("Neck - Neck pain protocol", L.Items(0).ToString)
+                               Listed = L.Items.Cast(Of Object).Select(Function(X) Split(X.ToString)(0)).ToArray
                                L.SelectedIndex = 0
                                Later(F, "PBRestore")
                            End Sub, Press("Yes"), Press("OK"))
+        ' Every protocol deleted since the backup is listed.
+        Assert.Equal({"Neck", "Knee", "Hip"}, Listed)
         Assert.Equal("Successfully restored data.", Texts.Last)
         Assert.Equal("Neck pain protocol", Query("select Exercise_Description from Exercise where Exercise_Code = 'P' and Exercise_Counter = 1").Rows(0)(0))
         Assert.Equal(3, Query("select * from Protocol where Protocol_Counter = 1").Rows.Count)
@@ -246,6 +259,7 @@ Public Class HistoryTests
     Public Sub TopicIsWrittenFoundViewedExportedAndDeleted()
         Dim P = Start("TPEducationTopics")
         Dim Texts As New List(Of String)
+        Dim Before As DateTime = Now
         Answer(Sub() FBase.ABNewPatEd.PerformClick(),
                Sub(F As Form)
                    Find(Of TextBox)(F, "EnName").Text = "Shoulder care"
@@ -254,10 +268,17 @@ Public Class HistoryTests
                           Sub(E As Form)
                               Find(Of TXTextControl.TextControl)(E, "TXMain").Text = "Keep your shoulders relaxed and down."
                               Texts.AddRange(Answer(Sub() MenuItem(E.Menu.MenuItems, "Save").PerformClick(), Press("OK")))
-                              E.Close()
+                              ' The new topic prints before its editor has closed (printing closes it).
+                              Try
+                                  Answer(Sub() MenuItem(E.Menu.MenuItems, "Print...").PerformClick(), Accept)
+                              Catch Ex As Exception
+                                  Texts.Add(Ex.Message)
+                                  E.Close()
+                              End Try
                           End Sub)
                End Sub)
         Assert.Equal({"Education Topic Saved."}, Texts)
+        Assert.Contains("Keep your shoulders relaxed", Printed(Before, "Keep your shoulders relaxed"))
         Assert.Equal("PE00002", Query("select FileName from Standard_Text where Description = 'Shoulder care'").Rows(0)(0))
 
         Dim LB = AllControls(P).OfType(Of ListBox).First
