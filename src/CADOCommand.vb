@@ -83,9 +83,12 @@ Public Class CADOCommand
 
         Catch eo As OleDbException
 
-            ' This error code is passed over silently, and the transaction stays open.
+            ' This error code is logged and the transaction is rolled back as well.
             If eo.ErrorCode = -2147467259 Then
-                'Skip
+                Tran.Rollback()
+                Console.WriteLine(eo.Message)
+
+                WriteEvent("CADOCommand.Execute: " & eo.Message & " SQL: " & SQLQ)
             Else
                 ' The rollback undoes every earlier statement the caller ran in Tran, not just
                 ' this one.
@@ -128,7 +131,7 @@ Public Class CADOCommand
             If ex.Message = "ExecuteNonQuery requires the command to have a transaction when the connection assigned to the command is in a pending local transaction.  The Transaction property of the command has not been initialized." Then
 
                 DTrans.Rollback()
-                Execute(SQLQ)
+                Execute(SQLQ, DB2)
 
             Else
 
