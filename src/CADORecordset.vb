@@ -114,6 +114,7 @@ Public Class CADORecordset
 
             Command.Connection = DC
             DA.SelectCommand = Command
+            Ds.Reset()
             DA.Fill(Ds)
 
         Catch ex As Exception
@@ -371,12 +372,25 @@ Public Class CADORecordset
     End Function
 
     ''' <summary>
-    ''' Reruns the last SQLQ on the same connection under the parameterless Open rules.
+    ''' Reruns the last select command on the same connection, with its parameters and transaction.
     ''' </summary>
     Public Sub Requery()
 
         Close()
-        Open(SQLQ, Connection)
+
+        Try
+
+            DA.Fill(Ds)
+
+        Catch ex As Exception
+
+            Console.WriteLine(ex.Message)
+            WriteEvent("CADORecordset.Requery: " & ex.Message & " SQL = " & SQLQ)
+            If DebugFlag = True Then MsgBox(ex.Message)
+
+        End Try
+
+        Row = 0
 
     End Sub
 
