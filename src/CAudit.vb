@@ -30,6 +30,8 @@ Public Class CAudit
 
             End If
 
+            RecData.Close()
+
             ' The date is always formatted as en-US MM/dd/yyyy HH:mm:ss inside # delimiters,
             ' whatever the machine culture.
             SQLQ = "Insert into ClientHistory (Id, CreateDate, Description, UserId, Office_Code) Values (" & Id & ", #" & Now.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.GetCultureInfo("en-US").DateTimeFormat) & "#, '" & DBQuote(S) & "', '" & DBQuote(User) & "', '" & DBQuote(GetReg("Office", "")) & "')"
@@ -63,7 +65,7 @@ Public Class CAudit
 
         If Office <> "" Then
 
-            SQLQ += "and Office = '" & DBQuote(Office.Trim) & "' "
+            SQLQ += "and Office_Code = '" & DBQuote(Office.Trim) & "' "
 
         End If
 
@@ -78,6 +80,8 @@ Public Class CAudit
             RsAudit.MoveNext()
 
         Loop
+
+        RsAudit.Close()
 
 
     End Sub
