@@ -494,7 +494,7 @@ Public Class CExercise
 
         w = t & " " & IIf(LanguageCode = 0, Exercise_Text, Exercise_Text2)
 
-        Do While u < x - 1
+        Do While u < Len(w) - 1
             u += 1
             If w.Substring(u, 1) = Chr(13) Then w = w.Insert(u + 2, t & " ")
         Loop
@@ -592,9 +592,9 @@ Public Class CExercise
         Else
             x += GetTextVal(10, 0)
         End If
-        If Repetitions <= 0 Then
+        If IsNumber(Repetitions) AndAlso CInt(Repetitions) <= 0 Then
             x += ", "
-        ElseIf Repetitions = 1 Then
+        ElseIf Repetitions = "1" Then
             x = x + " " & GetTextVal(11, 0) & " 1 " & GetTextVal(26, 0) & ", "
         Else
             x = x + " " & GetTextVal(11, 0) & " " & Repetitions & " " & GetTextVal(27, 0) & ", "
@@ -691,7 +691,7 @@ Public Class CExercise
             If Len(Trim(Hold_Units)) > 0 Then
                 x = x + GetTextVal(19, 0) & " " & Hold & " " & GetEnglishText(Hold_Units, DsTime) & "." & vbCrLf
             End If
-            If Len(Trim(Rest_Units)) > 0 And Repetitions > 1 Then
+            If Len(Trim(Rest_Units)) > 0 And (Not IsNumber(Repetitions) OrElse CInt(Repetitions) > 1) Then
                 x = x + GetTextVal(20, 0) & " " & Rest & " " & GetEnglishText(Rest_Units, DsTime) & " " & GetTextVal(21, 0) & "." & vbCrLf
             End If
 
@@ -704,7 +704,7 @@ Public Class CExercise
                 End If
                 x += Rate2 & " " & GetEnglishText(Rate_Units, DsTime) & "." & vbCrLf
             End If
-            x = x.Substring(0, Len(x) - 2)
+            If Len(x) > 2 Then x = x.Substring(0, Len(x) - 2)
         End If
         Return x
     End Function
@@ -764,7 +764,7 @@ Public Class CExercise
         u = "SELECT Picture, Exercise.Exercise_Counter, Alignment, Exercise_Short_Description, Exercise_Description, "
         u += "Exercise_Text.Update_Date, Delete_Flag, Language_Code, Exercise_Text, Exercise_Special_Instructions, "
         u += "Weight_Code, Sets, Repetitions, Repetition_Code, Times_Code, Rest, Rest_Code, Hold, Hold_Code, "
-        u += "Rate, Rate2, Rate_Code, Exercise.Exercise_Code, Exercise.Office_Code, CommonName FROM (Exercise LEFT JOIN Picture ON "
+        u += "Rate, Rate2, Rate_Code, Exercise.Exercise_Code, Exercise.Office_Code, CommonName, Exercise_Text.Weight FROM (Exercise LEFT JOIN Picture ON "
         u += "Exercise.Exercise_Counter = Picture.Exercise_Counter and Exercise.Exercise_Code = Picture.Exercise_Code) "
         u += " INNER JOIN Exercise_Text ON Exercise.Exercise_Counter "
         u += "= Exercise_Text.Exercise_Counter and Exercise.Exercise_Code = Exercise_Text.Exercise_Code WHERE Picture_Seq = 0 and "
@@ -775,7 +775,7 @@ Public Class CExercise
             u = "SELECT NULL, Exercise.Exercise_Counter, 'S', Exercise_Short_Description, Exercise_Description, "
             u += "Exercise_Text.Update_Date, Delete_Flag, Language_Code, Exercise_Text, Exercise_Special_Instructions, "
             u += "Weight_Code, Sets, Repetitions, Repetition_Code, Times_Code, Rest, Rest_Code, Hold, Hold_Code, "
-            u += "Rate, Rate2, Rate_Code, Exercise.Exercise_Code, Exercise.Office_Code, CommonName FROM Exercise "
+            u += "Rate, Rate2, Rate_Code, Exercise.Exercise_Code, Exercise.Office_Code, CommonName, Exercise_Text.Weight FROM Exercise "
             u += " INNER JOIN Exercise_Text ON Exercise.Exercise_Counter "
             u += "= Exercise_Text.Exercise_Counter and Exercise.Exercise_Code = Exercise_Text.Exercise_Code WHERE  "
             u += "((Exercise.Exercise_Counter = (" & Exercise_Counter & ")) and Exercise.Exercise_Code = '" & Exercise_Code & "' and Language_Code=0) "
@@ -832,9 +832,10 @@ Public Class CExercise
 
             If Not IsDBNull(t.Fields(11).Value) Then Sets = t.Fields(11).Value.ToString
             If Not IsDBNull(t.Fields(12).Value) Then Repetitions = t.Fields(12).Value.ToString
+            If Not IsDBNull(t.Fields(25).Value) Then Weight = t.Fields(25).Value.ToString
 
-            Repetition_Code = t.Fields(13).Value
             If Not IsDBNull(t.Fields(13).Value) Then
+                Repetition_Code = t.Fields(13).Value
                 DsRep.MoveFirst()
                 Do While Not (DsRep.Fields("Code").Value = Repetition_Code And DsRep.Fields("LanguageCode").Value = Language_Code)
                     DsRep.MoveNext()
@@ -968,6 +969,7 @@ Public Class CExercise
             Loop
             Dr.Close()
         End If
+        t.Close()
 
     End Sub
 
@@ -982,7 +984,7 @@ Public Class CExercise
             u += "Protocol.Update_Date, Delete_Flag, Exercise_Text, Exercise_Special_Instructions, "
             u += "Weight_Code, Sets, Repetitions, Repetition_Code, Times_Code, Rest, Rest_Code, Hold, Hold_Code, "
             u += "Rate, Rate2, Rate_Code, Exercise.Exercise_Code, Exercise.Office_Code, CommonName, Exercise_Seq, "
-            u += "Program FROM (Exercise LEFT JOIN Picture ON "
+            u += "Program, Protocol.Weight FROM (Exercise LEFT JOIN Picture ON "
             u += "Exercise.Exercise_Counter = Picture.Exercise_Counter and Exercise.Exercise_Code = Picture.Exercise_Code) "
             u += "INNER JOIN Protocol ON Exercise.Exercise_Counter "
             u += "= Protocol.Exercise_Counter and Exercise.Exercise_Code = Protocol.Exercise_Code "
@@ -1035,9 +1037,10 @@ Public Class CExercise
 
             If Not IsDBNull(t.Fields(10).Value) Then Sets = t.Fields(10).Value.ToString
             If Not IsDBNull(t.Fields(11).Value) Then Repetitions = t.Fields(11).Value.ToString
+            If Not IsDBNull(t.Fields(26).Value) Then Weight = t.Fields(26).Value.ToString
 
-            Repetition_Code = t.Fields(12).Value
             If Not IsDBNull(t.Fields(12).Value) Then
+                Repetition_Code = t.Fields(12).Value
                 DsRep.MoveFirst()
                 Do While Not (DsRep.Fields("Code").Value = Repetition_Code And DsRep.Fields("LanguageCode").Value = Language_Code)
                     DsRep.MoveNext()
@@ -1126,6 +1129,11 @@ Public Class CExercise
         Catch ex As Exception
             MsgBox("A fatal error has occured in the application. Unable to perform this action. For more details please see the windows application event log. It is recommended that you restart your application.", vbOKOnly, Security.Title)
             WriteEvent("SQL: " & u & " Fatal Error: " & ex.Message & " " & ex.StackTrace)
+        Finally
+            Try
+                t.Close()
+            Catch
+            End Try
         End Try
 
     End Sub
@@ -1172,7 +1180,7 @@ Public Class CExercise
                 u = u & Str(Repetitions) & ", " & Repetition_Code & ", "
                 u = u & Times_Code & ", '" & Replace(Weight, "'", "''") & "', " & Weight_Code & ", "
                 u = u & SqlNumber(Rest) & ", " & Rest_Code & ", " & SqlNumber(Hold) & ", "
-                u = u & Hold_Code & ", '" & Update_Date & "', " & "0, " & SqlNumber(RateVal)
+                u = u & Hold_Code & ", #" & Update_Date.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.GetCultureInfo("en-US").DateTimeFormat) & "#, " & "0, " & SqlNumber(RateVal)
                 u = u & ", " & SqlNumber(Rate2) & ", " & Rate_Code & ")"
                 DC.Execute(u)
             Catch ex As Exception
@@ -1188,8 +1196,8 @@ Public Class CExercise
                 u = u & "Times_Code = " & Times_Code & ", Weight = '" & Replace(Weight, "'", "''") & "', "
                 u = u & "Weight_Code = " & Weight_Code & ", Rest = " & SqlNumber(Rest) & ", "
                 u = u & "Rest_Code = " & Rest_Code & ", Hold = " & SqlNumber(Hold) & ", "
-                u = u & "Hold_Code = " & Hold_Code & ", Update_Date = '" & Update_Date
-                u = u & "', Rate = " & SqlNumber(RateVal) & ", Rate2 = " & SqlNumber(Rate2) & ", Rate_Code = "
+                u = u & "Hold_Code = " & Hold_Code & ", Update_Date = #" & Update_Date.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.GetCultureInfo("en-US").DateTimeFormat)
+                u = u & "#, Rate = " & SqlNumber(RateVal) & ", Rate2 = " & SqlNumber(Rate2) & ", Rate_Code = "
                 u = u & Rate_Code & " Where Language_Code = 0 And Exercise_Counter = " & Exercise_Counter
                 u = u & " and Exercise_Code = '" & Exercise_Code & "'"
                 DC.Execute(u)
@@ -1211,7 +1219,7 @@ Public Class CExercise
             u = u & "Exercise_Text, Exercise_Special_Instructions, Update_Date) Values ("
             u = u & Exercise_Counter & ", '" & Exercise_Code & "', "
             u = u & LanguageCode & ", '" & DBQuote(Exercise_Text2) & "', '"
-            u = u & DBQuote(Exercise_Special_Instructions2) & "', '" & Update_Date & "')"
+            u = u & DBQuote(Exercise_Special_Instructions2) & "', #" & Update_Date.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.GetCultureInfo("en-US").DateTimeFormat) & "#)"
             Try
                 DC.Execute(u)
             Catch ex As Exception
@@ -1235,6 +1243,7 @@ Public Class CExercise
                 u = u & ProtNum.ToString & " and Exercise_Seq = " & Seq.ToString
                 t.Open(u, DB, False)
                 If t.EOF Then
+                    t.Close()
                     u = "Select Exercise_Text, Exercise_Special_Instructions from Exercise_Text Where "
                     u = u & "Exercise_Counter = " & Exercise_Counter & " and Exercise_Code = '"
                     u = u & Exercise_Code & "' and Language_Code = " & LangCode
@@ -1254,6 +1263,7 @@ Public Class CExercise
                 Exercise_Text2 = ""
                 Exercise_Special_Instructions2 = ""
             End If
+            t.Close()
             If Left() = True Then
                 Exercise_Text2 = LeftRight(Exercise_Text2)
                 Exercise_Special_Instructions2 = LeftRight(Exercise_Special_Instructions2)
@@ -1358,8 +1368,8 @@ Public Class CExercise
     Public Sub SaveHistory(ByVal Key As Long, ByVal PrintBlank As Boolean, ByVal POrder As Short, ByRef DTrans As OleDb.OleDbTransaction)
         Dim s As New CADORecordset
         Dim s2 As New CADORecordset
-        If IsDBNull(Sets) Then Sets = "0"
-        If IsDBNull(Repetitions) Then Repetitions = "0"
+        If Sets Is Nothing Then Sets = "0"
+        If Repetitions Is Nothing Then Repetitions = "0"
         If IsDBNull(Repetition_Units) Or Repetition_Units = "" Then Repetition_Units = " "
         If IsDBNull(Times_Units) Or Times_Units = "" Then Times_Units = " "
         If IsDBNull(Weight) Or Weight = "" Then Weight = " "
@@ -1652,6 +1662,7 @@ Public Class CExercise
         Else
             GetNextExercise = t.Fields(0).Value
         End If
+        t.Close()
     End Function
     Public Function GetPrevExercise() As Short
         Dim t As New CADORecordset
@@ -1666,6 +1677,7 @@ Public Class CExercise
         Else
             GetPrevExercise = t.Fields(0).Value
         End If
+        t.Close()
     End Function
 
     Private Function SqlNumber(ByVal S As String) As String
@@ -1703,16 +1715,21 @@ Public Class CExercise
         s.Open(v, DB, False)
         If s.EOF Then
             GetColorImage = Nothing
+            s.Close()
         Else
             Try
                 u = t.Load(PicPath & s.Fields("Picture").Value & ".cmp")
             Catch
+                s.Close()
+                t.Dispose()
                 Return Nothing
             End Try
             s.Close()
             GetColorImage = u.ConvertToGdiPlusImage
+            u.Dispose()
             If PicRight = True Then GetColorImage.RotateFlip(System.Drawing.RotateFlipType.RotateNoneFlipX)
         End If
+        t.Dispose()
 
     End Function
     Public Function GetImage() As Drawing.Image

@@ -21,7 +21,12 @@ Namespace Leadtools.Codecs
     End Class
 
     Public Class RasterCodecs
+        Implements IDisposable
         Public ReadOnly Property Options As New CodecsOptions
+
+        ''' <summary>Holds nothing to release.</summary>
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
 
         ''' <summary>Reads the file whatever its extension: the .cmp files written here hold PNG.</summary>
         Public Function Load(fileName As String) As RasterImage

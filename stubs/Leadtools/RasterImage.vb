@@ -66,6 +66,7 @@ Namespace Leadtools
     End Structure
 
     Public Class RasterImageGdiPlusGraphicsContainer
+        Implements IDisposable
         Private ReadOnly _g As Graphics
         Friend Sub New(g As Graphics)
             _g = g
@@ -75,6 +76,9 @@ Namespace Leadtools
                 Return _g
             End Get
         End Property
+        Public Sub Dispose() Implements IDisposable.Dispose
+            _g.Dispose()
+        End Sub
     End Class
 
     ''' <summary>A picture held as a 32-bit ARGB bitmap; BitsPerPixel is the depth it stands for.</summary>
