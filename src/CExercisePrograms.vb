@@ -223,6 +223,7 @@ Public Class CExercisePrograms
 		For I = 0 To List.Count - 1
 			E = List(I)
 			If E.Exercise_Counter = ExerciseCounter And E.Exercise_Code = ExerciseCode Then
+				If I = 0 Then Exit For
 				List.RemoveAt(I)
 				List.Insert(I - 1, E)
 				' Exit For stops the moved item from being found again at its new index and moved
@@ -237,6 +238,7 @@ Public Class CExercisePrograms
         For I = 0 To List.Count - 1
 			E = List(I)
 			If E.Exercise_Counter = ExerciseCounter And E.Exercise_Code = ExerciseCode Then
+				If I = List.Count - 1 Then Exit For
 				List.RemoveAt(I)
 				List.Insert(I + 1, E)
 				' Without Exit For, the item would be found again at I+1 and keep moving down to
