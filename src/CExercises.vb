@@ -107,8 +107,7 @@ Public Class CExercises
 
     ''' <summary>
     ''' ClientGuid and StringHolder are not copied, so the clone keeps their defaults. The group
-    ''' fields point at this object's groups, while List receives whatever each group's Clone
-    ''' returns.
+    ''' fields and List both hold the copy that each group's Clone returns.
     ''' </summary>
     Public Function Clone() As Object Implements System.ICloneable.Clone
         Dim EN As New CExercises
@@ -125,20 +124,20 @@ Public Class CExercises
         EN.Email = Email
         EN.ClientId = ClientId
         If Not PU Is Nothing Then
-            EN.PU = PU
-            EN.List.Add(PU.Clone)
+            EN.PU = CType(PU.Clone, CExercisePrograms)
+            EN.List.Add(EN.PU)
         End If
         If Not PM Is Nothing Then
-            EN.PM = PM
-            EN.List.Add(PM.Clone)
+            EN.PM = CType(PM.Clone, CExercisePrograms)
+            EN.List.Add(EN.PM)
         End If
         If Not PC Is Nothing Then
-            EN.PC = PC
-            EN.List.Add(PC.Clone)
+            EN.PC = CType(PC.Clone, CExercisePrograms)
+            EN.List.Add(EN.PC)
         End If
         If Not PT Is Nothing Then
-            EN.PT = PT
-            EN.List.Add(PT.Clone)
+            EN.PT = CType(PT.Clone, CExercisePrograms)
+            EN.List.Add(EN.PT)
         End If
         Return EN
     End Function
@@ -318,15 +317,15 @@ Public Class CExercises
         Next
     End Sub
     ''' <summary>
-    ''' Only the warm-up result sets Found. When warm-up finds duplicates, main and cool-down are
-    ''' skipped, and the message and refresh happen only in that case.
+    ''' Found is set when any group removes duplicates, and the message and refresh happen only in
+    ''' that case.
     ''' </summary>
     Public Sub RemoveDupExercises(ByVal Prompt As Boolean, ByVal LB As ListBox)
         Dim Found As Boolean = False
 
         If Not PU Is Nothing Then Found = PU.RemoveDupExercises(Prompt)
-        If Not Found And Not PM Is Nothing Then PM.RemoveDupExercises(Prompt)
-        If Not Found And Not PC Is Nothing Then PC.RemoveDupExercises(Prompt)
+        If Not PM Is Nothing AndAlso PM.RemoveDupExercises(Prompt) Then Found = True
+        If Not PC Is Nothing AndAlso PC.RemoveDupExercises(Prompt) Then Found = True
         If Found Then
             MsgBox("Duplicate exercises/topics removed from list.", , Security.Title)
             If Not LB Is Nothing Then RepopulateLB(LB)
@@ -412,7 +411,7 @@ Public Class CExercises
 
         For I = 0 To List.Count - 1
             EP = CType(List(I), Zentemex.CExercisePrograms)
-            For J = 0 To EP.Count
+            For J = 0 To EP.Count - 1
                 If EP.IsExercise(J) Then
                     EX = EP.GetExercise(J)
                     If EX.Qualifier And Not EX.HasPyramids Then
@@ -465,7 +464,7 @@ Public Class CExercises
 
     ''' <summary>
     ''' Writes one History row and the detail rows of every group in one transaction. Returns one
-    ''' more than the key used.
+    ''' more than the key used, or 0 if the history could not be saved.
     ''' </summary>
     Public Function SaveHistory(ByVal PrintBlank As Boolean) As Long
         Dim RS As New CADORecordset
@@ -501,10 +500,13 @@ Public Class CExercises
                 SQL &= "'" & ClientGuid.ToString & "', "
             End If
             SQL &= "False) "
-            DC.Execute(SQL, DTrans)
+            Dim Cmd As New OleDb.OleDbCommand(IIf(GetReg("SQLServer", "False") = "True", DC.ConvertToSQL(SQL), SQL), DB, DTrans)
+            Cmd.ExecuteNonQuery()
         Catch ex As Exception
             WriteEvent("CExercises.SaveHistory: " & ex.Message)
             MsgBox("Error in Save History - " & ex.Message, , Security.Title)
+            DTrans.Rollback()
+            Return 0
         End Try
 
         ' Ctr carries the running position from group to group in U, M, C, T order.
@@ -530,7 +532,13 @@ Public Class CExercises
         Try
             DTrans.Commit()
         Catch ex As Exception
-
+            WriteEvent("CExercises.SaveHistory: " & ex.Message)
+            MsgBox("Error in Save History - " & ex.Message, , Security.Title)
+            Try
+                DTrans.Rollback()
+            Catch
+            End Try
+            Return 0
         End Try
 
         Return I + 1
@@ -577,6 +585,7 @@ Public Class CExercises
             End If
             RS.MoveNext()
         Loop
+        RS.Close()
     End Sub
 
     ''' <summary>
@@ -597,7 +606,7 @@ Public Class CExercises
 
     ''' <summary>
     ''' Builds one PDF of every topic in PT, each starting on a new page. Any exception ends the
-    ''' export without a message, and FileName may then not be written.
+    ''' export with a message, and FileName may then not be written.
     ''' </summary>
     Public Sub ExportTopics(ByVal FileName As String, ByVal ShowDialog As Boolean, ByRef TX As TXTextControl.TextControl, ByRef TX2 As TXTextControl.TextControl)
         Dim I As Short
@@ -659,6 +668,11 @@ Public Class CExercises
             Next I
             TX.Save(FileName, TXTextControl.StreamType.AdobePDF)
         Catch ex As Exception
+            WriteEvent("CExercises.ExportTopics: " & ex.Message)
+            MsgBox("Error in Export Topics - " & ex.Message, , Security.Title)
+        Finally
+            RemoveHandler TX.ImageCreated, AddressOf TXImageCreated
+            RemoveHandler TX2.ImageCreated, AddressOf TXImageCreated
         End Try
     End Sub
 
