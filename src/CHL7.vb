@@ -44,7 +44,7 @@ Public Class CHL7
 
     Public Sub GenerateMsg(FileName As String)
         Dim Msg As String
-        Dim sw As System.IO.StreamWriter
+        Dim sw As System.IO.StreamWriter = Nothing
         Dim Path As String
 
         Path = GetReg("SaveHL7Directory", "")
@@ -53,14 +53,13 @@ Public Class CHL7
         ' Fixed file name, and the writer does not append, so each call replaces the previous
         ' message.
         Path = Path & "NextGenMsg.txt"
-        ' Write failures are caught and ignored, so the caller gets no sign of a missing or
-        ' partial file.
+        ' Write failures are passed on to the caller, and the file is closed either way.
         Try
             sw = New System.IO.StreamWriter(Path, False)
             ' PID|||<Patient ID>||<Last Name>^<First Name>||<Birth Date>
             ' OBR|1|||^Exercise Program|||<Visit Date>|||||||||<provider ID>^<provider last name>^<provider first name>
             ' OBX|1|RP|||<PDF-Generated-File-Name>^^AP^PDF
-            Msg = "MSH|^~\&||^" & PracticeId & "|||20100105||ORU^R01|1|P|2.3|"
+            Msg = "MSH|^~\&||^" & PracticeId & "|||" & Date.Now.ToString("yyyyMMddHHmmss", System.Globalization.CultureInfo.InvariantCulture) & "||ORU^R01|1|P|2.3|"
             sw.WriteLine(Msg)
             ' Values are written as read, so a | or ^ inside a name or ID shifts the HL7 fields.
             Msg = "PID|||" & PatientId & "||" & PatientLastName & "^" & PatientFirstName & "||" & PatientDOB
@@ -72,7 +71,9 @@ Public Class CHL7
             sw.Flush()
             sw.Close()
         Catch ex As Exception
-
+            Throw
+        Finally
+            If sw IsNot Nothing Then sw.Close()
         End Try
     End Sub
 End Class
