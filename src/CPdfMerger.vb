@@ -38,6 +38,6 @@ Public NotInheritable Class CPdfMerger
             outputDocument.Close()
         End Try
 
-        Return memoryStream.GetBuffer()
+        Return memoryStream.ToArray()
     End Function
 End Class
