@@ -378,6 +378,7 @@ Public Class CPicSelect
                         TextBox.Height = Picture.Height - 4
                         F = New Font("Arial", 8)
                         g.DrawString(Exercises.GetTopic(CInt(Picture.Tag)).Description, F, Brushes.Black, TextBox)
+                        F.Dispose()
                         Picture.Image = Img
                         g.Dispose()
                         TTip.SetToolTip(Picture, Exercises.GetTopic(CInt(Picture.Tag)).Description)
@@ -756,11 +757,11 @@ Public Class CPicSelect
         If e.Data.GetData(DataFormats.Text).ToString.Substring(0, 1) = "M" Then 'completely within pic select box.
             MovingExercise = CInt(e.Data.GetData(DataFormats.Text).ToString.Substring(1))
             If MovingExercise = NewPos Then Exit Sub
-            If Exercises.GetExercise(NewPos).Program <> Exercises.GetExercise(MovingExercise).Program Then
+            If NewPos > (Exercises.Count - 1) Or NewPos = -1 Then
+                MsgBox("Exercises must be in order. Blank squares are not allowed.", , Security.Title)
+            ElseIf Exercises.GetExercise(NewPos).Program <> Exercises.GetExercise(MovingExercise).Program Then
                 MsgBox("Unable to move exercises between the warmup, workout and cool down.  Please right click on exercise and choose warmup, workout or cool down.", , Security.Title)
                 Exit Sub
-            ElseIf NewPos > (Exercises.Count - 1) Or NewPos = -1 Then
-                MsgBox("Exercises must be in order. Blank squares are not allowed.", , Security.Title)
             ElseIf Not (Exercises.IsExercise(MovingExercise) And Exercises.IsExercise(NewPos)) Then
                 MsgBox("Topics may not be moved. They will print out at the end of the program.", , Security.Title)
             Else
