@@ -298,9 +298,11 @@ Public Class CRptSettings
             rpt.RptSettings = Me
             rpt.Exercises = Exercises
             ' RptSettings is Me here, so this clears Pictures on this settings object itself.
-            ' Pictures stays False after the call.
+            ' Pictures is set back to its earlier value after the call.
+            Dim SavedPictures As Boolean = Pictures
             rpt.RptSettings.Pictures = False
             Call InsertPages(Page, rptCombined, rpt)
+            Pictures = SavedPictures
         End If
         If rptSite = True Then
             If ColorReports = True Then
@@ -370,8 +372,8 @@ Public Class CRptSettings
             Dim tmpPath As String
             tmpPath = GetSetting("Management Maker", "ManagementMaker", "PicPath", "")
             If File.Exists(tmpPath & Logo) Then
-                System.IO.File.Copy(tmpPath & Logo, PicPath & Logo)
                 Try
+                    System.IO.File.Copy(tmpPath & Logo, PicPath & Logo)
                     RasterImage = Codec.Load(PicPath & Logo)
                 Catch ex As Exception
                     Return Nothing
@@ -379,8 +381,12 @@ Public Class CRptSettings
             Else
                 Return Nothing
             End If
+        Finally
+            Codec.Dispose()
         End Try
-        Return RasterImage.ConvertToGdiPlusImage
+        Dim LogoImage As Image = RasterImage.ConvertToGdiPlusImage
+        RasterImage.Dispose()
+        Return LogoImage
     End Function
 
     ''' <summary>
@@ -498,10 +504,12 @@ Public Class CRptSettings
 
     Public Sub PrintWatermark(ByRef CP As GrapeCity.ActiveReports.Document.Section.Page)
         Dim Path As New System.Drawing.Drawing2D.GraphicsPath
+        Dim Fam As New FontFamily("Arial")
         For i As Integer = 0 To 2
 
-            Path.AddString("Student Use Only", New FontFamily("Arial"), 0, 100, New Point(1, (i + 1) * 250), StringFormat.GenericTypographic)
+            Path.AddString("Student Use Only", Fam, 0, 100, New Point(1, (i + 1) * 250), StringFormat.GenericTypographic)
         Next
+        Fam.Dispose()
         Dim Bmp As Bitmap
         Dim g As Graphics
         If CP.Orientation = GrapeCity.ActiveReports.Document.Section.PageOrientation.Landscape Then
@@ -523,7 +531,11 @@ Public Class CRptSettings
         g.RotateTransform(-45)
         g.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.HighQuality
         ' DrawPath strokes the glyph outlines with a 1-pixel pen and does not fill them.
-        g.DrawPath(New Pen(System.Drawing.Color.Gray, 1), Path)
+        Using WatermarkPen As New Pen(System.Drawing.Color.Gray, 1)
+            g.DrawPath(WatermarkPen, Path)
+        End Using
+        g.Dispose()
+        Path.Dispose()
         If CP.Orientation = GrapeCity.ActiveReports.Document.Section.PageOrientation.Landscape Then
             CP.DrawImage(Bmp, 0, 0, 11, 8.5)
         Else
