@@ -34,6 +34,7 @@ Public Class CSearchDropDown
         Dim W As Integer = 0
         CategoryId = CatId
         G = TP.CreateGraphics
+        Try
         SQL = "Select Name, Exclusive from SearchCategory where CategoryId = " & CategoryId
         RS.Open(SQL, DB, False)
         CB.Name = "CM" & StripName(RS.Fields("Name").Value)
@@ -69,9 +70,15 @@ Public Class CSearchDropDown
             CB.Items.Add(RS2.Fields("Name").Value)
             RS2.MoveNext()
         End While
+        If W + SystemInformation.VerticalScrollBarWidth > CB.Width Then
+            CB.Width = W + SystemInformation.VerticalScrollBarWidth
+        End If
 
         CB.SelectedIndex = 0
         RS2.Close()
+        Finally
+            G.Dispose()
+        End Try
 
         Me.Label = L
         Me.DropDown = CB
