@@ -19,7 +19,11 @@ Public Class CSearchGroup
 
     Public Shadows Sub Clear()
 
-        TP.Controls.Remove(Group)
+        If TP Is Nothing Then
+            If Group.Parent IsNot Nothing Then Group.Parent.Controls.Remove(Group)
+        Else
+            TP.Controls.Remove(Group)
+        End If
 
         MyBase.Clear()
 
@@ -88,7 +92,7 @@ Public Class CSearchGroup
         P = New DataRowComparer()
         System.Array.Sort(D, P)
 
-        If (D.GetUpperBound(0) = 0) Then
+        If (D.Length = 0) Then
             GetSize.Width = 0
             GetSize.Height = 0
             Exit Function
