@@ -743,7 +743,7 @@ Public Class CTab
             Exit Sub
         ElseIf DsExercises Is Nothing Then
             Exit Sub
-        ElseIf Exercises.ExerciseCount > 75 Then
+        ElseIf Exercises.ExerciseCount >= 75 Then
             MsgBox("Unable to add more than 75 exercises to an exercise program.", , security.Title)
             Exit Sub
         End If
@@ -768,7 +768,11 @@ Public Class CTab
         ' A common name of one character or less counts as missing, and the anatomical name is
         ' used.
         If NameType = "C" And DBLen(DsExercises.Fields("CommonName").Value) > 1 Then
-            BForm.LBSelect.Items.Add(DsExercises.Fields("CommonName").Value)
+            If Location = -1 Then
+                BForm.LBSelect.Items.Add(DsExercises.Fields("CommonName").Value)
+            Else
+                BForm.LBSelect.Items.Insert(Location, DsExercises.Fields("CommonName").Value)
+            End If
         Else
             If Location = -1 Then
                 BForm.LBSelect.Items.Add(DsExercises.Fields(0).Value)
@@ -1076,8 +1080,8 @@ ErrorHandler:
             Dim PicTop As Integer = BTop + 39 + 1 + 20
             If A = "V" Then
                 If (T * 0.625) > H Then
-                    T = H * 1.6
                     PicTop = PicTop + (T - (H * 1.6)) \ 2
+                    T = H * 1.6
                 End If
                 IM.Height = T
                 IM.Width = T * 0.625
@@ -1368,6 +1372,7 @@ ErrorHandler:
                             Container = IM.Image.CreateGdiPlusGraphics()
                             G = Container.Graphics
                             G.DrawRectangle(Pens.White, 0, 1, IM.Width - 2, IM.Height - 2)
+                            Container.Dispose()
                         Catch ex As Exception
 
                         End Try
@@ -1391,6 +1396,7 @@ ErrorHandler:
                     Else
                         G.DrawRectangle(Pens.Red, 0, 1, IM.Width - 2, IM.Height - 2)
                     End If
+                    Container.Dispose()
                 Else
                     If IM.Visible Then
                         IM.ForeColor = Color.White
@@ -1399,6 +1405,7 @@ ErrorHandler:
                             Container = IM.Image.CreateGdiPlusGraphics()
                             G = Container.Graphics
                             G.DrawRectangle(Pens.White, 0, 1, IM.Width - 2, IM.Height - 2)
+                            Container.Dispose()
                         Catch ex As Exception
 
                         End Try
@@ -1596,6 +1603,7 @@ ErrorHandler:
         'Moves to the previous set of search pics defined by PicCount
         SelectPicture()
         StartCounter = StartCounter - PicCount
+        If StartCounter < 0 Then StartCounter = 0
         Call PopulatePictures(StartCounter)
         ' Prev is disabled on the first page.
         If StartCounter = 0 Then
@@ -1762,10 +1770,9 @@ skip:
     End Sub
     Private Sub ImPic_MouseDown(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            ' Viewer names are "A" plus the cell number. The last two characters are either two
-            ' digits ("A12") or the letter and one digit ("A5"), and the Else branch handles the
-            ' second case. Only one- and two-digit cell numbers are read here.
-            Dim S As String = eventSender.Name.substring(Len(eventSender.Name) - 2, 2)
+            ' Viewer names are "A" plus the cell number, so everything after the letter is read
+            ' as the cell number.
+            Dim S As String = eventSender.Name.substring(1)
             If IsNumeric(S) Then
                 ' The drag payload is the absolute record index as text.
                 eventSender.DoDragDrop(CStr(StartCounter + CInt(S)), DragDropEffects.Copy)
@@ -1793,7 +1800,7 @@ skip:
     ''' </summary>
     Private Sub ImPic_DblClick(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         If e.Button = Windows.Forms.MouseButtons.Right Then Exit Sub
-        Dim S As String = eventSender.Name.substring(Len(eventSender.Name) - 2, 2)
+        Dim S As String = eventSender.Name.substring(1)
 
         If IsNumeric(S) Then
             MoveSearchRow(StartCounter + CInt(S))
@@ -1806,7 +1813,7 @@ skip:
     End Sub
     Private Sub ImPic_KeyDownEvent(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs)
         If eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Space Then
-            Dim S As String = eventSender.Name.substring(Len(eventSender.Name) - 2, 2)
+            Dim S As String = eventSender.Name.substring(1)
             If IsNumeric(S) Then
                 MoveSearchRow(StartCounter + CInt(S))
             Else
@@ -1849,7 +1856,7 @@ skip:
             ' In picture mode the right-clicked viewer's name holds the cell number, parsed the
             ' same way as in ImPic_MouseDown.
             Dim temp As String = sender.SourceControl.Name
-            temp = temp.Substring(Len(temp) - 2, 2)
+            temp = temp.Substring(1)
             If Not IsNumber(temp) Then
                 temp = temp.Substring(Len(temp) - 1, 1)
             End If
@@ -1877,7 +1884,7 @@ skip:
             Index = LB.SelectedIndex
         Else
             Dim temp As String = mnuItem.GetContextMenu.SourceControl.Name
-            temp = temp.Substring(Len(temp) - 2, 2)
+            temp = temp.Substring(1)
             If Not IsNumber(temp) Then
                 temp = temp.Substring(Len(temp) - 1, 1)
             End If
@@ -1912,7 +1919,7 @@ skip:
             Index = LB.SelectedIndex
         Else
             Dim temp As String = mnuItem.GetContextMenu.SourceControl.Name
-            temp = temp.Substring(Len(temp) - 2, 2)
+            temp = temp.Substring(1)
             If Not IsNumber(temp) Then
                 temp = temp.Substring(Len(temp) - 1, 1)
             End If
@@ -1926,15 +1933,15 @@ skip:
         Loop
 
         ' "All Users" is item 0 and is stored as practitioner -1. Other items are looked up by
-        ' their position in DsPractitioner.
+        ' their position among the DsPractitioner rows with a code above 1.
         If mnuItem.Index = 0 Then
             Code = -1
         Else
             DsPractitioner.MoveFirst()
             i = 0
-            Do While i <> mnuItem.Index - 1
+            Do While DsPractitioner.Fields("Practitioner_Code").value <= 1 Or i <> mnuItem.Index - 1
+                If DsPractitioner.Fields("Practitioner_Code").value > 1 Then i = i + 1
                 DsPractitioner.MoveNext()
-                i = i + 1
             Loop
             Code = DsPractitioner.Fields("Practitioner_Code").value
         End If
@@ -1958,7 +1965,7 @@ skip:
             Index = LB.SelectedIndex
         Else
             temp = mnuItem.GetContextMenu.SourceControl.Name
-            temp = temp.Substring(Len(temp) - 2, 2)
+            temp = temp.Substring(1)
             If Not IsNumber(temp) Then
                 temp = temp.Substring(Len(temp) - 1, 1)
             End If
@@ -1978,9 +1985,13 @@ skip:
             temp = DsExercises.Fields("Exercise_Description").Value
             temp = temp.Substring(1, Len(temp) - 1)
             S = "Update Exercise set Exercise_Description = '" & temp.Replace("'", "''")
-            temp = DsExercises.Fields("CommonName").Value
-            temp = temp.Substring(1, Len(temp) - 1)
-            S = S & "', CommonName = '" & temp.Replace("'", "''") & "' where "
+            S = S & "'"
+            If Not IsDBNull(DsExercises.Fields("CommonName").Value) Then
+                temp = DsExercises.Fields("CommonName").Value
+                temp = temp.Substring(1, Len(temp) - 1)
+                S = S & ", CommonName = '" & temp.Replace("'", "''") & "'"
+            End If
+            S = S & " where "
             S = S & "Exercise_Counter = " & DsExercises.Fields("Exercise_Counter").Value
             S = S & " and Exercise_Code = '" & ("" & DsExercises.Fields("Exercise_Code").Value).Replace("'", "''") & "'"
         Else
