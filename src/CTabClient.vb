@@ -8,7 +8,7 @@ Imports Infragistics.Win.UltraWinEditors
 ''' <summary>
 ''' Client History tab, with every control built in code. The tree holds one root node per saved
 ''' program, whose Tag is its History_Key. Its children are tagged Exercise_Code &amp;
-''' Exercise_Counter &amp; "|" &amp; picture name, or "P" &amp; ProgramOrder &amp; Text_Counter
+''' Exercise_Counter &amp; "|" &amp; picture name, or "P" &amp; Text_Counter
 ''' &amp; "|" for standard text. Picture list items and IM.Tag append "|" &amp; History_Key, so
 ''' "A12|PIC|345" means code A, counter 12, picture PIC, program 345.
 ''' </summary>
@@ -574,7 +574,7 @@ Public Class CTabClient
     ''' </summary>
     Public Sub MoveSearchRow(ByVal S As String, Optional ByVal Location As Int16 = -1) Implements ITab.MoveSearchRow
         Dim DsTemp As New CADORecordset
-        If Exercises.ExerciseCount > 75 Then
+        If Exercises.ExerciseCount >= 75 Then
             MsgBox("Unable to add more than 75 exercises to an exercise program.", MsgBoxStyle.OkOnly, Security.Title)
         ElseIf InStr(S, "|") Then
             Dim D As Int16
@@ -771,7 +771,7 @@ Public Class CTabClient
             If DsTemp Is Nothing Then DsTemp = New CADORecordset
             DsTemp.Open(SQL, DB, False)
             Do Until DsTemp.EOF
-                If Not IsDBNull(DsTemp.Fields("CommonName").Value) Then Exercise = DsTemp.Fields("CommonName").Value
+                If IsDBNull(DsTemp.Fields("CommonName").Value) Then Exercise = "" Else Exercise = DsTemp.Fields("CommonName").Value
                 ' The common name is used only in C mode and only when it is longer than one
                 ' character; otherwise the exercise description is shown.
                 If NameType = "C" And Len(Exercise) > 1 Then
@@ -805,10 +805,10 @@ Public Class CTabClient
             SQL = SQL & " History_Detail.History_Key = " & DsReport.Fields("History_Key").Value
             DsTemp.Open(SQL, DB, False)
             Do Until DsTemp.EOF
-                ' Example: ProgramOrder 3 and Text_Counter 17 give "P317|". The empty part after
+                ' Example: Text_Counter 17 gives "P17|". The empty part after
                 ' the bar tells the picture code there is no picture to load.
-                NodeEx = "P" & DsTemp.Item("ProgramOrder").value.ToString & CStr(DsTemp.Fields("Text_Counter").Value) & "|"
-                Node2 = New UltraTreeNode(CStr(Node1.Tag) & NodeEx)
+                NodeEx = "P" & CStr(DsTemp.Fields("Text_Counter").Value) & "|"
+                Node2 = New UltraTreeNode(CStr(Node1.Tag) & DsTemp.Item("ProgramOrder").value.ToString & NodeEx)
                 Node2.Tag = NodeEx
                 Node2.Override.ColumnSet = TR.ColumnSettings.ColumnSets("Exercise Name")
                 Node2.Cells(0).Value = DsTemp.Fields("Description").Value
@@ -898,6 +898,8 @@ PROC_ERR:
                 G.DrawString(N.Nodes(X).Text, F, System.Drawing.Brushes.Black, Rect)
                 Item = New RasterImageListItem(Btm, 1, "")
                 G.Dispose()
+                F.Dispose()
+                r.Dispose()
             Else
                 ' InStr is 1-based and Substring 0-based, so this keeps the text after the bar:
                 ' "A12|PIC" gives position 4 and "PIC".
@@ -925,7 +927,7 @@ PROC_ERR:
         Dim Ex As CExercise
         Dim SQL As String
 
-        If Exercises.ExerciseCount > 75 Then
+        If Exercises.ExerciseCount >= 75 Then
             MsgBox("Unable to add more than 75 exercises to an exercise program.", MsgBoxStyle.OkOnly, Security.Title)
             Exit Sub
         End If
@@ -1048,7 +1050,11 @@ PROC_ERR:
         Dim Found As Boolean = False
 
         CmClient.Items.Clear()
-        SQL = "Select Distinct Last_Name from History where Date >= #" & EnStart.DateTime.ToString("MM/dd/yyyy", CultureInfo.GetCultureInfo("en-US").DateTimeFormat) & "# and Date <= #" & EnEnd.DateTime.ToString("MM/dd/yyyy", CultureInfo.GetCultureInfo("en-US").DateTimeFormat) & " 11:59:59 PM# "
+        If GetReg("Matrix", "False") = "True" OrElse GetReg("SQLServer", "False") = "True" Then
+            SQL = "Select Distinct Last_Name from History where Date >= '" & EnStart.DateTime.ToString("MM/dd/yyyy", CultureInfo.GetCultureInfo("en-US").DateTimeFormat) & "' and Date <= '" & EnEnd.DateTime.ToString("MM/dd/yyyy", CultureInfo.GetCultureInfo("en-US").DateTimeFormat) & " 11:59:59 PM' "
+        Else
+            SQL = "Select Distinct Last_Name from History where Date >= #" & EnStart.DateTime.ToString("MM/dd/yyyy", CultureInfo.GetCultureInfo("en-US").DateTimeFormat) & "# and Date <= #" & EnEnd.DateTime.ToString("MM/dd/yyyy", CultureInfo.GetCultureInfo("en-US").DateTimeFormat) & " 11:59:59 PM# "
+        End If
         SQL = SQL & "order by Last_Name "
         DsTemp.Open(SQL, DB, False)
         Do Until DsTemp.EOF
@@ -1692,17 +1698,18 @@ PROC_ERR:
         Dim S1 As String = S.Substring(0, 1)
         I = CShort(S.Substring(1))
         ' Submenu index 0 is All Users and stores Practitioner_Code -1. For any other index the
-        ' practitioner recordset is advanced Index - 1 rows from its first row, and that row's
-        ' code is used. Index 3 reads the third row.
+        ' practitioner recordset is walked to the Index-th row whose code is above 1, as in the
+        ' submenu, and that row's code is used. Index 3 reads the third such row.
         If M.Index = 0 Then
             I2 = -1 'I.e. for all users
         Else
             DsPractitioner.MoveFirst()
             Count = 0
-            While Count <> M.Index - 1
+            Do
+                If DsPractitioner.Fields("Practitioner_Code").value > 1 Then Count = CShort(Count + 1)
+                If Count = M.Index Then Exit Do
                 DsPractitioner.MoveNext()
-                Count = CShort(Count + 1)
-            End While
+            Loop
             I2 = DsPractitioner.Fields("Practitioner_Code").value
         End If
 
@@ -1758,10 +1765,13 @@ PROC_ERR:
                 S = R.Fields("Exercise_Description").value
                 S = S.Substring(1)
                 ' Single quotes are doubled because the names go inside SQL string literals.
-                SQL = SQL & S.Replace("'", "''") & "', " & "CommonName = '"
-                S = R.Fields("CommonName").value
-                S = S.Substring(1)
-                SQL = SQL & S.Replace("'", "''") & "' where Exercise_Counter = " & I.ToString
+                SQL = SQL & S.Replace("'", "''") & "'"
+                If Not IsDBNull(R.Fields("CommonName").value) Then
+                    S = R.Fields("CommonName").value
+                    S = S.Substring(1)
+                    SQL = SQL & ", " & "CommonName = '" & S.Replace("'", "''") & "'"
+                End If
+                SQL = SQL & " where Exercise_Counter = " & I.ToString
                 SQL = SQL & " and Exercise_Code = '" & S1 & "'"
             End If
             R.Close()
