@@ -23,6 +23,7 @@ Partial Public Class CTabFavorite
         PBView.FlatStyle = FlatStyle.Flat
         PBView.FlatAppearance.BorderSize = 0
         PBView.Top = BTop
+        PBView.Left = CInt(TP.Width * 0.67) + 1 + L
         PBView.Image = My.Resources._109x29ViewEdit
         AddHandler PBView.Click, AddressOf Me.PBView_Click
         ' Tooltips are added only when the Bubble setting reads "True", which is also its default.
@@ -39,6 +40,7 @@ Partial Public Class CTabFavorite
         PBRemove.FlatStyle = FlatStyle.Flat
         PBRemove.FlatAppearance.BorderSize = 0
         PBRemove.Top = BTop
+        PBRemove.Left = PBView.Left + PBView.Width + 5
         PBRemove.Image = My.Resources._90x29Remove
         AddHandler PBRemove.Click, AddressOf Me.PBRemove_Click
         If GetReg("Bubble", "True") = "True" Then TTip.SetToolTip(PBRemove, "Remove from favorites")
@@ -106,6 +108,8 @@ Partial Public Class CTabFavorite
         PBPrev.Width = 71
         PBPrev.Height = 31
         PBPrev.Top = BTop + 40
+        PBPrev.Left = PBView.Left
+        PBNext.Left = PBPrev.Left + PBPrev.Width + 5
         PBPrev.ImageAlign = ContentAlignment.MiddleCenter
         PBPrev.Image = My.Resources._69x29Back
         PBPrev.Enabled = False
@@ -186,7 +190,7 @@ Partial Public Class CTabFavorite
 
         ' Reads LB, TR, PBSearch and PBClear, so AddList and AddButtons must run first.
         IM = New RasterImageViewer
-        TWidth = LB.Left - (PBClear.Left + PBClear.Width + 5)
+        TWidth = (PBClear.Left + PBClear.Width) - (LB.Left + LB.Width + 5)
         THeight = TP.Height - (PBSearch.Top + PBSearch.Height + 5)
         TTop = LB.Top
         TLeft = LB.Left + LB.Width + 5
@@ -232,7 +236,7 @@ Partial Public Class CTabFavorite
         ImList.Left = 1
         ImList.ItemImageSize = New System.Drawing.Size(57, 57)
         ImList.ItemSize = New System.Drawing.Size(57, 57)
-        ImList.Width = TR.Left - 5
+        ImList.Width = TR.Width - 5
         ImList.Height = TP.Height - ImList.Top - 5
         ImList.ItemSpacingSize = New System.Drawing.Size(2, 2)
         ImList.SelectionMode = RasterImageListSelectionMode.Single
@@ -473,7 +477,7 @@ Partial Public Class CTabFavorite
     Sub MoveSearchRow(ByVal S As String, Optional ByVal Location As Short = -1) Implements ITab.MoveSearchRow
         'Moves a line to the exercise grid from one of the picture or list searches.
 
-        If Exercises.ExerciseCount > 75 Then
+        If Exercises.ExerciseCount >= 75 Then
             MsgBox("Unable to add more than 75 exercises to an exercise program.", , Security.Title)
             Exit Sub
         End If
