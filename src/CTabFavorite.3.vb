@@ -13,7 +13,7 @@ Partial Class CTabFavorite
 		
 		If DsExercises Is Nothing Then Exit Sub
 		
-		If Exercises.ExerciseCount > 75 Then
+		If Exercises.ExerciseCount >= 75 Then
 			MsgBox("Unable to add more than 75 exercises to an exercise program.", MsgBoxStyle.OkOnly, Security.Title)
 			Exit Sub
 		End If
@@ -108,7 +108,7 @@ ErrHandler:
 		Dim E As CExercise
 		Dim T As CTopic
 		
-		If Exercises.ExerciseCount > 75 Then
+		If Exercises.ExerciseCount >= 75 Then
 			MsgBox("Unable to add more than 75 exercises to an exercise program.", MsgBoxStyle.OkOnly, Security.Title)
 			Exit Sub
 		End If
@@ -121,6 +121,7 @@ ErrHandler:
 			StrSQL = "Select Description, Text_Counter from Standard_Text Where "
 			StrSQL = StrSQL & "Text_Counter = " & CInt(S.Substring(1))
 			ADORs.Open(StrSQL, DB, False)
+			If ADORs.EOF Then Exit Sub
 			If Location = -1 Then
 				FBase.LBSelect.Items.Add(ADORs.Fields("Description").Value)
 				T = Exercises.AddTopic(ADORs.Fields("Text_Counter").Value)
@@ -192,8 +193,9 @@ ErrHandler:
         Dim StrSQL As String
         Dim ADORs As New CADORecordset
         Dim protocol_Index As Short
+        Dim itemCount As Integer
 		
-        If Exercises.ExerciseCount() > 75 Then
+        If Exercises.ExerciseCount() >= 75 Then
             MsgBox("Unable to add more than 75 exercises to an exercise program.", MsgBoxStyle.OkOnly, Security.Title)
         Else
             ' InStr gives 0 when there is no "|", which counts as False. For "A17|x" the position
@@ -215,8 +217,9 @@ ErrHandler:
                 ADORs.Open(StrSQL, DB, False)
 
                 ' Every item goes through MoveProtocolItem, which checks the 75 limit again. Once
-                ' the count passes 75, each remaining item shows the message and is skipped.
+                ' the count reaches 75, each remaining item shows the message and is skipped.
                 While Not ADORs.EOF()
+                    itemCount = FBase.LBSelect.Items.Count
                     If ADORs.Fields("Standard_Flag").Value Then
                         MoveProtocolItem("P" & CStr(ADORs.Fields("Exercise_Counter").Value), Location, S.Substring(1))
                     Else
@@ -226,6 +229,7 @@ ErrHandler:
                     If Not IsDBNull(ADORs.Fields("Comment").Value) AndAlso Len(ADORs.Fields("Comment").Value) > 0 Then
                         Exercises.Comment = ADORs.Fields("Comment").Value
                     End If
+                    If Location <> -1 Then Location = CShort(Location + (FBase.LBSelect.Items.Count - itemCount))
                     ADORs.MoveNext()
                 End While
             End If
