@@ -431,8 +431,8 @@ Partial Public Class CTabFavorite
         ' Height 600: 375 > 300, so Height becomes 480 and IM is 300 by 480.
         If A = "V" Then
             If Height * 0.625 > Width Then
-                Height = CInt(Width * 1.6)
                 Top = Top + (Height - Width * 1.6) \ 2
+                Height = CInt(Width * 1.6)
             End If
             IM.Height = Height
             IM.Width = CInt(Height * 0.625)
