@@ -117,6 +117,10 @@ Partial Public Class CTabFavorite
             End Try
 
             If IsDBNull(DsExercises.Fields("Picture").Value) Then
+                pictHeight = pbHeight
+                pwidth = pbWidth
+                PicCoRow = (yspace + (Row * (pbHeight + extra))) + rowspace * (Row + 1)
+                PicCoord = Col * pbWidth + xspace * (Col + 1) + 1
             ElseIf DsExercises.Fields("Alignment").Value = "H" Then
                 pwidth = pbWidth
                 ' Horizontal pictures keep a 5:8 shape and are centred vertically in the cell.
@@ -202,6 +206,7 @@ Partial Public Class CTabFavorite
                     Try
                         Call PIC.LoadPic(Image, PicPath & DsExercises.Fields("Picture").Value & ".cmp")
                     Catch ex As Exception
+                        .Image = Nothing
                     End Try
                 End If
                 .Visible = True
@@ -298,6 +303,8 @@ Partial Public Class CTabFavorite
                     g.DrawString(N.Nodes(X).Text, LFont, Brushes.Black, rect)
                     A = New Leadtools.WinForms.RasterImageListItem(pBitmap, 1, "")
                     g.Dispose()
+                    LFont.Dispose()
+                    B.Dispose()
                 Else
                     ' The file name is the text after the first "|", without its last character,
                     ' in upper case: "E12|k100T" gives "K100.cmp".
@@ -352,6 +359,8 @@ Partial Public Class CTabFavorite
                                 B = Image.Image.CreateGdiPlusGraphics
                                 g = B.Graphics
                                 g.DrawRectangle(Pens.White, 0, 1, Image.Width - 2, Image.Height - 2)
+                                g.Dispose()
+                                B.Dispose()
                             End If
                         End If
 					Else
@@ -374,6 +383,8 @@ Partial Public Class CTabFavorite
                                     g.DrawRectangle(Pens.Red, 0, 1, Image.Width - 2, Image.Height - 2)
 
                                 End If
+                                g.Dispose()
+                                B.Dispose()
 
                             End If
                         ElseIf Image.Visible Then
@@ -383,6 +394,8 @@ Partial Public Class CTabFavorite
                                 B = Image.Image.CreateGdiPlusGraphics
                                 g = B.Graphics
                                 g.DrawRectangle(Pens.White, 0, 1, Image.Width - 2, Image.Height - 2)
+                                g.Dispose()
+                                B.Dispose()
                             End If
                         End If
 					End If
@@ -483,6 +496,7 @@ Partial Public Class CTabFavorite
 	
 	Private Sub TR_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		
+		If TR.SelectedNode Is Nothing Then Exit Sub
 		MoveProtocolRow(CStr(TR.SelectedNode.Tag), -1)
 	End Sub
 	
