@@ -109,11 +109,13 @@ Partial Public Class CTabFavorite
             ' example, "P12|..." gives 12.
             FmPat.ViewStand = CShort(Picture.Substring(1, InStr(Picture, "|") - 2))
             FmPat.ShowDialog()
+            FmPat.Dispose()
             Call Search(False)
         ElseIf Picture.Substring(0, 1) = "P" Then
             Fm = New Zentemex.FmProt1
             Fm.ProtNum = CShort(Picture.Substring(1))
             Fm.ShowDialog()
+            Fm.Dispose()
             Call Search(False)
         Else
             ' Keeps the part before "|", such as "E45". Its first letter is the exercise code and
@@ -130,6 +132,7 @@ Partial Public Class CTabFavorite
                 BForm.ClearSelect()
                 Call Search(False)
             End If
+            FmV.Dispose()
 
         End If
     End Sub
@@ -206,7 +209,8 @@ PBViewError:
             MsgBox("Error in FmSearch.PBView Click. Error - " & Str(Err.Number) & ": " & ErrorToString(), MsgBoxStyle.OkOnly, Zentemex.Security.Title)
             End
         End If
-        Resume Next
+        MsgBox("Error in FmSearch.PBView Click. Error - " & Str(Err.Number) & ": " & ErrorToString(), MsgBoxStyle.OkOnly, Zentemex.Security.Title)
+        Exit Sub
 
     End Sub
     Private Sub ImPic_ClickEvent(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
@@ -225,6 +229,11 @@ PBViewError:
         If CmSearch.SelectedIndex = 1 Then
             Dim DsEx As CADORecordset
             If ImList.Visible Then
+                If ImList.SelectedItems.Count = 0 Then
+                    MsgBox("An exercise must be selected before its pictures can be shown.", MsgBoxStyle.OkOnly, Zentemex.Security.Title)
+                    FmI.Dispose()
+                    Exit Sub
+                End If
                 Temp = CStr(ImList.SelectedItems(0).Tag)
                 exco = Temp.Substring(0, InStr(Temp, "|") - 1)
                 FmI.Exercise_Code = exco.Substring(0, 1)
@@ -236,6 +245,8 @@ PBViewError:
                 DsEx.Open(Temp, DB, False)
                 ' If no exercise matches, the pictures dialog is not shown.
                 If DsEx.EOF Then
+                    DsEx.Close()
+                    FmI.Dispose()
                     Exit Sub
                 Else
                     If NameType = "C" Then
@@ -299,20 +310,21 @@ PBViewError:
                     Temp = CStr(DsExercises.Fields(0).Value)
                 End If
             Else
+                FmI.Dispose()
                 Exit Sub
             End If
         End If
         FmI.Exercise_Description = Temp
         Call FmI.ShowDialog(FBase)
+        FmI.Dispose()
     End Sub
     Private Sub ImPic_MouseDown(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
 
 
         Dim X As String
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            ' The row number comes from the last two characters of the control name. When they are
-            ' not numeric, only the last character is used.
-            X = CStr(eventSender.Name.SubString(Len(eventSender.Name) - 2, 2))
+            ' The row number is everything after the first character of the control name.
+            X = CStr(eventSender.Name.SubString(1))
             If IsNumeric(X) Then
                 eventSender.DoDragDrop(CStr(StartCounter + CInt(X)), DragDropEffects.Copy)
             Else
