@@ -26,10 +26,9 @@ Partial Public Class CTabFavorite
 
 
     Private Sub ImPic_DblClick(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs)
-        ' Takes the last two characters of the picture control's name. A name ending in two
-        ' digits, such as ...12, gives StartCounter + 12. A name ending in one digit fails
-        ' IsNumeric, so only its last character is used.
-        Dim TopicNumber As String = eventSender.Name.SubString(Len(eventSender.Name) - 2, 2)
+        ' Takes everything after the first character of the picture control's name, so "A12"
+        ' gives StartCounter + 12.
+        Dim TopicNumber As String = eventSender.Name.SubString(1)
         If IsNumeric(TopicNumber) Then
             MoveSearchRow(StartCounter + CInt(TopicNumber), -1)
         Else
@@ -42,7 +41,7 @@ Partial Public Class CTabFavorite
         If eventArgs.KeyCode = System.Windows.Forms.Keys.Enter Or eventArgs.KeyCode = System.Windows.Forms.Keys.Space Then
             ' Uses the same name-suffix rule as ImPic_DblClick, so Enter and Space act like a
             ' double-click.
-            Dim TopicNumber As String = eventSender.Name.SubString(Len(eventSender.Name) - 2, 2)
+            Dim TopicNumber As String = eventSender.Name.SubString(1)
             If IsNumeric(TopicNumber) Then
                 MoveSearchRow(StartCounter + CInt(TopicNumber), -1)
             Else
@@ -66,7 +65,7 @@ Partial Public Class CTabFavorite
             If e.Button = Windows.Forms.MouseButtons.Left Then
                 ' The drag payload is the node's Tag string. A drop target must accept that tag
                 ' format here, and a list index as text in the list view.
-                IM.DoDragDrop(TR.SelectedNode.Tag, DragDropEffects.Copy)
+                If TR.SelectedNode IsNot Nothing Then IM.DoDragDrop(TR.SelectedNode.Tag, DragDropEffects.Copy)
             End If
         Else
             If e.Button = Windows.Forms.MouseButtons.Left Then
@@ -260,7 +259,7 @@ Partial Public Class CTabFavorite
                     rs.Open(temp2, DB, False)
                     ' With no matching exercise, the menu keeps the enabled states already set
                     ' above.
-                    If rs.EOF Then Exit Sub
+                    If rs.EOF Then rs.Close() : Exit Sub
                     If rs.Fields(0).Value.substring(0, 1) = "*" Then 'bookmarked exercise
                         ABBookmark.Text = "Remove Bookmark"
                     End If
@@ -305,7 +304,7 @@ Partial Public Class CTabFavorite
 
             ' Uses the same name-suffix rule as ImPic_DblClick to find the picture's row.
             TopicNumber = CStr(sender.SourceControl.Name)
-            TopicNumber = CStr(TopicNumber.Substring(Len(TopicNumber) - 2, 2))
+            TopicNumber = CStr(TopicNumber.Substring(1))
             If Not IsNumber(TopicNumber) Then TopicNumber = CStr(TopicNumber.Substring(Len(TopicNumber) - 1, 1))
             ImageNumber = StartCounter + CInt(TopicNumber)
             DsExercises.MoveFirst()
@@ -338,7 +337,7 @@ Partial Public Class CTabFavorite
             ImageNumber = LB.SelectedIndex
         Else
             temp = menuItem1.GetContextMenu.SourceControl.Name
-            temp = temp.Substring(Len(temp) - 2, 2)
+            temp = temp.Substring(1)
             If Not IsNumber(temp) Then temp = temp.Substring(Len(temp) - 1, 1)
             ImageNumber = StartCounter + CInt(temp)
         End If
@@ -356,9 +355,13 @@ Partial Public Class CTabFavorite
             ' same way so both fields stay in step.
             temp = temp.Substring(1, Len(temp) - 1)
             action = "Update Exercise set Exercise_Description = '" & Replace(temp, "'", "''")
-            temp = DsExercises.Fields("CommonName").Value
-            temp = temp.Substring(1, Len(temp) - 1)
-            action = action & "', CommonName = '" & Replace(temp, "'", "''") & "' where "
+            action = action & "'"
+            If Not IsDBNull(DsExercises.Fields("CommonName").Value) Then
+                temp = DsExercises.Fields("CommonName").Value
+                temp = temp.Substring(1, Len(temp) - 1)
+                action = action & ", CommonName = '" & Replace(temp, "'", "''") & "'"
+            End If
+            action = action & " where "
             action = action & "Exercise_Counter = " & CStr(DsExercises.Fields("Exercise_Counter").Value)
             action = action & " and Exercise_Code = '" & Replace(DsExercises.Fields("Exercise_Code").Value & "", "'", "''") & "'"
         Else
@@ -434,7 +437,7 @@ Partial Public Class CTabFavorite
         PBNext.Left = PBPrev.Left + PBPrev.Width + 2
 
         LCount.Top = PBPrev.Top + 5
-        LCount.Left = (PBPrev.Left) - L.Width - 5
+        LCount.Left = (PBPrev.Left) - LCount.Width - 5
 
         LB.Top = PBView.Top + PBView.Height + 2
         ' The list takes 67% of the tab width, e.g. 900 gives 603. The tree, viewer and image list
