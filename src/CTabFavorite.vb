@@ -113,6 +113,7 @@ Partial Public Class CTabFavorite
                 NameType = DsTabs.Fields("DefaultNameType").Value
             End If
         End If
+        DsTabs.Close()
 
         ' Matches the TabId -17 that the Tabs query and CSearchGroups use.
         TP.Tag = "-17"
