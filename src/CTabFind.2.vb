@@ -315,11 +315,11 @@ Partial Public Class CTabFind
     End Sub
 
     ''' <summary>
-    ''' The 75-exercise check runs before S is parsed, so nothing is routed once ExerciseCount is
-    ''' over 75. S must not be empty: IsNumeric("") is False, and Substring(0, 1) then throws.
+    ''' The 75-exercise check runs before S is parsed, so nothing is routed once ExerciseCount
+    ''' reaches 75. S must not be empty: IsNumeric("") is False, and Substring(0, 1) then throws.
     ''' </summary>
     Public Sub MoveSearchRow(ByVal S As String, Optional ByVal Location As Int16 = -1) Implements ITab.MoveSearchRow
-        If Exercises.ExerciseCount > 75 Then
+        If Exercises.ExerciseCount >= 75 Then
             MsgBox("Unable to add more than 75 exercises to an exercise program.", MsgBoxStyle.OkOnly, Security.Title)
         ElseIf IsNumeric(S) Then
             MoveSearchRow(CInt(S), Location)
