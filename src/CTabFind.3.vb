@@ -21,9 +21,8 @@ Partial Public Class CTabFind
         If Index = -1 Then Exit Sub
         If DsExercises Is Nothing Then Exit Sub
 
-        ' Refuses only once the count is already above 75, so an add is still allowed when the
-        ' count is exactly 75.
-        If Exercises.ExerciseCount > 75 Then
+        ' Refuses once the count reaches 75, so no 76th exercise is added.
+        If Exercises.ExerciseCount >= 75 Then
             MsgBox("Unable to add more than 75 exercises to an exercise program.", , Security.Title)
 
             Exit Sub
@@ -104,7 +103,7 @@ Err_MoveSearchRow:
         Dim SQLStr As String, TT As CExercise
 
         DsExercises = New CADORecordset
-        If Exercises.ExerciseCount > 75 Then
+        If Exercises.ExerciseCount >= 75 Then
             MsgBox("Unable to add more than 75 exercises to an exercise program.", , Security.Title)
             Exit Sub
         End If
@@ -182,7 +181,7 @@ Err_MoveSearchRow:
         Dim SQLStr As String
 
         DsExercises = New CADORecordset
-        If Exercises.ExerciseCount > 75 Then
+        If Exercises.ExerciseCount >= 75 Then
             MsgBox("Unable to add more than 75 exercises to an exercise program.", , Security.Title)
             Exit Sub
         End If
@@ -200,15 +199,17 @@ Err_MoveSearchRow:
         SQLStr += " order by Exercise_Seq "
         DsExercises.Open(SQLStr, DB, False)
         Do While Not DsExercises.EOF
+            Dim Before As Integer = FBase.LBSelect.Items.Count
             If DsExercises.Fields("Standard_Flag").Value Then
-                ' Every row uses the same location, so with a fixed position each later item is
-                ' inserted ahead of the one before. The 75 check runs per item, so the loop
+                ' With a fixed position, location advances by the rows added so each item is
+                ' inserted after the one before. The 75 check runs per item, so the loop
                 ' continues and repeats the message for the remaining rows.
                 MoveProtocolItem("P" & CStr(DsExercises.Fields("Exercise_Counter").Value), location, S.Substring(1))
             Else
                 MoveProtocolItem(DsExercises.Fields("Exercise_Code").Value &
                     CStr(DsExercises.Fields("Exercise_Counter").Value), location, S.Substring(1))
             End If
+            If location <> -1 Then location = CShort(location + FBase.LBSelect.Items.Count - Before)
             If Not IsDBNull(DsExercises.Fields("Comment").Value) Then
                 If Len(DsExercises.Fields("Comment").Value) > 0 Then
                     ' Each non-empty comment overwrites the previous one, so the last one in
