@@ -62,9 +62,7 @@ Partial Public Class CTabFind : Implements ITab
 
             LFound.Text = "Found List"
 
-        End If
-
-        If DsExercises.RecordCount = 1 Then
+        ElseIf DsExercises.RecordCount = 1 Then
 
             LFound.Text = "Found: (1 Topic)"
 
@@ -539,9 +537,7 @@ Partial Public Class CTabFind : Implements ITab
 
             LFound.Text = "Found List"
 
-        End If
-
-        If DsExercises.RecordCount = 1 Then
+        ElseIf DsExercises.RecordCount = 1 Then
 
             LFound.Text = "Found: (1 Exercise)"
 
@@ -556,7 +552,7 @@ Partial Public Class CTabFind : Implements ITab
 
             Do While DsExercises.EOF = False
 
-                If RBNameType.CheckedIndex = 1 Then
+                If RBNameType.CheckedIndex = 1 And Not IsDBNull(DsExercises.Fields("CommonName").Value) Then
 
                     S = DsExercises.Fields("CommonName").Value
 
