@@ -55,8 +55,10 @@ Partial Public Class CTabFind
                     R.Height = ImList.ItemSize.Height - 4
                     F = New System.Drawing.Font("Arial", 6)
                     G.DrawString(N.Nodes(I).Text, F, Brushes.Black, R)
+                    F.Dispose()
                     Pic = New Leadtools.WinForms.RasterImageListItem(Img, 1, "")
                     G.Dispose()
+                    RGC.Dispose()
                 Else
 
                     ' InStr is 1-based, so using its result as the 0-based Substring start skips
@@ -189,11 +191,11 @@ Partial Public Class CTabFind
             ' Normal mode uses 115 pixel cells and reserves a 15 pixel band (V0) under each row
             ' for the name labels.
             Y = CShort(Ph \ 115)
-            M = CShort(TPWid \ 115 * Y)
+            M = CShort((TPWid \ 115) * Y)
 
         Else
             Y = CShort(Ph \ 100)
-            M = CShort(TPWid \ 100 * Y)
+            M = CShort((TPWid \ 100) * Y)
 
         End If
 
@@ -451,6 +453,7 @@ Partial Public Class CTabFind
                             G = RGC.Graphics
 
                             G.DrawRectangle(Pens.White, 0, 1, RIm.Width - 2, RIm.Height - 2)
+                            RGC.Dispose()
                         End If
                     End If
                 Else
@@ -466,12 +469,13 @@ Partial Public Class CTabFind
                             Dim RGC As RasterImageGdiPlusGraphicsContainer = RIm.Image.CreateGdiPlusGraphics()
                             G = RGC.Graphics
                             If RIm.Height > RIm.Width Then
-                                G.DrawRectangle(Pens.Red, 0, 1, RIm.Width - 2, RIm.Height - 1)
+                                G.DrawRectangle(Pens.Red, 0, 1, RIm.Width - 2, RIm.Height - 2)
                             ElseIf RIm.Width > RIm.Height Then
-                                G.DrawRectangle(Pens.Red, 0, 1, RIm.Width - 1, RIm.Height - 2)
+                                G.DrawRectangle(Pens.Red, 0, 1, RIm.Width - 2, RIm.Height - 2)
                             Else
                                 G.DrawRectangle(Pens.Red, 0, 1, RIm.Width - 2, RIm.Height - 2)
                             End If
+                            RGC.Dispose()
 
                         End If
                     Else
@@ -483,6 +487,7 @@ Partial Public Class CTabFind
                                 G = RGC.Graphics
 
                                 G.DrawRectangle(Pens.White, 0, 1, RIm.Width - 2, RIm.Height - 2)
+                                RGC.Dispose()
                             End If
                         End If
                     End If
@@ -583,6 +588,7 @@ Partial Public Class CTabFind
                 ' and Substring(1, 2) returns "12".
                 Fm.ViewStand = SearchString.Substring(1, InStr(SearchString, "|") - 2)
                 Fm.ShowDialog()
+                Fm.Dispose()
                 ' The search is rerun after the dialog so the results show any changes.
                 Search()
 
@@ -591,6 +597,7 @@ Partial Public Class CTabFind
                 fp = New FmProt1
                 fp.ProtNum = SearchString.Substring(1)
                 fp.ShowDialog()
+                fp.Dispose()
                 Search()
 
 
@@ -614,6 +621,7 @@ Partial Public Class CTabFind
                     BForm.ClearSelect()
                     Search()
                 End If
+                FE.Dispose()
 
 
             End If
