@@ -90,6 +90,7 @@ EndHere:
         ColorExerciseDlg.Exercise_Description = ExerciseDescription
         ColorExerciseDlg.ShowDialog(FBase)
 ExitHere:
+        ColorExerciseDlg.Dispose()
     End Sub
 #End Region
 
@@ -113,6 +114,11 @@ ExitHere:
                 ABView.Enabled = True
                 ABBookmark.Enabled = True
                 ABFavorite.Enabled = True
+                DsExercises.MoveFirst()
+                While Prefixcounter <> LB.SelectedIndex
+                    DsExercises.MoveNext()
+                    Prefixcounter = Prefixcounter + 1
+                End While
                 If DsExercises("HasVideo").value Then
                     ABColor.Enabled = True
                 Else
@@ -157,7 +163,10 @@ ExitHere:
                     rsbook.Open("Select Exercise_Description from Exercise" & _
                                 " Where Exercise_Counter = " & CInt(findString.Substring(1)) & _
                                 " and Exercise_Code = '" & Replace(findString.Substring(0, 1), "'", "''") & "'", DB, False)
-                    If rsbook.EOF Then Exit Sub
+                    If rsbook.EOF Then
+                        rsbook.Close()
+                        Exit Sub
+                    End If
                     If rsbook.Fields(0).Value.substring(0, 1) = "*" Then
                         ABBookmark.Text = "Remove Bookmark"
                     End If
@@ -184,10 +193,9 @@ ExitHere:
             End If
         Else
 
-            ' Picture controls carry a 1- or 2-digit suffix. With "PB7", "B7" is not a number, so
-            ' "7" is used.
+            ' Picture controls are named "A" plus their number, so the number is read after the letter.
             Dim stringvalue As String = sender.SourceControl.Name
-            stringvalue = stringvalue.Substring(Len(stringvalue) - 2, 2)
+            stringvalue = stringvalue.Substring(1)
             If Not IsNumber(stringvalue) Then
                 stringvalue = stringvalue.Substring(Len(stringvalue) - 1, 1)
             End If
@@ -222,7 +230,7 @@ ExitHere:
             CounterValue = LB.SelectedIndex
         Else
             stringvalue = (CType(IMenu.GetContextMenu, ContextMenu)).SourceControl.Name
-            stringvalue = stringvalue.Substring(Len(stringvalue) - 2, 2)
+            stringvalue = stringvalue.Substring(1)
             If Not IsNumber(stringvalue) Then
                 stringvalue = stringvalue.Substring(Len(stringvalue) - 1, 1)
             End If
@@ -241,10 +249,11 @@ ExitHere:
         stringvalue = stringvalue & DsExercises.Fields("Exercise_Counter").value.ToString & ", '"
         stringvalue = stringvalue & Replace(DsExercises.Fields("Exercise_Code").value.ToString, "'", "''") & "', '"
         stringvalue = stringvalue & Replace(System.Security.Principal.WindowsIdentity.GetCurrent.Name.ToString, "'", "''") & "')"
-        ' Any failure of the insert is swallowed and the user gets no message.
+        ' Any failure of the insert is shown to the user.
         Try
             DC.Execute(stringvalue)
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
     End Sub
@@ -265,7 +274,7 @@ ExitHere:
                 Cnt = LB.SelectedIndex
             Else
                 stringvalue = CType(CType(sender, MenuItem).GetContextMenu, ContextMenu).SourceControl.Name
-                stringvalue = stringvalue.Substring(Len(stringvalue) - 2, 2)
+                stringvalue = stringvalue.Substring(1)
                 If Not IsNumber(stringvalue) Then
                     stringvalue = stringvalue.Substring(Len(stringvalue) - 1, 1)
                 End If
@@ -308,27 +317,29 @@ ExitHere:
             realcounter = CInt(stringvalue.Substring(1))
         End If
 
-        ' Menu entry 0 stores practitioner code -1; entry n takes row n-1 of DsPractitioner, so
-        ' the menu must list practitioners in that recordset's order.
+        ' Menu entry 0 stores practitioner code -1; entry n takes the nth row of DsPractitioner
+        ' whose code is above 1, as AddMenu lists them.
         If IMenu.Index = 0 Then
             Cnt = -1
         Else
             DsPractitioner.MoveFirst()
             i = 0
-            While i <> (IMenu.Index - 1)
+            Do
+                If DsPractitioner.Fields("Practitioner_Code").Value > 1 Then i = i + 1
+                If i = IMenu.Index Then Exit Do
                 DsPractitioner.MoveNext()
-                i = i + 1
-            End While
+            Loop
             Cnt = DsPractitioner.Fields("Practitioner_Code").Value
         End If
         stringvalue = "Insert into Favorites (Practitioner_Code, Exercise_Counter, Exercise_Code) "
         stringvalue = stringvalue & "Values (" & Cnt & ", "
         stringvalue = stringvalue & realcounter.ToString() & ", '"
         stringvalue = stringvalue & Replace(Type, "'", "''") & "')"
-        ' Insert failures are swallowed here too.
+        ' Insert failures are shown here too.
         Try
             DC.Execute(stringvalue)
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
 
@@ -404,13 +415,19 @@ ExitHere:
                 ' The first character of both the description and the common name is dropped, on
                 ' the rule that a bookmarked row carries "*" on both.
                 Code1 = Code1.Substring(1)
-                sReplace = sReplace & Replace(Code1, "'", "''") & "', CommonName = '"
-                Code1 = rs.Fields("CommonName").value
-                Code1 = Code1.Substring(1)
-                sReplace = sReplace & Replace(Code1, "'", "''") & "' where Exercise_Counter = " & _
+                sReplace = sReplace & Replace(Code1, "'", "''") & "', CommonName = "
+                If IsDBNull(rs.Fields("CommonName").value) Then
+                    sReplace = sReplace & "NULL"
+                Else
+                    Code1 = rs.Fields("CommonName").value
+                    Code1 = Code1.Substring(1)
+                    sReplace = sReplace & "'" & Replace(Code1, "'", "''") & "'"
+                End If
+                sReplace = sReplace & " where Exercise_Counter = " & _
                     realcounter.ToString
                 sReplace = sReplace & " and Exercise_Code = '" & Replace(Type, "'", "''") & "'"
             Else
+                rs.Close()
                 GoTo ExitSub
             End If
 
