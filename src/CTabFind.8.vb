@@ -91,7 +91,11 @@ Partial Public Class CTabFind
         F.Exercise_Code = Code
         F.Exercise_Description = IDescription
 
-        F.ShowDialog(FBase)
+        Try
+            F.ShowDialog(FBase)
+        Finally
+            F.Dispose()
+        End Try
 
     End Sub
 
