@@ -118,18 +118,20 @@ Partial Public Class CTabFind
         AddPic(TabId)
 
         ' Set default Search Type and Name Type
-        If GetReg("DefaultTabStyle", "PicName") = "List" Then
-            SearchType = "L"
-        ElseIf GetReg("DefaultTabStyle", "PicName") = "PicName" Then
-            SearchType = "N"
-        Else
-            SearchType = "P"
-        End If
+        If TabId < 0 Then
+            If GetReg("DefaultTabStyle", "PicName") = "List" Then
+                SearchType = "L"
+            ElseIf GetReg("DefaultTabStyle", "PicName") = "PicName" Then
+                SearchType = "N"
+            Else
+                SearchType = "P"
+            End If
 
-        If GetReg("Anatomical", "True") = "True" Then
-            NameType = "A"
-        Else
-            NameType = "C"
+            If GetReg("Anatomical", "True") = "True" Then
+                NameType = "A"
+            Else
+                NameType = "C"
+            End If
         End If
 
         ' Indexes follow the item order in AddOptions: 0 List (L), 1 Pic w/ Name (N), 2 Picture
