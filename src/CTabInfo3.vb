@@ -1120,7 +1120,7 @@ Public Class CTabInfo3
             '
             ' is the Q value a number?
             '
-            If Not (IsNumber(EnQElastic.Text)) Then
+            If Not (IsNumber(EnQElastic.Text)) OrElse (EnAElastic.Text <> "" AndAlso Not IsNumeric(EnAElastic.Text)) Then
                 MsgBox("A valid quantity and amount must be entered.")
                 Exit Sub
 
@@ -1131,8 +1131,8 @@ Public Class CTabInfo3
             ' CInt rounds a fractional quantity to the nearest whole number, with halves going to
             ' even. For example, "2.5" becomes 2 and "3.5" becomes 4.
             RptSettings.Quantity(RptSettings.ItemLength) = CInt(EnQElastic.Text)
-            ' Only an empty amount is turned into 0. Any other text, including spaces, goes
-            ' straight to CDbl.
+            ' Only an empty amount is turned into 0. Any other text has passed the numeric
+            ' check above and goes to CDbl.
             If EnAElastic.Text = "" Then
                 RptSettings.Amount(RptSettings.ItemLength) = 0
             Else
@@ -1148,7 +1148,7 @@ Public Class CTabInfo3
             '
             ' is the Q value a number?
             '
-            If Not (IsNumber(EnQTube.Text)) Then
+            If Not (IsNumber(EnQTube.Text)) OrElse (EnATube.Text <> "" AndAlso Not IsNumeric(EnATube.Text)) Then
                 MsgBox("A valid quantity and amount must be entered.")
                 Exit Sub
 
@@ -1167,7 +1167,7 @@ Public Class CTabInfo3
             '
             ' is the Q value a number?
             '
-            If Not (IsNumber(EnQLatex.Text)) Then
+            If Not (IsNumber(EnQLatex.Text)) OrElse (EnALatex.Text <> "" AndAlso Not IsNumeric(EnALatex.Text)) Then
                 MsgBox("A valid quantity and amount must be entered.")
                 Exit Sub
 
@@ -1186,7 +1186,7 @@ Public Class CTabInfo3
             '
             ' is the Q value a number?
             '
-            If Not (IsNumber(EnQBall.Text)) Then
+            If Not (IsNumber(EnQBall.Text)) OrElse (EnABall.Text <> "" AndAlso Not IsNumeric(EnABall.Text)) Then
                 MsgBox("A valid quantity and amount must be entered.")
                 Exit Sub
 
@@ -1205,7 +1205,7 @@ Public Class CTabInfo3
             '
             ' is the Q value a number?
             '
-            If Not (IsNumber(EnQStability.Text)) Then
+            If Not (IsNumber(EnQStability.Text)) OrElse (EnAStability.Text <> "" AndAlso Not IsNumeric(EnAStability.Text)) Then
                 MsgBox("A valid quantity and amount must be entered.")
                 Exit Sub
 
@@ -1224,7 +1224,7 @@ Public Class CTabInfo3
             '
             ' is the Q value a number?
             '
-            If Not (IsNumber(EnQFlexBar.Text)) Then
+            If Not (IsNumber(EnQFlexBar.Text)) OrElse (EnAFlexBar.Text <> "" AndAlso Not IsNumeric(EnAFlexBar.Text)) Then
                 MsgBox("A valid quantity and amount must be entered.")
                 Exit Sub
 
@@ -1243,7 +1243,7 @@ Public Class CTabInfo3
             '
             ' is the Q value a number?
             '
-            If Not (IsNumber(EnQProg.Text)) Then
+            If Not (IsNumber(EnQProg.Text)) OrElse (EnAProg.Text <> "" AndAlso Not IsNumeric(EnAProg.Text)) Then
                 MsgBox("A valid quantity and amount must be entered.")
                 Exit Sub
             End If
@@ -1263,7 +1263,7 @@ Public Class CTabInfo3
             '
             ' is the Q value a number?
             '
-            If Not (IsNumber(EnQHand.Text)) Then
+            If Not (IsNumber(EnQHand.Text)) OrElse (EnAHand.Text <> "" AndAlso Not IsNumeric(EnAHand.Text)) Then
                 MsgBox("A valid quantity and amount must be entered.")
                 Exit Sub
             End If
@@ -1282,7 +1282,7 @@ Public Class CTabInfo3
             '
             ' is the Q value a number?
             '
-            If Not (IsNumber(EnQWeight.Text)) Then
+            If Not (IsNumber(EnQWeight.Text)) OrElse (EnAWeight.Text <> "" AndAlso Not IsNumeric(EnAWeight.Text)) Then
                 MsgBox("A valid quantity and amount must be entered.")
                 Exit Sub
             End If
@@ -1300,7 +1300,7 @@ Public Class CTabInfo3
             '
             ' is the Q value a number?
             '
-            If Not (IsNumber(EnQMat.Text)) Then
+            If Not (IsNumber(EnQMat.Text)) OrElse (EnAMat.Text <> "" AndAlso Not IsNumeric(EnAMat.Text)) Then
                 MsgBox("A valid quantity and amount must be entered.")
                 Exit Sub
             End If
@@ -1318,7 +1318,7 @@ Public Class CTabInfo3
             '
             ' is the Q value a number?
             '
-            If Not (IsNumber(EnQGel.Text)) Then
+            If Not (IsNumber(EnQGel.Text)) OrElse (EnAGel.Text <> "" AndAlso Not IsNumeric(EnAGel.Text)) Then
                 MsgBox("A valid quantity and amount must be entered.")
                 Exit Sub
             End If
@@ -1336,7 +1336,7 @@ Public Class CTabInfo3
             '
             ' is the Q value a number?
             '
-            If Not (IsNumber(EnQRollOn.Text)) Then
+            If Not (IsNumber(EnQRollOn.Text)) OrElse (EnARollOn.Text <> "" AndAlso Not IsNumeric(EnARollOn.Text)) Then
                 MsgBox("A valid quantity and amount must be entered.")
                 Exit Sub
             End If
@@ -1354,7 +1354,7 @@ Public Class CTabInfo3
             '
             ' is the Q value a number?
             '
-            If Not (IsNumber(EnQSpray.Text)) Then
+            If Not (IsNumber(EnQSpray.Text)) OrElse (EnASpray.Text <> "" AndAlso Not IsNumeric(EnASpray.Text)) Then
                 MsgBox("A valid quantity and amount must be entered.")
                 Exit Sub
             End If
@@ -1372,7 +1372,7 @@ Public Class CTabInfo3
             '
             ' is the Q value a number?
             '
-            If Not (IsNumber(EnQProssage.Text)) Then
+            If Not (IsNumber(EnQProssage.Text)) OrElse (EnAProssage.Text <> "" AndAlso Not IsNumeric(EnAProssage.Text)) Then
                 MsgBox("A valid quantity and amount must be entered.")
                 Exit Sub
             End If
