@@ -493,6 +493,7 @@ Public Class CTabSpecial
 
             R.MoveNext()
         Loop
+        R.Close()
 
 
         ' Set before AddHandler so that the initial selection does not trigger
@@ -1147,7 +1148,7 @@ Public Class CTabSpecial
             Exit Sub
         ElseIf DsExercises Is Nothing Then
             Exit Sub
-        ElseIf Exercises.ExerciseCount > 75 Then
+        ElseIf Exercises.ExerciseCount >= 75 Then
             MsgBox("Unable to add more than 75 exercises to an exercise program.", , Security.Title)
             Exit Sub
         End If
@@ -1176,8 +1177,11 @@ Public Class CTabSpecial
 
         ' The common name is used only when it is longer than one character; otherwise Fields(0),
         ' the description, is shown.
-        If NameType = "C" And DBLen(DsExercises.Fields("CommonName").Value) > 1 Then
+        If NameType = "C" And DBLen(DsExercises.Fields("CommonName").Value) > 1 And Location = -1 Then
             BForm.LBSelect.Items.Add(DsExercises.Fields("CommonName").Value)
+        ElseIf NameType = "C" And DBLen(DsExercises.Fields("CommonName").Value) > 1 Then
+            BForm.LBSelect.Items.Insert(Location, DsExercises.Fields("CommonName").Value)
+            BForm.LBSelect.SelectedIndex = Location
         ElseIf Location = -1 Then
             BForm.LBSelect.Items.Add(DsExercises.Fields(0).Value)
             BForm.LBSelect.SelectedIndex = BForm.LBSelect.Items.Count - 1
@@ -1518,6 +1522,7 @@ ErrorHandler:
                         R.MoveNext()
                     Loop
                 End If
+                R.Close()
             Else
                 IMA.Visible = False
                 IMB.Visible = False
@@ -1572,8 +1577,8 @@ ErrorHandler:
 
         If A = "V" Then
             If Height * 0.625 > Width Then
-                Height = Width * 1.6
                 Top = Top + ((Height - (Width * 1.6)) \ 2)
+                Height = Width * 1.6
             End If
 
             IM.Height = Height
@@ -1633,7 +1638,7 @@ ErrorHandler:
         Dim PicBarTemp, VerticalAlign, PicHeight, NHeight, PLeft, PTop, PWidth As Short
 
         If colorPics Then
-            PopulateColorPictures(Start)
+            PopulatePictures = PopulateColorPictures(Start)
         Else
             PicturesClear()
 
@@ -1650,17 +1655,17 @@ ErrorHandler:
             'Determine most vertical pictures
             'If not paragraph then find max number of pictures vertically 
             If NParagraph Then
-                ' WidthRatio is the number of rows. VB evaluates * before \, so Temp is TPWidth \
-                ' (115 * WidthRatio), and Temp / WidthRatio is the slots per row. For example,
-                ' VerticalAlign 230 gives 2 rows, and TPWidth 920 gives Temp = 920 \ 230 = 4, so 2
-                ' slots per row.
+                ' WidthRatio is the number of rows and TPWidth \ 115 the slots per row, so Temp
+                ' is the page size and Temp / WidthRatio the slots per row. For example,
+                ' VerticalAlign 230 gives 2 rows, and TPWidth 920 gives 8 slots per row, so
+                ' Temp = 16.
                 WidthRatio = VerticalAlign \ 115
                 If WidthRatio < 1 Then WidthRatio = 1
-                Temp = TPWidth \ 115 * WidthRatio
+                Temp = (TPWidth \ 115) * WidthRatio
             Else
                 WidthRatio = VerticalAlign \ 100
                 If WidthRatio < 1 Then WidthRatio = 1
-                Temp = TPWidth \ 100 * WidthRatio
+                Temp = (TPWidth \ 100) * WidthRatio
             End If
 
             ' PicCount is the page size that PBNext_Click and PBPrev_Click move StartCounter by.
@@ -2068,7 +2073,9 @@ ErrorHandler:
             If PicTop > PicBarTemp + 50 Then
                 ' Drawn straight onto TP's surface, not held by any control, and only for rows
                 ' after the first, since rows step by 117 pixels.
-                G.DrawLine(New Pen(Color.Black, 2), New Point(0, PicTop - 2), New Point(TP.Width, PicTop - 2))
+                Using LinePen As New Pen(Color.Black, 2)
+                    G.DrawLine(LinePen, New Point(0, PicTop - 2), New Point(TP.Width, PicTop - 2))
+                End Using
             End If
 
             'Initialize button for each picture to view and edit the exercise.
@@ -2151,6 +2158,7 @@ ErrorHandler:
                             Container = Img.Image.CreateGdiPlusGraphics
                             G = Container.Graphics
                             G.DrawRectangle(Pens.White, 0, 1, Img.Width - 2, Img.Height - 2)
+                            Container.Dispose()
                         Catch
                         End Try
                     End If
@@ -2164,12 +2172,13 @@ ErrorHandler:
                     Container1 = Img.Image.CreateGdiPlusGraphics
                     G = Container1.Graphics
                     If Img.Height > Img.Width Then
-                        G.DrawRectangle(Pens.Red, 0, 1, Img.Width - 2, Img.Height - 1)
+                        G.DrawRectangle(Pens.Red, 0, 1, Img.Width - 2, Img.Height - 2)
                     ElseIf Img.Width > Img.Height Then
-                        G.DrawRectangle(Pens.Red, 0, 1, Img.Width - 1, Img.Height - 2)
+                        G.DrawRectangle(Pens.Red, 0, 1, Img.Width - 2, Img.Height - 2)
                     Else
                         G.DrawRectangle(Pens.Red, 0, 1, Img.Width - 2, Img.Height - 2)
                     End If
+                    Container1.Dispose()
                 Else
                     If Img.Visible Then
                         Img.ForeColor = Color.White
@@ -2178,6 +2187,7 @@ ErrorHandler:
                             Container2 = Img.Image.CreateGdiPlusGraphics
                             G = Container2.Graphics
                             G.DrawRectangle(Pens.White, 0, 1, Img.Width - 2, Img.Height - 2)
+                            Container2.Dispose()
                         Catch
                         End Try
                     End If
@@ -2494,8 +2504,7 @@ ErrorHandler:
 
     Private Sub PBCView_Click(ByVal eventSender As Object, ByVal e As MouseEventArgs)
 
-        ' The row comes from the last two characters of the button Name: "A12" gives 12, and "A7"
-        ' gives "A7", whose second character is 7.
+        ' The row comes from the button Name after its letter: "B12" gives 12, and "B112" gives 112.
         Dim I As Short = 0, PBID As Short
         Dim Temp As String
         Dim FV As FmView
@@ -2503,7 +2512,7 @@ ErrorHandler:
         If e.Button = Windows.Forms.MouseButtons.Right Then
             Exit Sub
         End If
-        Temp = eventSender.Name.SubString(Len(eventSender.Name) - 2, 2)
+        Temp = eventSender.Name.Substring(1)
         If IsNumeric(Temp) Then
             PBID = StartCounter + CInt(Temp)
         Else
@@ -2538,6 +2547,8 @@ ErrorHandler:
             Me.BForm.Exercises.Clear()
             Search()
         End If
+
+        FV.Dispose()
 
         Exit Sub
 
@@ -2700,7 +2711,7 @@ ErrorHandler:
         Dim Temp As String
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            Temp = eventSender.Name.SubString(Len(eventSender.Name) - 2, 2)
+            Temp = eventSender.Name.Substring(1)
             If IsNumeric(Temp) Then
                 eventSender.DoDragDrop(CStr(StartCounter + CInt(Temp)), DragDropEffects.Copy)
             Else
@@ -2741,7 +2752,7 @@ ErrorHandler:
             Exit Sub
         End If
 
-        Temp = eventSender.Name.SubString(Len(eventSender.Name) - 2, 2)
+        Temp = eventSender.Name.Substring(1)
         If IsNumeric(Temp) Then
             MoveSearchRow(StartCounter + CInt(Temp))
         Else
@@ -2760,7 +2771,7 @@ ErrorHandler:
         Dim Temp As String
 
         If eventArgs.KeyCode = Keys.Enter Or eventArgs.KeyCode = Keys.Space Then
-            Temp = eventSender.Name.SubString(Len(eventSender.Name) - 2, 2)
+            Temp = eventSender.Name.Substring(1)
             If IsNumeric(Temp) Then
                 MoveSearchRow(StartCounter + CInt(Temp))
             Else
@@ -2811,10 +2822,10 @@ ErrorHandler:
             Exit Sub
         Else
             ' In picture mode the row comes from the name of the viewer that opened the menu,
-            ' using the same two-character rule as the click handlers.
+            ' read after its letter as in the click handlers.
             Temp = sender.sourcecontrol.name
 
-            Temp = Temp.Substring(Len(Temp) - 2, 2)
+            Temp = Temp.Substring(1)
             If Not IsNumber(Temp) Then
                 Temp = Temp.Substring(Len(Temp) - 1, 1)
             End If
@@ -2857,7 +2868,7 @@ ErrorHandler:
             Index = LB.SelectedIndex
         Else
             Temp = M.GetContextMenu.SourceControl.Name
-            Temp = Temp.Substring(Len(Temp) - 2, 2)
+            Temp = Temp.Substring(1)
             If Not IsNumber(Temp) Then
                 Temp = Temp.Substring(Len(Temp) - 1, 1)
             End If
@@ -2892,7 +2903,7 @@ ErrorHandler:
     Private Sub ABUser_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         ' Submenu item 0 ("All Users") stores Practitioner_Code -1. Any other item N is resolved
-        ' by walking N - 1 rows into DsPractitioner.
+        ' as the Nth row of DsPractitioner whose code is above 1, matching AddMenu.
         Dim I As Integer = 0
         Dim Temp As String
         Dim Index As Integer
@@ -2907,7 +2918,7 @@ ErrorHandler:
             Index = LB.SelectedIndex
         Else
             Temp = M.GetContextMenu.SourceControl.Name
-            Temp = Temp.Substring(Len(Temp) - 2, 2)
+            Temp = Temp.Substring(1)
             If Not IsNumber(Temp) Then
                 Temp = Temp.Substring(Len(Temp) - 1, 1)
             End If
@@ -2926,9 +2937,10 @@ ErrorHandler:
         Else
             DsPractitioner.MoveFirst()
             I = 0
-            Do Until I = M.Index - 1
+            Do
+                If DsPractitioner.Fields("Practitioner_Code").value > 1 Then I = I + 1
+                If I = M.Index Then Exit Do
                 DsPractitioner.MoveNext()
-                I = I + 1
             Loop
             Index = DsPractitioner.Fields("Practitioner_Code").value
         End If
@@ -2960,7 +2972,7 @@ ErrorHandler:
             Index = LB.SelectedIndex
         Else
             Temp = M.GetContextMenu.SourceControl.Name
-            Temp = Temp.Substring(Len(Temp) - 2, 2)
+            Temp = Temp.Substring(1)
             If Not IsNumber(Temp) Then
                 Temp = Temp.Substring(Len(Temp) - 1, 1)
             End If
@@ -2978,10 +2990,13 @@ ErrorHandler:
             Temp = DsExercises.Fields("Exercise_Description").Value
             ' Removing drops the first character of each name, which is assumed to be the "*".
             Temp = Temp.Substring(1, Len(Temp) - 1)
-            Temp2 = "Update Exercise set Exercise_Description = '" & Replace(Temp, "'", "''")
-            Temp = DsExercises.Fields("CommonName").Value
-            Temp = Temp.Substring(1, Len(Temp) - 1)
-            Temp2 = Temp2 & "', CommonName = '" & Replace(Temp, "'", "''") & "' where "
+            Temp2 = "Update Exercise set Exercise_Description = '" & Replace(Temp, "'", "''") & "'"
+            If Not IsDBNull(DsExercises.Fields("CommonName").Value) Then
+                Temp = DsExercises.Fields("CommonName").Value
+                Temp = Temp.Substring(1, Len(Temp) - 1)
+                Temp2 = Temp2 & ", CommonName = '" & Replace(Temp, "'", "''") & "'"
+            End If
+            Temp2 = Temp2 & " where "
             Temp2 = Temp2 & "Exercise_Counter = " & DsExercises.Fields("Exercise_Counter").value
             Temp2 = Temp2 & " and Exercise_Code = '" & DsExercises.Fields("Exercise_Code").Value & "'"
         Else
