@@ -227,7 +227,7 @@ Public Class CTabTopic
 
         'Initialize the Search String
         SQl = "Select Text_Counter, Description, FileName, Office_Code from Standard_Text where "
-        SQl = SQl & "Language_Code = 0 And "
+        SQl = SQl & "Language_Code = 0 And ("
 
         'Education Topics have all the Theraband information in it, thus they are done separately
         If TabId = -14 Then
@@ -248,7 +248,7 @@ Public Class CTabTopic
             Next
         End If
         'Subtract the last OR characters from the search string and order the Ed Topics alphabetically
-        SQl = SQl.Substring(0, Len(SQl) - 4) & " order by Description"
+        SQl = SQl.Substring(0, Len(SQl) - 4) & ") order by Description"
 
         'Clear the listbox items
         LB.Items.Clear()
@@ -330,6 +330,7 @@ Public Class CTabTopic
             If Ds.Fields(0).Value > 0 Then
                 Confirm = MsgBox("This Education Topic exists in " & Trim(Str(Ds.Fields(0).Value)) & " protocol(s).  Do you still wish to delete it?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, Security.Title)
                 If Confirm = MsgBoxResult.No Then
+                    Ds.Close()
                     Cursor.Current = Cursors.Default
                     Exit Sub
                 End If
@@ -664,8 +665,8 @@ ErrorHandler:
 
         If DsStandard Is Nothing Or Index = -1 Then Exit Sub
 
-        ' Adding is refused only once the count is above 75.
-        If Exercises.ExerciseCount > 75 Then
+        ' Adding is refused once exercises and topics together reach 75.
+        If Exercises.GetCount >= 75 Then
             MsgBox("Unable to add more than 75 exercises/topics to an exercise program.", MsgBoxStyle.OkOnly, Security.Title)
             Exit Sub
         Else
