@@ -58,10 +58,11 @@ Public Class CTabs
         ElseIf Security.Program = "A" Then
             SQL &= "ActiveFlag <> 0 "
         ElseIf Security.Program = "P" Then
-            SQL &= "ProFlag <> 0 "
+            SQL &= "(ProFlag <> 0 "
             If GetReg("Theraband", "False") = "True" Then
                 SQL &= "or (TabId in (-15,-14,-11,33,34,35)) "
             End If
+            SQL &= ") "
         ElseIf Security.Program = "E" Then
             ' The bracket opened here is closed on both branches. With Theraband the filter reads
             ' "(ExpertFlag <> 0 or TabId = 32) and TabId <> 31", otherwise "(ExpertFlag <> 0 )".
