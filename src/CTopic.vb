@@ -96,11 +96,13 @@ Public Class CTopic
         ' whatever the machine's culture is.
         SQLStr = SQLStr & Str(TextNumber) & ", 'P', " & Seq & ", True, " & _
             "''" & ",'', 0, 0, 0, 0, '', 0, 0, 0, 0, 0, #" & Now.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.GetCultureInfo("en-US").DateTimeFormat) & "#)"
-        ' An insert failure is only logged, so the row deleted above stays removed.
+        ' An insert failure is logged and passed on to the caller; the row deleted above stays removed.
         Try
-            DC.Execute(SQLStr)
+            Dim Cmd As New OleDb.OleDbCommand(IIf(GetReg("SQLServer", "False") = "True", DC.ConvertToSQL(SQLStr), SQLStr), DB)
+            Cmd.ExecuteNonQuery()
         Catch e As Exception
             WriteEvent("CTopic.SaveToProtocolDB: " & e.Message)
+            Throw
         End Try
 
 
@@ -193,6 +195,7 @@ L0:
         AddHandler Tx.ImageCreated, AddressOf TXImageCreated
 
         Tx.Load(PicPath & FileName & ".tx", TXTextControl.StreamType.InternalUnicodeFormat, LS)
+        RemoveHandler Tx.ImageCreated, AddressOf TXImageCreated
 
         ' Ok, now we get to the printing part and our printer control
         AddHandler PD.PrintPage, AddressOf PrintPage
@@ -265,8 +268,9 @@ L0:
                 CType(SC, Leadtools.ImageProcessing.RasterCommand).Run(B)
 
                 GetLogo = (CType(B, Leadtools.RasterImage).ConvertToGdiPlusImage)
+                B.Dispose()
             Catch
-                Return Nothing
+                GetLogo = Nothing
             End Try
         Else
             GetLogo = Nothing
@@ -284,6 +288,7 @@ L0:
         Dim objImage As System.Drawing.Image = GetLogo()
 
         If Not objImage Is Nothing Then g.DrawImage(objImage, 5, 5, objImage.Width, objImage.Height)
+        If Not objImage Is Nothing Then objImage.Dispose()
 
         ' The labels align to the width of "DATE: 99/99/9999" and the values to "99/99/9999", both
         ' 45 units in from the right edge. The Page row reuses these columns one line lower.
