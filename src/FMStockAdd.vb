@@ -11,12 +11,13 @@ Public Class FmStockAdd
 
         If CommentId > -1 Then
             Text = "Edit Stock Comment"
-            SQL = "Select Comment, Description, Default from StockComments Where CommentId = " & CommentId
+            SQL = "Select Comment, Description, [Default] from StockComments Where CommentId = " & CommentId
             Temp.Open(SQL, DB, False)
             EnDescription.Text = Temp.Fields("Description").Value
             EnComment.Text = Temp.Fields("Comment").Value
             CBDefault.Checked = Temp.Fields("Default").Value
             Temp.Close()
+            Changed = False
         End If
     End Sub
 
@@ -24,7 +25,7 @@ Public Class FmStockAdd
         Changed = True
     End Sub
 
-    Private Sub EnComment_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub EnComment_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles EnComment.TextChanged
         Changed = True
     End Sub
 
@@ -35,6 +36,7 @@ Public Class FmStockAdd
     Private Function SaveScreen() As Boolean
         Dim Temp As New CADORecordset
         Dim SQl As String
+        Dim OldId As Short = CommentId
 
         EnDescription.Text = DeQuote(EnDescription.Text, False)
         EnComment.Text = DeQuote(EnComment.Text, False)
@@ -74,6 +76,8 @@ Public Class FmStockAdd
             DC.Execute(SQl)
         Catch ex As Exception
             MsgBox(Err.Description)
+            CommentId = OldId
+            Return False
         End Try
 
 
