@@ -18,6 +18,7 @@ Public Class FmActivity
             UserId = InputBox("Please enter the user id or facility code to see.", "User id")
 
         End If
+        EnEndStart_ValueChanged(Me, EventArgs.Empty)
     End Sub
 
     Private Sub PBPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PBPrint.Click
@@ -41,6 +42,7 @@ Public Class FmActivity
         rptSettings.rptActivity = True
         RptForm.RptSettings = rptSettings
         RptForm.ShowDialog(Me)
+        RptForm.Dispose()
     End Sub
 
     Private Sub PBHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PBHelp.Click
