@@ -120,10 +120,15 @@ Partial Friend Class FmAddPic
 
                 g.FillRectangle(System.Drawing.Brushes.White, 0, 0, img.Width, img.Height)
                 g.Dispose()
-                Size.Height = ExPicture.Height
-                ' Scaled to the canvas height, keeping proportions: a 1000x1000 picture becomes
+                ' Scaled to fit the canvas, keeping proportions: a 1000x1000 picture becomes
                 ' 375x375 on the 600x375 canvas.
-                Size.Width = (ExPicture.Height / ExPicture.Image.Height) * ExPicture.Image.Width
+                If ExPicture.Image.Height / ExPicture.Image.Width < 0.625 Then
+                    Size.Width = ExPicture.Width
+                    Size.Height = (ExPicture.Width / ExPicture.Image.Width) * ExPicture.Image.Height
+                Else
+                    Size.Height = ExPicture.Height
+                    Size.Width = (ExPicture.Height / ExPicture.Image.Height) * ExPicture.Image.Width
+                End If
                 Size.Run(ExPicture.Image)
                 CR = New ColorResolutionCommand
                 CR.BitsPerPixel = img.BitsPerPixel
@@ -255,9 +260,14 @@ Partial Friend Class FmAddPic
 
                 g.FillRectangle(System.Drawing.Brushes.White, 0, 0, img.Width, img.Height)
                 g.Dispose()
-                ' Scaled to the 275-pixel canvas width: a 500x500 picture becomes 275x275.
-                Size.Height = (ExPicture.Width / ExPicture.Image.Width) * ExPicture.Image.Height
-                Size.Width = ExPicture.Width
+                ' Scaled to fit the 275x440 canvas: a 500x500 picture becomes 275x275.
+                If ExPicture.Image.Width / ExPicture.Image.Height < 0.625 Then
+                    Size.Height = ExPicture.Height
+                    Size.Width = (ExPicture.Height / ExPicture.Image.Height) * ExPicture.Image.Width
+                Else
+                    Size.Height = (ExPicture.Width / ExPicture.Image.Width) * ExPicture.Image.Height
+                    Size.Width = ExPicture.Width
+                End If
                 Size.Run(ExPicture.Image)
                 CR = New ColorResolutionCommand
                 CR.BitsPerPixel = img.BitsPerPixel
@@ -478,7 +488,7 @@ ErrorHandler:
         ' The restore prompt appears only for code "E" exercises whose current picture name does
         ' not start with "E".
         If Exercise.Exercise_Code = "E" And Restore = True _
-            And Rs.Fields("Picture").Value.substring(0, 1) <> "E" Then
+            And Not CStr(Rs.Fields("Picture").Value).StartsWith("E") Then
             Response = MsgBox("Do you wish to restore the orginal picture which shipped with " _
                        & Security.Title & "?", MsgBoxStyle.Question + MsgBoxStyle.OkCancel _
                        + MsgBoxStyle.AbortRetryIgnore, "Restore Original Picture")
