@@ -159,7 +159,7 @@ Partial Friend Class FmAddPic
 
         'Get size of picture to paste
         ptTL = New Point(0, 0)
-        sizPic = New Size(Point.Round(Tr.PointToLogical(New PointF(ImPic.Width, ImPic.Height))))
+        sizPic = rc.Size
 
         Try
             'Size image to fix final cursor pasting area
@@ -171,7 +171,7 @@ Partial Friend Class FmAddPic
             'Make sure the images have the same bits per pixel 
             Dim clrCmd As Leadtools.ImageProcessing.ColorResolutionCommand = New ColorResolutionCommand
             If ImPic.Image.BitsPerPixel > Me.ExPicture.Image.BitsPerPixel Then
-                clrCmd.BitsPerPixel = ImPic.Image.BitsPerPixel
+                clrCmd.BitsPerPixel = Me.ExPicture.Image.BitsPerPixel
                 clrCmd.SetPalette(ExPicture.Image.GetPalette())
                 clrCmd.Run(ImPic.Image)
             ElseIf Me.ExPicture.Image.GrayscaleMode <> ImPic.Image.GrayscaleMode Then
@@ -218,6 +218,7 @@ Partial Friend Class FmAddPic
                 ' and this line throws.
                 nID = DsPic.Fields(0).Value + 1
             End If
+            DsPic.Close()
 
             'Save picture
             sPicFile = "S" & RightStr("00000" & Trim(Str(nID)), 5) & ".cmp"
@@ -293,6 +294,7 @@ Partial Friend Class FmAddPic
         g.FillRectangle(Brushes.White, ptTL.X, ptTL.Y, ptBL.X - ptTL.X, ptBL.Y - ptTL.Y)
 
         g.Dispose()
+        conatiner.Dispose()
 
         ' Once the selection has been used, the toolbar goes back to the normal pointer tool.
         PBBand.Pushed = False
@@ -341,6 +343,7 @@ Partial Friend Class FmAddPic
         ImPic.Image = tempImage.Clone(rc)
 
         If bChangeBack Then
+            tempImage.ChangeViewPerspective(oldViewPerspective)
         End If
 
         SizeImPic()
@@ -379,6 +382,7 @@ Partial Friend Class FmAddPic
         tmpGraph.FillRectangle(Brushes.White, rc)
 
         tmpGraph.Dispose()
+        conatiner.Dispose()
         ExPicture.Refresh()
         PictureChanged = True
     End Sub
