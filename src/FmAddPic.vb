@@ -414,7 +414,7 @@ Partial Friend Class FmAddPic
             Catch ex As Exception
                 MsgBox("Unable to paste object. Error: " & ex.Message)
             End Try
-            ExPicture.Image = Image
+            ExPicture.Refresh()
             PictureChanged = True
         End If
     End Sub
