@@ -64,7 +64,7 @@ Friend Class FmAddPra
             Exit Sub
         End If
 
-        If Len(EnEmail.Text) > 1 Then
+        If Len(Trim(EnEmail.Text)) > 0 Then
             If Not ValidEmail(EnEmail.Text) Then
                 MsgBox("If you decide to enter an email address it must be valid.", MsgBoxStyle.OkOnly, Security.Title)
                 EnEmail.Focus()
