@@ -30,6 +30,7 @@ Public Class FmAddTab1
 
         If Not DRead.EOF Then
             MsgBox("Tab Name already exists. Please choose a new name.")
+            DRead.Close()
             Exit Sub
         End If
         DRead.Close()
