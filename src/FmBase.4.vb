@@ -184,6 +184,7 @@ Friend Partial Class FmBase
     Private Sub ABPrintNumbers_Click(sender As Object, e As EventArgs) Handles ABPrintNumbers.Click
         Dim S As New FmNumbers
         S.ShowDialog(Me)
+        S.Dispose()
     End Sub
 
     Private Sub ABQuickPrint_Click(sender As Object, e As EventArgs) Handles ABQuickPrint.Click
@@ -201,7 +202,9 @@ Friend Partial Class FmBase
         CS.GetDefaults()
         ' The first two characters of the per-page item are read as the count. For example, an
         ' item starting "12" gives 12 per page.
-        CS.SetReportFromNum(CInt(CmPerPage.SelectedItem.SubString(0, 2)))
+        If CmPerPage.SelectedItem <> "Color" Then
+            CS.SetReportFromNum(CInt(CmPerPage.SelectedItem.SubString(0, 2)))
+        End If
         If CBPrintBlank.Checked Then
             CS.PrintBlanks = True
         End If
@@ -410,6 +413,7 @@ Friend Partial Class FmBase
         Dim S As New FmList
 
         S.ShowDialog(Me)
+        S.Dispose()
     End Sub
 
     Public Sub ABMaintPract_Popup(eventSender As Object, eventArgs As EventArgs) Handles ABMaintPract.Popup
@@ -460,6 +464,7 @@ Friend Partial Class FmBase
         Dim S As New FmPatHistory
 
         S.ShowDialog(Me)
+        S.Dispose()
     End Sub
 
     Public Sub ABProfessional_Popup(eventSender As Object, eventArgs As EventArgs) Handles ABProfessional.Popup
