@@ -108,6 +108,7 @@ Partial Friend Class FmBase
             End If
             Exercise.MoveNext()
         Loop
+        Exercise.Close()
         ' The wait cursor is cleared before the message box, so the box is not shown with a busy
         ' cursor.
         Cursor.Current = Windows.Forms.Cursors.Default
@@ -190,6 +191,7 @@ Partial Friend Class FmBase
             MsgBox("Only 2 Custom Search Tabs may be added. To add a new custom search tab " _
             & "remove an existing custom search tab by selecting Search Tabs/Maintain Custom Search " _
             & "Tab from the menu.", , Security.Title)
+            Exercise.Close()
             Exit Sub
         End If
         NewTab = New FmAddTab1
@@ -202,6 +204,7 @@ Partial Friend Class FmBase
         Else
             NewTab.TabId = 1000
         End If
+        Exercise.Close()
         NewTab.ShowDialog()
         ' Tabs are refreshed even when the dialog was cancelled.
         RefreshTabs()
