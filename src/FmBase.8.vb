@@ -5,8 +5,8 @@ Partial Friend Class FmBase
 
     Private Sub ResizeScreen()
         ' LSelected's top marks whether the controls are already shifted up, so repeated Resize
-        ' events never shift them twice. The upward shift is the toolbar height and the shift back
-        ' down is a fixed 33. For example, with a 28-pixel toolbar, LSelected moves from 33 to 5.
+        ' events never shift them twice. The upward shift and the shift back down are both the
+        ' toolbar height. For example, with a 28-pixel toolbar, LSelected moves from 33 to 5.
         If Not TBarMain.Visible And Me.LSelected.Top <> 33 - TBarMain.Height Then
             Dim c As Control
             For Each c In Me.Controls
@@ -18,7 +18,7 @@ Partial Friend Class FmBase
             Dim c As Control
             For Each c In Me.Controls
                 If c.Name <> "TBarMain" Then
-                    c.Top += 33
+                    c.Top += TBarMain.Height
                 End If
             Next c
         End If
@@ -168,6 +168,7 @@ Partial Friend Class FmBase
         ' The dialog gets Exercises.Clone, and nothing from it is written back after it closes.
         CX.Exercises = Exercises.Clone
         CX.ShowDialog(Me)
+        CX.Dispose()
     End Sub
     Private Sub PBPrint_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles PBPrint.Click
         ' The count check uses the list box rows, not Exercises.
@@ -199,6 +200,7 @@ Partial Friend Class FmBase
                     FD.ToPage = CPicSelect.GetToPage()
                 End If
                 FD.ShowDialog(Me)
+                FD.Dispose()
 
                 ' If the dialog leaves no exercises, the list box and page are not rebuilt here.
                 If Exercises.GetCount > 0 Then
@@ -267,12 +269,14 @@ Partial Friend Class FmBase
         ElseIf Not Exercises.IsExercise(LBSelect.SelectedIndex) Then
             If Not TBMain2.Visible Then GPicHolder.Visible = True
             ImPic.Visible = False
+            PBColor.Visible = False
             Exit Sub
         End If
         With Exercises.GetExercise(LBSelect.SelectedIndex)
             If .Picture = "" Then
                 If Not TBMain2.Visible Then GPicHolder.Visible = True
                 ImPic.Visible = False
+                PBColor.Visible = False
                 Exit Sub
             End If
 
@@ -351,7 +355,7 @@ Partial Friend Class FmBase
         Bx = sender
         ' One handler serves both tab controls. A tab tagged "Custom" sends the user back to tab
         ' 0, which raises this event again for tab 0.
-        If IsInitializing = False And Bx.SelectedTab.Index > -1 Then
+        If IsInitializing = False AndAlso Bx.SelectedTab.Index > -1 Then
             If Bx.Tabs(Bx.SelectedTab.Index).Tag = "Custom" Then
                 MsgBox("Custom tab has not been defined. Select Add/New Tab from the menu to create a new search tab.", MsgBoxStyle.OkOnly, Security.Title)
                 Bx.SelectedTab = Bx.Tabs(0)
