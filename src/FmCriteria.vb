@@ -423,7 +423,7 @@ ALLES_ERROR:
 		Dim Itm As String
 		Dim Ctr As Short
 		
-		DC.Execute("Delete from MELink where Exercise_Counter = " & Exercise)
+		DC.Execute("Delete from MELink where Exercise_Counter = " & Exercise & " and Exercise_Code = '" & Code & "'")
 		
 		Ctr = 0
 		While Ctr <> LBList.Items.Count
@@ -473,6 +473,7 @@ ALLES_ERROR:
             End If
             ctr = ctr + 1
         End While
+        DsMLink.Close()
         CriteriaFromMuscles = True
     End Function
 	
@@ -509,6 +510,7 @@ ALLES_ERROR:
 					If DsFind.EOF = False Then
                         If MsgBox("This Common Name already exists for " & CStr(DsFind.Fields("Exercise_Counter").Value) & " - " & DsFind.Fields("Exercise_Description").Value & " Exercise Number: " & CStr(DsFind.Fields("Exercise_Counter").Value) & ". Do you wish to save the Exercise anyway?", MsgBoxStyle.YesNo, Security.Title) = MsgBoxResult.No Then
                             ValidCriteria = False
+                            DsFind.Close()
                             Exit Function
                         End If
                     End If
@@ -519,6 +521,7 @@ ALLES_ERROR:
                 DsFind.Open(Itm, DB, False)
                 If DsFind.EOF = False Then
                     If MsgBox("This Exercise Name already exists for " & CStr(DsFind.Fields("Exercise_Counter").Value) & " - " & DsFind.Fields("Exercise_Description").Value & ", Exercise Number: " & CStr(DsFind.Fields("Exercise_Counter").Value) & ". Do you wish to save the Exercise anyway?", MsgBoxStyle.YesNo, Security.Title) = MsgBoxResult.No Then
+                        DsFind.Close()
                         ValidCriteria = False
                     Else
                         DsFind.Close()
@@ -610,6 +613,9 @@ ALLES_ERROR:
         Itm = Itm & "Select ExerciseCriteriaId from ExerciseCriteriaLink Where "
         Itm = Itm & "Exercise_Counter = " & Exercise.Exercise_Counter & " and "
         Itm = Itm & "Exercise_Code = '" & Exercise.Exercise_Code & "')"
+        For ctr = 0 To LBCustom.Items.Count - 1
+            LBCustom.SetItemChecked(ctr, False)
+        Next ctr
         DSLook.Open(Itm, DB, False)
         Do While DSLook.EOF = False
             For ctr = 0 To LBCustom.Items.Count - 1
@@ -621,6 +627,7 @@ ALLES_ERROR:
             Next ctr
             DSLook.MoveNext()
         Loop
+        DSLook.Close()
     End Sub
 
     ''' <summary>
