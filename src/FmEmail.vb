@@ -96,10 +96,12 @@ Friend Class FmEmail
         FM.rptSettings = rptSettings
         FM.ParentForm = Me
         FM.ShowDialog(Me)
+        Dim Cancelled As Boolean = FM.CancelFlag
+        FM.Dispose()
 
         ' A cancel in the progress dialog returns here before history, audit and the
         ' practitioner's email are written.
-        If FM.CancelFlag Then Exit Sub
+        If Cancelled Then Exit Sub
 
         ' History records only the first To address; any others are sent to but not stored.
         rptSettings.Exercises.Email = LBTo.Items.Item(0)
@@ -123,6 +125,7 @@ Friend Class FmEmail
         Dim FM As FmSet = New FmSet
         FM.MailSet = True
         FM.ShowDialog()
+        FM.Dispose()
     End Sub
 
     Private Sub PBCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles PBCancel.Click
