@@ -46,7 +46,7 @@ Public Class FmFacilities
             Loop
             ' Turns the collected "3, 7, " into "(3, 7)" for the IN clause by dropping the
             ' trailing comma and space.
-            S = "(" & S.Substring(0, S.Length - 2) & ")"
+            S = "(" & S.TrimEnd(","c, " "c) & ")"
             S1 = "Select Facility_Name, Facility_Id From Facility_Profile "
             S1 += "where Facility_Id in " & S
             Try
@@ -62,6 +62,7 @@ Public Class FmFacilities
                 LB.Items.Add(DsName.Fields("Facility_Name").Value)
                 DsName.MoveNext()
             Loop
+            DD.Close()
         ElseIf GetReg("Physio", "False") = "True" Then
             Dim Usrnam As String = System.Security.Principal.WindowsIdentity.GetCurrent.Name
             Try
