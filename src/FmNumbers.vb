@@ -23,6 +23,7 @@ Public Class FmNumbers
                 Dim frm As New FmPrint
                 frm.Exercises = Exercises
                 frm.ShowDialog(Me)
+                frm.Dispose()
             End If
         End If
     End Sub
@@ -92,6 +93,7 @@ Public Class FmNumbers
         Dim frm As New FmReport
         frm.ReportType = "E"
         frm.ShowDialog(Me)
+        frm.Dispose()
     End Sub
 
     Private Sub PBWorksheet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PBWorksheet.Click
