@@ -332,7 +332,7 @@ SysError:
             SQL = SQL & Temp.Tag & " = " & CStr(Temp.CheckState) & ", "
         Next Temp
 
-        SQL = SQL.Substring(0, Len(SQL) - 2) & " Where Text_Counter = " & Str(ViewStand)
+        SQL = SQL.Substring(0, Len(SQL) - 2) & " Where Text_Counter = " & Str(ViewStand) & " and Language_Code = 0"
 		
 		DC.Execute(SQL)
 
