@@ -79,6 +79,7 @@ Friend Class FmPassword
 				AddPasForm = New fmAddPas()
 				AddPasForm.wMsg = wMsg
 				AddPasForm.ShowDialog(Me)
+				AddPasForm.Dispose()
 				
 			End If
 			
