@@ -45,6 +45,7 @@ Friend Class FmPatEd
         ' The criteria dialog works on the same topic number.
         Temp.ViewStand = ViewStand
         Temp.ShowDialog()
+        Temp.Dispose()
     End Sub
 
     Public Sub ABCut_Popup(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ABCut.Popup
@@ -124,7 +125,8 @@ Friend Class FmPatEd
         For Each MenuLang In MainMenu1.MenuItems.Item(2).MenuItems
             If MenuLang.Checked = True Then
                 CheckOld = Result
-            ElseIf MenuLang.Text = eventSender.text Then
+            End If
+            If MenuLang.Text = eventSender.text Then
                 CheckNew = Result
             End If
             MenuLang.Checked = False
@@ -167,8 +169,8 @@ Friend Class FmPatEd
         Number = "0000" & Trim(Str(Math.Abs(ViewStand)))
         Number = CheckNew & Number.Substring(Len(Number) - 4, 4)
         Number = "PE" & Number & ".tx"
-        FileName = PicPath & Number
-        If Dir(FileName, FileAttribute.Normal) = "" Then
+        Number = PicPath & Number
+        If Dir(Number, FileAttribute.Normal) = "" Then
             Result = CShort(MsgBox("This Education Topic does not exist for this language. Would you like to add it?", MsgBoxStyle.YesNo, Security.Title))
             If Result = MsgBoxResult.Yes Then
                 TXMain.Text = ""
@@ -179,8 +181,9 @@ Friend Class FmPatEd
                 Exit Sub
             End If
         Else
-            TXMain.Load(FileName, TXTextControl.StreamType.InternalUnicodeFormat)
+            TXMain.Load(Number, TXTextControl.StreamType.InternalUnicodeFormat)
         End If
+        FileName = Number
         TXMain.Focus()
         ' The newly shown language version counts as unmodified, whether it was loaded or cleared.
         Changed = 0
@@ -237,9 +240,8 @@ ErrorHandler:
         If LoadSettings.LoadedFile <> "" Then
             TXMain.PageMargins = LoadSettings.PageMargins
             TXMain.PageSize = LoadSettings.PageSize
+            Changed = Changed + 1
         End If
-
-        Changed = Changed + 1
 
     End Sub
 
@@ -280,15 +282,18 @@ ErrorHandler:
     End Sub
 
     Public Sub ABPrint_Click(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles ABPrint.Click
-        Dim TChanged As Boolean
         Dim MenuLang As System.Windows.Forms.MenuItem
         Dim CurLang As Short = 0
-        ' Whether edits were pending is captured before printing and written back afterwards.
-        TChanged = Changed
 
         ' In the demo, only topics 172 through 185 may be printed.
         If Security.Demo And (ViewStand < 172 Or ViewStand > 185) Then
             MsgBox("Handouts may not be printed while running the demo. Please call " & GetReg("Supplier", "Northwind Therapy Software") & " at " & GetReg("SupplierPhone", "1-800-555-0100") & " to order to program.", , Security.Title)
+            Exit Sub
+        End If
+
+        ' Printing loads the saved file into the editor, so pending edits are offered for saving
+        ' first. Cancel, or a failed save, stops the print.
+        If Not SaveEd() Then
             Exit Sub
         End If
 
@@ -310,7 +315,8 @@ ErrorHandler:
         CTopicP.Language_Code = CurLang
         CTopicP.Print(True, TXMain, "")
 
-        Changed = CInt(TChanged)
+        ' The editor now holds the saved file, so closing asks nothing.
+        Changed = 0
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
         Me.Close()
 
