@@ -88,6 +88,7 @@ Err_Rtn:
             Else
                 LastProtocolCode = DsPractitioner2.Fields(0).Value + 1
             End If
+            DsPractitioner2.Close()
 			DsPractitioner.MoveFirst()
 			NewPract = DsPractitioner.NewRow
 			NewPract.Item("Practitioner_Name") = TxName.PractName
@@ -99,6 +100,7 @@ Err_Rtn:
 			' the row by stepping SelectedIndex records from the first.
 			LBPract.Items.Add(TxName.PractName)
 		End If
+		TxName.Dispose()
 		Exit Sub
 		
 ErrHandler: 
@@ -188,9 +190,11 @@ ErrHandler:
 			Msg = MsgBox("This staff member has exercises marked as favorites. " & "If you delete this staff member those favorites will be deleted. " & "Are you sure you want to continue?", MsgBoxStyle.YesNo, Security.Title)
 			If Msg = MsgBoxResult.No Then
 				System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
+				USR.Close()
 				Exit Sub
 			End If
 		End If
+		USR.Close()
 
 		'Delete the favorites
 		DeleteFlag = True
@@ -266,8 +270,13 @@ ErrHandler:
             "where Practitioner_Code = " & DsPractitioner.Fields("Practitioner_Code").value
 
             DC.Execute(Sele)
-            LBPract.Items(LBPract.SelectedIndex) = TxName.PractName
+            DsPractitioner.Requery()
+            ' The re-sorted recordset fills the list again, so both stay in the same order.
+            LBPract.Items.Clear()
+            FmPract_Load(Me, New System.EventArgs())
+            LBPract.SelectedItem = TxName.PractName
         End If
+        TxName.Dispose()
     End Sub
 
 End Class
