@@ -47,9 +47,8 @@ Partial Friend Class FmPrint
 
         Else
             If GetReg("Kindred", "False") = "True" Then
+                Dim sqlConn As New System.Data.OleDb.OleDbConnection
                 Try
-
-                    Dim sqlConn As New System.Data.OleDb.OleDbConnection
                     Dim sqlCmd As CADOParameters
                     Dim sConnectionString As String = PIC.GetIni("ElteTo", "SQLPOC",
                                                       Application.StartupPath & "\ElteTo.ini")
@@ -110,11 +109,12 @@ Partial Friend Class FmPrint
                     ' Failures are only logged. Whatever was added before the error stays in the
                     ' lists.
                     WriteEvent("PopulateDropDowns: " & ex.Message)
+                Finally
+                    sqlConn.Close()
                 End Try
             ElseIf GetReg("Physio", "False") = "True" Then
+                Dim sqlConn As New System.Data.OleDb.OleDbConnection
                 Try
-
-                    Dim sqlConn As New System.Data.OleDb.OleDbConnection
                     Dim sqlCmd As CADOParameters
 
                     Dim sConnectionString As String = PIC.GetIni("ElteTo", "SQLDSN",
@@ -164,6 +164,8 @@ Partial Friend Class FmPrint
                 Catch ex As Exception
                     Console.WriteLine(ex.Message)
                     WriteEvent("PopulateDropDowns: " & ex.Message)
+                Finally
+                    sqlConn.Close()
                 End Try
 
                 ' This runs even when the Try block failed part way.
