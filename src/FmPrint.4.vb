@@ -225,13 +225,13 @@ Partial Class FmPrint
 	End Sub
 	
 	Private Sub PBPyramids_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles PBPyramids.Click
-		If Exercises.IsTopic(GetExerciseIndex) Then
-			MsgBox("You must select an Exercise to give it Pyramids.", MsgBoxStyle.OkOnly, Security.Title)
-			Exit Sub
-		End If
 		' The fourth tab is always rejected here, even when it has rows.
 		If Grid0.Rows.Count = 0 And TBProgram.SelectedTab.Index = 0 Or Grid1.Rows.Count = 0 And TBProgram.SelectedTab.Index = 1 Or Grid2.Rows.Count = 0 And TBProgram.SelectedTab.Index = 2 Or TBProgram.SelectedTab.Index = 3 Then
 			MsgBox("No Exercise Selected", MsgBoxStyle.OkOnly, Security.Title)
+			Exit Sub
+		End If
+		If Exercises.IsTopic(GetExerciseIndex) Then
+			MsgBox("You must select an Exercise to give it Pyramids.", MsgBoxStyle.OkOnly, Security.Title)
 			Exit Sub
 		End If
 		Dim PyramidsForm As New FmPyramids With {
@@ -320,7 +320,7 @@ Partial Class FmPrint
 	End Sub
 	
 	Public Shared Sub ProcessWindow1(ByVal hwnd As IntPtr)
-		Dim sb As New StringBuilder()
+		Dim sb As New StringBuilder(256)
 		' At most 255 characters of the window title are read.
 		PIC.GetWindowText(hwnd, sb, 255)
 		
@@ -445,6 +445,7 @@ Partial Class FmPrint
 		ElseIf Not EmForm.CancelFlag And CBStay.Checked Then
 			FBase.LastExercises = CType(Exercises.Clone, Zentemex.CExercises)
 		End If
+		EmForm.Dispose()
 	End Sub
 	
 	''' <summary>
