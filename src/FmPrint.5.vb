@@ -98,6 +98,7 @@ Partial Friend Class FmPrint
                 FBase.LastExercises = Exercises.Clone
             End If
         End If
+        FmPreview.Dispose()
         FmPreview = Nothing
     End Sub
 
@@ -230,8 +231,8 @@ Partial Friend Class FmPrint
                 files.Add(System.IO.File.ReadAllBytes(TopicFileName))
                 System.IO.File.WriteAllBytes(StringHolder, CPdfMerger.MergeFiles(files))
             End If
+            Dim Dartconnection As New OleDb.OleDbConnection()
             Try
-                Dim Dartconnection As New OleDb.OleDbConnection()
                 Dartconnection.ConnectionString = GetReg("AlsatixDSN", "")
                 Dartconnection.Open()
                 Dim parameters As New CADOParameters
@@ -244,6 +245,7 @@ Partial Friend Class FmPrint
                 DC.ExecuteStoredProcedure("spExerciseProFileResult", Dartconnection, parameters)
                 Dartconnection.Close()
             Catch ex As Exception
+                Dartconnection.Close()
                 MsgBox("Alsatix Insert fail - " & ex.Message())
             End Try
         End If
@@ -324,7 +326,7 @@ Partial Friend Class FmPrint
             SaveDialog.AddExtension = True
             SaveDialog.DefaultExt = ".pdf"
             SaveDialog.FileName = "Exercise Program.pdf"
-            SaveDialog.Filter = "PDF Files (*.pdf)|.pdf"
+            SaveDialog.Filter = "PDF Files (*.pdf)|*.pdf"
             SaveDialog.OverwritePrompt = True
             SaveDialog.Title = "Specify where to save the exported program:"
             SaveDialog.ValidateNames = True
@@ -341,7 +343,9 @@ Partial Friend Class FmPrint
                 PdfExporter.Export(rpt.Document, SaveDialog.FileName)
 
             Catch e1 As Exception
+                Cursor.Current = System.Windows.Forms.Cursors.Default
                 MsgBox("Unable to export. " & e1.Message(), MsgBoxStyle.OkOnly, Security.Title)
+                Exit Sub
             End Try
         End If
 
@@ -352,7 +356,7 @@ Partial Friend Class FmPrint
             SaveDialog.AddExtension = True
             SaveDialog.DefaultExt = ".pdf"
             SaveDialog.FileName = "Education Topic.pdf"
-            SaveDialog.Filter = "PDF Files (*.pdf)|.pdf"
+            SaveDialog.Filter = "PDF Files (*.pdf)|*.pdf"
             SaveDialog.OverwritePrompt = True
             SaveDialog.Title = "Specify where to save the exported education topics:"
             SaveDialog.ValidateNames = True
@@ -383,8 +387,8 @@ JustSaveOrClose:
 
             Dim DartFileName As String = Now.Year.ToString & Now.Month.ToString & Now.Day.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString
             DartFileName = DartFile(0) & "-" & DartFile(1) & "-" & DartFile(2) & "-" & DartFileName & ".pdf"
+            Dim Dartconnection As New OleDb.OleDbConnection()
             Try
-                Dim Dartconnection As New OleDb.OleDbConnection()
                 Dartconnection.ConnectionString = GetReg("AlsatixDSN", "")
                 Dartconnection.Open()
                 Dim parameters As New CADOParameters
@@ -397,6 +401,7 @@ JustSaveOrClose:
                 DC.ExecuteStoredProcedure("spExerciseProFileResult", Dartconnection, parameters)
                 Dartconnection.Close()
             Catch ex As Exception
+                Dartconnection.Close()
                 MsgBox("Alsatix Insert fail - " & ex.Message())
             End Try
 
