@@ -363,6 +363,7 @@ ErrorHandler:
                     Else
                         PracCode = RsPractitioner.Fields(0).Value + 1
                     End If
+                    RsPractitioner.Close()
                     strTemp =
                         "Insert into Practitioner (Practitioner_Name, Practitioner_Code) Values ('" & DBQuote(CmPractitioner.Text) &
                         "', " & PracCode.ToString & ")"
@@ -462,6 +463,7 @@ ErrorHandler:
                     bestresult = MsgBox("The trainer for this exercise program is not in Fitness/Nutrition Maker. You will be unable to find the program in Fitness/Nutrition Maker. Do you still want to Print/Save the program?", MsgBoxStyle.YesNo, Security.Title)
                     If bestresult = MsgBoxResult.No Then
                         ' No returns False, so nothing is printed or saved.
+                        PRecord.Close()
                         GoTo MyExit
                     End If
                 Else
@@ -475,6 +477,7 @@ ErrorHandler:
                 If PRecord.EOF = True Then
                     bestresult = MsgBox("The client for this exercise program is not in Fitness/Nutrition Maker. You will be unable to find the program in Fitness/Nutrition Maker. Do you still want to Print/Save the program?", MsgBoxStyle.YesNo, Security.Title)
                     If bestresult = MsgBoxResult.No Then
+                        PRecord.Close()
                         GoTo MyExit
                     End If
                 Else
