@@ -36,12 +36,27 @@ Friend Class FmProgress
         MyBase.Close()
     End Sub
 
+    Private Function ReadText(ByVal ctl As Control) As String
+        Return CStr(ctl.Invoke(New Func(Of String)(Function() ctl.Text)))
+    End Function
+
+    Private Function CopyItems(ByVal lb As ListBox) As Object()
+        Dim a(lb.Items.Count - 1) As Object
+        lb.Items.CopyTo(a, 0)
+        Return a
+    End Function
+
+    Private Function ReadItems(ByVal lb As ListBox) As Object()
+        Return CType(lb.Invoke(New Func(Of ListBox, Object())(AddressOf CopyItems), lb), Object())
+    End Function
+
     Private Sub Email()
         Dim rpt As GrapeCity.ActiveReports.SectionReport = Nothing
         Dim ExpoF As New GrapeCity.ActiveReports.Export.Pdf.Section.PdfExport
         Dim i As Integer = 0
         Dim fm As FmEmail
 
+        Try
         '   clear all previous settings
         oMailer.DnsServers.Clear()
         oMailer.SmtpServers.Clear()
@@ -54,18 +69,19 @@ Friend Class FmProgress
 
         '   set the FROM email
         Dim e As EmailAddress
-        e = New EmailAddress(fm.EnFromEmail.Text, rptSettings.IssuedBy)
+        e = New EmailAddress(ReadText(fm.EnFromEmail), rptSettings.IssuedBy)
         oMailer.From = e
 
         '   set the to email address(s)
         Dim toCol As New EmailAddressCollection()
         Dim toe As EmailAddress
+        Dim toItems As Object() = ReadItems(fm.LBTo)
         ' Each list item serves as both display name and address; an empty list gives an empty
         ' collection.
-        For i = 0 To fm.LBTo.Items.Count - 1
+        For i = 0 To toItems.Length - 1
             toe = New EmailAddress()
-            toe.DisplayName = CStr(fm.LBTo.Items(i))
-            toe.Email = CStr(fm.LBTo.Items(i))
+            toe.DisplayName = CStr(toItems(i))
+            toe.Email = CStr(toItems(i))
             toCol.Add(toe)
         Next
         oMailer.To = toCol
@@ -73,18 +89,19 @@ Friend Class FmProgress
         '   set the cc email address(s)
         Dim ccCol As New EmailAddressCollection()
         Dim cce As EmailAddress
-        For i = 0 To fm.LBCC.Items.Count - 1
+        Dim ccItems As Object() = ReadItems(fm.LBCC)
+        For i = 0 To ccItems.Length - 1
             cce = New EmailAddress()
-            cce.DisplayName = CStr(fm.LBCC.Items(i))
-            cce.Email = CStr(fm.LBCC.Items(i))
+            cce.DisplayName = CStr(ccItems(i))
+            cce.Email = CStr(ccItems(i))
             ccCol.Add(cce)
         Next
 
         '  check if to CC self
         If GetReg("SendEmail", "False") = "True" Then
             cce = New EmailAddress()
-            cce.DisplayName = fm.EnFromEmail.Text
-            cce.Email = fm.EnFromEmail.Text
+            cce.DisplayName = ReadText(fm.EnFromEmail)
+            cce.Email = ReadText(fm.EnFromEmail)
             ccCol.Add(cce)
         End If
 
@@ -93,16 +110,17 @@ Friend Class FmProgress
         '   set the bcc email address(s)
         Dim bccCol As New EmailAddressCollection()
         Dim bcce As EmailAddress
-        For i = 0 To fm.LBBCC.Items.Count - 1
+        Dim bccItems As Object() = ReadItems(fm.LBBCC)
+        For i = 0 To bccItems.Length - 1
             bcce = New EmailAddress()
-            bcce.DisplayName = CStr(fm.LBBCC.Items(i))
-            bcce.Email = CStr(fm.LBBCC.Items(i))
+            bcce.DisplayName = CStr(bccItems(i))
+            bcce.Email = CStr(bccItems(i))
             bccCol.Add(bcce)
         Next
         oMailer.Bcc = bccCol
 
         '   fill in the subject
-        oMailer.Subject = fm.EnSubject.Text
+        oMailer.Subject = ReadText(fm.EnSubject)
 
         '   put in a default message body
         oMailer.Message.BodyPlainText = "See attached PDF file for your Exercise Program."
@@ -141,6 +159,10 @@ Friend Class FmProgress
         oMailer.Log.Clear()
         ' BeginSend returns at once; the result is handled in SendCallback.
         oMailer.BeginSend(Nothing, Nothing, AddressOf SendCallback, Nothing)
+        Catch ex As System.Exception
+            MessageBox.Show(ex.Message, "Error")
+            Me.Invoke(New CloseMeDelegate(AddressOf CloseMe))
+        End Try
     End Sub
 
     ''' <summary>
