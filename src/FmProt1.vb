@@ -141,6 +141,7 @@ Friend Class FmProt1
         If Not Exercises.IsExercise(LBExercise.SelectedIndex) Then
             IMView.Visible = False
             PicHolder.Visible = True
+            PBPic.Visible = False
         Else
             With Exercises.GetExercise(LBExercise.SelectedIndex)
                 If Len(.Picture) > 0 Then
@@ -490,7 +491,7 @@ ErrorHandler:
         If Not ValidateProtocol() Then Exit Sub
 
         ' Printing goes ahead whatever SaveProt returns.
-        Trash = SaveProt()
+        If Not ((CBool(IIf(GetReg("Matrix", "False") = "True", True, False)) Or GetReg("Kindred", "False") = "True" Or GetReg("Physio", "False") = "True") And Not (GetReg("Office", "MASTER") = "MASTER") And (Trim(EnOffice.Text) = "MASTER")) Then Trash = SaveProt()
         Exercises.Reorder()
         Exercises.Comment = EnComment.Text
         Exercises.GetFromDB(False)
@@ -898,6 +899,7 @@ ErrorHandler:
                 Exercise = Exercises.GetExercise(LBExercise.SelectedIndex)
             End If
             Exercise.Program = T
+            Changed = True
             If T = "U" Then
                 LBExercise.Items.Item(LBExercise.SelectedIndex) = "Warm Up - " & Exercise.ExerciseName
             ElseIf T = "M" Then
