@@ -302,7 +302,7 @@ Public Class FmPyramids
 
     Private Sub GRPyramid_BeforeCellUpdate(ByVal sender As System.Object, ByVal e As BeforeCellUpdateEventArgs) Handles GRPyramid.BeforeCellUpdate
         ' Columns 1 and 2 are Repetitions and Weight. Set and Weight Units are not checked.
-        If (e.Cell.Column.Index = 1 Or e.Cell.Column.Index = 2) And Not IsNumber(e.Cell.Value) Then
+        If (e.Cell.Column.Index = 1 Or e.Cell.Column.Index = 2) And Not IsNumber(e.NewValue) Then
             MsgBox("Field must be numeric.", MsgBoxStyle.OkOnly, Security.Title)
             e.Cancel = True
         End If

@@ -69,8 +69,10 @@ Namespace Infragistics.Win.UltraWinGrid
     Public Class BeforeCellUpdateEventArgs
         Inherits CancelEventArgs
         Public ReadOnly Property Cell As UltraGridCell
-        Public Sub New(ByVal cell As UltraGridCell)
+        Public ReadOnly Property NewValue As Object
+        Public Sub New(ByVal cell As UltraGridCell, ByVal newValue As Object)
             Me.Cell = cell
+            Me.NewValue = newValue
         End Sub
     End Class
 
@@ -632,7 +634,7 @@ Namespace Infragistics.Win.UltraWinGrid
         Protected Overrides Sub OnCellValidating(ByVal e As DataGridViewCellValidatingEventArgs)
             MyBase.OnCellValidating(e)
             If _loading OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse Not IsCurrentCellDirty Then Return
-            Dim a As New BeforeCellUpdateEventArgs(Rows(e.RowIndex).Cells(ColumnOf(e.ColumnIndex).Key))
+            Dim a As New BeforeCellUpdateEventArgs(Rows(e.RowIndex).Cells(ColumnOf(e.ColumnIndex).Key), e.FormattedValue)
             RaiseEvent BeforeCellUpdate(Me, a)
             If a.Cancel Then CancelEdit()
         End Sub
