@@ -87,7 +87,7 @@ Friend Class FmReport
 	''' characters of the title are read.
 	''' </summary>
 	Shared Sub ProcessWindow1(ByVal hwnd As IntPtr)
-		Dim s As New System.Text.StringBuilder
+		Dim s As New System.Text.StringBuilder(256)
 		PIC.GetWindowText(hwnd, s, 255) 'get the window's text
         Const WM_CLOSE As UInt32 = &H10
         Dim cds As PIC.CopyData
@@ -131,5 +131,6 @@ Friend Class FmReport
 		If Security.Demo = True Then
 			hook.StopHook()
 		End If
+		previewForm.Dispose()
 	End Sub
 End Class
