@@ -77,6 +77,7 @@ Public Class FmRptFrequency
         If Not FR.CancelFlag Then
             Me.Close()
         End If
+        FR.Dispose()
     End Sub
 
     Private Sub PBCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PBCancel.Click
