@@ -36,6 +36,7 @@ Partial Friend Class FmSet
             Dim FSLeng As New FmLanguage
             FSLeng.TranslateFlag = True
             FSLeng.ShowDialog()
+            FSLeng.Dispose()
         Else
             FBase.ABTranslate.Visible = False
             FBase.ABStatistics.Visible = False
