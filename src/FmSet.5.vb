@@ -308,6 +308,8 @@ Partial Friend Class FmSet
             Console.WriteLine(ex.Message)
 			WriteEvent("FmSet PBOk: " & ex.Message)
 			If DebugFlag Then MsgBox(ex.Message)
+			MsgBox("The settings could not be saved completely: " & ex.Message, MsgBoxStyle.OkOnly, Security.Title)
+			Exit Sub
 		End Try
 		Me.Close()
 		
