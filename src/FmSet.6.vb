@@ -91,6 +91,7 @@ UpdateError:
 	Private Sub PBLanguage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PBLanguage.Click
 		Dim FmLang As New FmLanguage()
 		FmLang.ShowDialog()
+		FmLang.Dispose()
 	End Sub
 
 	Private Sub CBAuth_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBAuth.CheckedChanged
@@ -276,8 +277,10 @@ UpdateError:
 				RsReg.Open(SqlCmd, DB, False)
 				If RsReg.EOF Then
 					VB.MsgBox("At least one user must be an administrator.  You may not delete this user until a new administrator is created.", VB.MsgBoxStyle.OKOnly, Security.Title)
+					RsReg.Close()
 					Exit Sub
 				End If
+				RsReg.Close()
 			End If
 			SqlCmd = "Delete from ProUser where UserId = '" & Replace(User.UserId, "'", "''") & "'"
 			DC.Execute(SqlCmd)
