@@ -8,7 +8,7 @@ Public Class FmStockList
     Private Sub PopulateComments()
         LBList.Items.Clear()
 
-        Dim strSql = "Select CommentId, Description, Comment, Default, Office_Code from StockComments "
+        Dim strSql = "Select CommentId, Description, Comment, [Default], Office_Code from StockComments "
         ' Without either setting every office's comments are listed.
         If GetReg("Kindred", "False") = "True" Or GetReg("Physio", "False") = "True" Then
             ' Quotes in the office code are doubled so the value stays inside the SQL string
@@ -145,6 +145,11 @@ Public Class FmStockList
         For I = 0 To LBList.SelectedIndex - 1
             DsComments.MoveNext()
         Next
+
+        If (GetReg("Kindred", "False") = "True" Or GetReg("Physio", "False") = "True") And DsComments.Fields("Office_Code").value = "MASTER" And GetReg("Office", "MASTER") <> "MASTER" Then
+            MsgBox("Original comments may not be edited.", MsgBoxStyle.OkOnly, Security.Title)
+            Exit Sub
+        End If
 
         Dim FmStockAdd As New FmStockAdd()
 
