@@ -274,8 +274,8 @@ Public Class FmTabCriteria
 							S = S.Remove(InStr(S, Cx) - 1, Len(Cx) + 9)
 						End If
 					End If
-					Cx = ""
 				End If
+				Cx = ""
 			End If
 		Next I
 		
