@@ -116,6 +116,7 @@ Public Class FmTabFilter
             Next
             Rs.MoveNext()
         End While
+        Rs.Close()
     End Sub
     Private Sub PBAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PBAdd.Click
         Dim Rs As New CADORecordset, NewValue As String, Id As Integer
@@ -178,10 +179,12 @@ Public Class FmTabFilter
         If Len(NewValue) = 0 Then NewValue = " "
         Str = "Update Tabs Set Criteria = '" & Replace(NewValue, "'", "''") & "' where "
         Str = Str & "TabId = " & TabId
-        ' A failed update is ignored, and the custom criteria below are still rewritten.
+        ' A failed update is reported, and the form stays open without rewriting the custom criteria.
         Try
             DC.Execute(Str)
-        Catch
+        Catch ex As Exception
+            MsgBox(ex.Message, , Security.Title)
+            Return False
         End Try
         ' The custom links are replaced as a whole: all are deleted, then one is inserted per
         ' checked item.
