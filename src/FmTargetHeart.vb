@@ -32,6 +32,7 @@ Public Class FmTargetHeart
         If Len(ClientName) > 0 Then
             ' Doubling single quotes lets names containing an apostrophe still match.
             Strsql = "Select DOB, Gender from Client where Name = '" & Replace(ClientName, "'", "''") & "'"
+            If ClientId > 0 Then Strsql = Strsql & " and ClientId = " & ClientId
             Rs.Open(Strsql, DB, False)
 
             If Not Rs.EOF Then
