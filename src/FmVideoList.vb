@@ -81,6 +81,7 @@ Public Class FmVideoList
     End Sub
 
     Private Sub GRNotes_RowValidating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles GRNotes.RowValidating
+        If GRNotes.Rows(e.RowIndex).IsNewRow Then Exit Sub
         If e.ColumnIndex = 0 And Not IsNumber(GRNotes.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) Then
             If StartFlag Then
                 ' Placeholder key is the negated row index, e.g. row 3 gets -3.
@@ -89,12 +90,13 @@ Public Class FmVideoList
             Else
                 MsgBox("A valid exercise number must be entered.")
                 e.Cancel = True
+                Exit Sub
             End If
         End If
         ' Len of an empty cell is 0, so a blank note counts as missing.
-        If e.ColumnIndex = 1 And Len(GRNotes.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) <= 0 Then
+        If Len(GRNotes.Rows(e.RowIndex).Cells(1).Value) <= 0 Then
             If StartFlag Then
-                GRNotes.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = "A"
+                GRNotes.Rows(e.RowIndex).Cells(1).Value = "A"
             Else
                 MsgBox("A valid note must be entered.")
                 e.Cancel = True
@@ -103,6 +105,7 @@ Public Class FmVideoList
     End Sub
 
     Private Sub GRExList_RowValidating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles GRExList.RowValidating
+        If GRExList.Rows(e.RowIndex).IsNewRow Then Exit Sub
         If e.ColumnIndex = 0 And Not IsDate(GRExList.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) Then
             If StartFlag Then
                 GRExList.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = "1/1/1900"
