@@ -96,9 +96,11 @@ Partial Friend Class FmView
         If Changed And TranslateFlag = 0 Then
             z = MsgBox("This exercise has been modified. Do you wish to save the changes before changing the language?", 35, "Save Exercise")
             If z = 2 Then
+                RestoreLanguage()
                 Exit Sub
             ElseIf z = 6 Then
                 If Not ValidScreen() Then
+                    RestoreLanguage()
                     Exit Sub
                 End If
                 ViewSave(False, True)
@@ -338,6 +340,12 @@ PROC_ERR:
         End If
     End Sub
 
+    Private Sub RestoreLanguage()
+        RemoveHandler CMLanguage.SelectedIndexChanged, AddressOf CmLanguage_SelectedIndexChanged
+        CMLanguage.SelectedIndex = Exercise.Language_Code
+        AddHandler CMLanguage.SelectedIndexChanged, AddressOf CmLanguage_SelectedIndexChanged
+    End Sub
+
     Private Sub CmRate_TextChanged(eventSender As System.Object, eventArgs As System.EventArgs) Handles CmRate.TextChanged, CmRate.SelectedValueChanged
         Changed = True
     End Sub
@@ -467,6 +475,7 @@ PROC_ERR:
                 Sql = Sql & " and Exercise_Code = " & "'" & Replace(Exercise.Exercise_Code & "", "'", "''") & "'" & " and Picture_Seq > 0 order by Picture_Seq "
 
                 y.Open(Sql, DB, False)
+                Try
 
                 ' With no rows here, LCNoPicture stays hidden even though HasColorPics returned
                 ' True.
@@ -501,6 +510,9 @@ PROC_ERR:
                     y.MoveNext()
 
                 Loop
+                Finally
+                    y.Close()
+                End Try
             Else
                 LCNoPicture.Visible = True
             End If
