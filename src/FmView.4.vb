@@ -59,6 +59,8 @@ Partial Friend Class FmView
 
                 If Not IsNumber(NewExerciseNumber) Then
                     MsgBox("A valid number must be entered.", vbOKOnly, Security.Title)
+                    System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
+                    Me.Close()
                     Exit Sub
                 End If
 
@@ -242,7 +244,7 @@ Partial Friend Class FmView
             End If
         End If
         Call GetPictures(Exercise)
-        Me.Text = "View/Edit Exercise - " & Exercise.ExerciseName
+        If TranslateFlag <> True AndAlso Exercise.Exercise_Counter <> -1 Then Me.Text = "View/Edit Exercise - " & Exercise.ExerciseName
 
         EnText.Text = Exercise.Exercise_Text
         EnSpecial.Text = Exercise.Exercise_Special_Instructions
@@ -507,10 +509,11 @@ ErrorHandler:
 
             If ReviewFlag Or PicReviewFlag Then
                 ' A value of -1 means there is no earlier exercise.
+                Dim CurrentCounter As Integer = Exercise.Exercise_Counter
                 Exercise.Exercise_Counter = Exercise.GetPrevExercise
                 If Exercise.Exercise_Counter = -1 Then
                     MsgBox("You are already on the first exercise.", MsgBoxStyle.OkOnly, Security.Title)
-                    Exercise.Exercise_Counter = 1
+                    Exercise.Exercise_Counter = CurrentCounter
                     Exit Sub
                 End If
                 Exercise.GetFromDB(True)
