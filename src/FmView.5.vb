@@ -48,6 +48,8 @@ Partial Friend Class FmView
             If DataSet1.Fields(0).Value > 0 Then
                 Response = MsgBox("This exercise exists in " & Trim(Str(DataSet1.Fields(0).Value)) & " protocol(s).  Do you still wish to delete it?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, Security.Title)
                 If Response = MsgBoxResult.No Then
+                    DataSet1.Close()
+                    DTrans.Rollback()
                     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
                     Exit Sub
                 End If
