@@ -69,11 +69,15 @@ Error_Renamed:
                 ViewSave(False, True)
                 Changed = False
                 DsTranslate.MoveNext()
-                ' CShort raises an overflow for values outside -32768 to 32767, which sends
-                ' control to the handler below, and that handler ends the program.
-                Exercise.Exercise_Counter = CShort(DsTranslate.Fields(0).Value)
-                Exercise.GetFromDB(True)
-                FmView_Load(Me, Nothing)
+                If DsTranslate.EOF Then
+                    MsgBox("No more exercises to translate.", MsgBoxStyle.OkOnly, Security.Title)
+                Else
+                    ' CShort raises an overflow for values outside -32768 to 32767, which sends
+                    ' control to the handler below, and that handler ends the program.
+                    Exercise.Exercise_Counter = CShort(DsTranslate.Fields(0).Value)
+                    Exercise.GetFromDB(True)
+                    FmView_Load(Me, Nothing)
+                End If
             End If
 
             ' Focus goes back to the text editor even when no exercises are left to translate.
