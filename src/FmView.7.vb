@@ -193,7 +193,7 @@ Partial Friend Class FmView
         End If
         ' Replacing Text moves the caret, so it is put back just after the inserted letter with
         ' nothing selected.
-        Tx.Selection.Start = (Val2 + I) + 1
+        Tx.Selection.Start = Val2 + 1
         Tx.Selection.Length = 0
     End Sub
 
@@ -253,7 +253,7 @@ Partial Friend Class FmView
         FBase.TxSpell.Dictionaries.Item(1).IsSpellCheckingEnabled = True
         If FBase.TxSpell.Dictionaries.Count > 2 Then
             FBase.TxSpell.Dictionaries.Item(2).IsSpellCheckingEnabled = False
-            FBase.TxSpell.Dictionaries.Item(3).IsSpellCheckingEnabled = False
+            If FBase.TxSpell.Dictionaries.Count > 3 Then FBase.TxSpell.Dictionaries.Item(3).IsSpellCheckingEnabled = False
         End If
         Exit Sub
 99:
