@@ -129,7 +129,7 @@ L0:
             RS_Temp.MoveNext()
 
             ii = ii + 1
-            If ii > RS_Temp.RecordCount Then
+            If RS_Temp.EOF Then
                 RS_Temp.MoveFirst()
                 Exit Do
             End If
