@@ -20,6 +20,7 @@ Function ConvertData3(Section As String, FileName As String, Optional fromRestor
     Dim TimeRecs As Integer
     Dim WeightRecs As Integer
     Dim LastRecord As Integer
+    Dim HistoryShift As Integer
 
     Dim FormTimestamp As Date
     Dim FixDate As Date
@@ -178,7 +179,7 @@ Function ConvertData3(Section As String, FileName As String, Optional fromRestor
 
     RS.Close()
 
-    SQL = "Select Practitioner_Code, Practitioner_Name, Office_Code from "
+    SQL = "Select * from "
     SQL = SQL & "Practitioner order by Practitioner_Code"
     RS.Open(SQL, DA, False)
 
@@ -205,7 +206,7 @@ Function ConvertData3(Section As String, FileName As String, Optional fromRestor
         SQL += DeQuote(IIf(IsDBNull(RS.Fields("Office_Code").Value), " ", RS.Fields("Office_Code").Value), False) & "' "
 
         If RS.Fields.Count > 3 Then
-            SQL += ", '" & DeQuote(RS.Fields("Email").Value, False) & "', "
+            SQL += ", '" & DeQuote(IIf(IsDBNull(RS.Fields("Email").Value), "", RS.Fields("Email").Value), False) & "', "
         Else
             SQL = SQL & ",'', "
         End If
@@ -385,7 +386,7 @@ Function ConvertData3(Section As String, FileName As String, Optional fromRestor
         SQL = SQL & "Rest_Code = " & CType(IIf(RS.Fields("Rest_Code").Value > 4, RS.Fields("Rest_Code").Value + TimeRecs, RS.Fields("Rest_Code").Value), String) & ", "
         SQL = SQL & "Hold = " & CType(RS.Fields("Hold").Value, String) & ", "
         SQL = SQL & "Hold_Code = " & CType(IIf(RS.Fields("Hold_Code").Value > 4, RS.Fields("Hold_Code").Value + TimeRecs, RS.Fields("Hold_Code").Value), String) & ", "
-        SQL += "Update_Date = #" & RS.Fields("Update_Date").Value & "#, "
+        SQL += "Update_Date = #" & CDate(RS.Fields("Update_Date").Value).ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.GetCultureInfo("en-US").DateTimeFormat) & "#, "
         SQL = SQL & "Repetitions_Flag = " & CType(RS.Fields("Repetitions_Flag").Value, String) & ", "
         SQL = SQL & "Rate = " & CType(RS.Fields("Rate").Value, String) & ", "
         SQL = SQL & "Rate_Code = " & CType(IIf(RS.Fields("Rate_Code").Value > 4, RS.Fields("Rate_Code").Value + TimeRecs, RS.Fields("Rate_Code").Value), String) & ", "
@@ -413,15 +414,15 @@ Function ConvertData3(Section As String, FileName As String, Optional fromRestor
     SQL &= "Update_Date > #1/1/1900# and Exercise_Counter not in (676, 1565, 1887, 1894, 1896)"
     RS.Open(SQL, DA, False)
     Do While Not RS.EOF
-        ' Every source row, whatever its Picture_Seq, updates the Picture_Seq 0 row of that
-        ' exercise in the target.
-        SQL = "Update Picture Set Update_Date = #" & RS.Fields("Update_Date").Value
+        ' Every source row updates the row of that exercise in the target with the same
+        ' Picture_Seq.
+        SQL = "Update Picture Set Update_Date = #" & CDate(RS.Fields("Update_Date").Value).ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.GetCultureInfo("en-US").DateTimeFormat)
         SQL += "#, Picture = '" & DeQuote(RS.Fields("Picture").Value, False) & "', Alignment = '"
         SQL += DeQuote(RS.Fields("Alignment").Value, False) & "', OldPicture = '"
         SQL += DeQuote(RS.Fields("OldPicture").Value, False) & "' "
         SQL = SQL & "Where Exercise_Counter = " & CType(RS.Fields("Exercise_Counter").Value, String)
         SQL += " and Exercise_Code = '" & DeQuote(RS.Fields("Exercise_Code").Value, False) & "' and "
-        SQL = SQL & "Picture_Seq = 0 "
+        SQL = SQL & "Picture_Seq = " & CType(RS.Fields("Picture_Seq").Value, String) & " "
 
         DC.Execute(SQL, DTrans, False)
 
@@ -526,7 +527,7 @@ Function ConvertData3(Section As String, FileName As String, Optional fromRestor
         SQL += DeQuote(RS.Fields("Exercise_Code").Value, False) & "', "
         SQL &= CType(RS.Fields("Exercise_Seq").Value, String) & ", "
         SQL &= CType(RS.Fields("Standard_Flag").Value, String) & ", #"
-        SQL += RS.Fields("Update_Date").Value & "#, '"
+        SQL += CDate(RS.Fields("Update_Date").Value).ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.GetCultureInfo("en-US").DateTimeFormat) & "#, '"
         SQL += DeQuote(RS.Fields("KCriteria").Value, False) & "', '"
         SQL += DeQuote(RS.Fields("ICD9").Value, False) & "', '"
         SQL &= DeQuote(RS.Fields("Comment").Value, False) & "', '"
@@ -586,7 +587,7 @@ Function ConvertData3(Section As String, FileName As String, Optional fromRestor
 
     Do While Not RS.EOF
 
-        FormTimestamp = RS.Fields("Date").value
+        If Not IsDBNull(RS.Fields("Date").Value) Then FormTimestamp = RS.Fields("Date").value
 
         SQL = "Insert into History (First_Name, Last_Name, Practitioner_Name, [Date], [Language], "
         SQL &= "[Comment], History_Key, Office_Code, GridStart, GridDays, ChartComment, "
@@ -731,6 +732,7 @@ Function ConvertData3(Section As String, FileName As String, Optional fromRestor
 
     SQL = "Select * from Standard_Text where Update_Date > #1/1/1900#"
     RS.Open(SQL, DA, False)
+    HistoryShift = LastRecord
     SQL = "Select Max(Text_Counter) from Standard_Text"
     RS1.Open(SQL, DB, DTrans)
 
@@ -755,10 +757,11 @@ Function ConvertData3(Section As String, FileName As String, Optional fromRestor
             If RS.Fields(Counter).Name = "Text_Counter" Then
                 SQL = SQL & CType(LastRecord, String) & ", "
                 ' Standard_Flag = -1 is Jet's True. As each text is inserted, Protocol and
-                ' History_Detail lines that point at the old Text_Counter are repointed to the new
-                ' one. This also reaches matching rows that were already in the target.
-                DC.Execute("Update Protocol set Exercise_Counter = " & CType(LastRecord, String) & " where Standard_Flag = -1 and Exercise_Counter = " & CType(RS.Fields(Counter).Value, String), DTrans, False)
-                DC.Execute("Update History_Detail set Exercise_Counter = " & CType(LastRecord, String) & " where Standard_Flag = -1 and Exercise_Counter = " & CType(RS.Fields(Counter).Value, String), DTrans, False)
+                ' History_Detail lines that point at the old Text_Counter are given the negated new
+                ' one, and the sign is cleared after the loop. This also reaches matching Protocol
+                ' rows that were already in the target.
+                DC.Execute("Update Protocol set Exercise_Counter = " & CType(-LastRecord, String) & " where Standard_Flag = -1 and Exercise_Counter = " & CType(RS.Fields(Counter).Value, String), DTrans, False)
+                DC.Execute("Update History_Detail set Exercise_Counter = " & CType(-LastRecord, String) & " where Standard_Flag = -1 and History_Key >= " & CType(HistoryShift, String) & " and Exercise_Counter = " & CType(RS.Fields(Counter).Value, String), DTrans, False)
             ElseIf RS.Fields(Counter).Name = "FileName" Then
                 ' The stored FileName is rebuilt from the new counter, so counter 42 gives
                 ' PE00042. The files are copied under that name, as PE00042.tx and PE10042.tx,
@@ -791,6 +794,9 @@ Function ConvertData3(Section As String, FileName As String, Optional fromRestor
     Loop
 
     RS.Close()
+
+    DC.Execute("Update Protocol set Exercise_Counter = -Exercise_Counter where Standard_Flag = -1 and Exercise_Counter < 0", DTrans, False)
+    DC.Execute("Update History_Detail set Exercise_Counter = -Exercise_Counter where Standard_Flag = -1 and Exercise_Counter < 0", DTrans, False)
 
     'Move the images to the Zentemex images folder
     If Not fromRestore Then
