@@ -4,10 +4,10 @@ Partial Module MODULE11
 
         Dim culture As System.Globalization.DateTimeFormatInfo
         Dim format As String
-        culture = System.Globalization.CultureInfo.CurrentUICulture.DateTimeFormat
+        culture = System.Globalization.CultureInfo.CurrentCulture.DateTimeFormat
         format = culture.ShortDatePattern
         ' Only the first pattern character is tested, case-insensitively, so "M/d/yyyy" returns
-        ' the input untouched. The check uses the UI culture's pattern, not the formatting
+        ' the input untouched. The check uses the formatting culture's pattern, not the UI
         ' culture's.
         If format.Substring(0, 1).ToLower = "m" And force = False Then
             GetProperDate = datestr
