@@ -23,6 +23,7 @@ Partial Module MODULE11
         Dim CategoryLoc As Integer
         Dim RepetitionLoc As Integer
         Dim TimesLoc As Integer
+        Dim HistoryShift As Integer
         ' Error 53 (file not found) resumes at the next statement, so a missing document file does
         ' not stop the run. Any other error shows a message and ends the application before the
         ' commit.
@@ -81,6 +82,7 @@ Partial Module MODULE11
                         Call SetReg(Registry(i), .GetValue(Registry(i)))
                     End If
                 Next i
+                .Close()
             End With
 
             ' The SQLServer setting decides whether SQLDSN holds a full connection string or the
@@ -632,16 +634,15 @@ Partial Module MODULE11
         Ex5.Open(CS, AS400DB, (AS400DB.ConnectionString.Substring(0, 33) = "Provider=Microsoft.Jet.OLEDB.4.0;"))
 
         Do While Not Ex5.EOF
-            ' Every source row updates the current Picture_Seq 0 row, whatever its own
-            ' Picture_Seq. When a counter has several source pictures, the last one read is the
-            ' one that remains.
+            ' Every source row updates the current row with the same counter, code and
+            ' Picture_Seq.
             CS = "Update Picture Set Update_Date = #" & GetProperDate(Ex5.Fields("Update_Date").Value, True) & "# "
             CS += ", Picture = '" & Replace(Ex5.Fields("Picture").Value & "", "'", "''") & "', Alignment = '"
             CS += Replace(Ex5.Fields("Alignment").Value & "", "'", "''") & "', OldPicture = '"
             CS += Replace(Ex5.Fields("OldPicture").Value & "", "'", "''") & "' "
             CS += "Where Exercise_Counter = " & CStr(Ex5.Fields("Exercise_Counter").Value)
             CS += " and Exercise_Code = '" & Ex5.Fields("Exercise_Code").Value & "' and "
-            CS += "Picture_Seq = 0 "
+            CS += "Picture_Seq = " & CStr(Ex5.Fields("Picture_Seq").Value) & " "
             DC.Execute(CS, DTrans, False)
             Ex5.MoveNext()
         Loop
@@ -861,6 +862,7 @@ Partial Module MODULE11
         CS = "Select * from Standard_Text where Update_Date > #1/1/1900#"
         Ex5.Open(CS, AS400DB, (AS400DB.ConnectionString.Substring(0, 33) = "Provider=Microsoft.Jet.OLEDB.4.0;"))
 
+        HistoryShift = WorkCode
         CS = "Select Max(Text_Counter) from Standard_Text"
         Ex5T.Open(CS, DB, DTrans)
         If IsDBNull(Ex5T.Fields(0).Value) Then
@@ -885,12 +887,13 @@ Partial Module MODULE11
                 If Ex5.Fields(i).Name = "Text_Counter" Then
                     CS += WorkCode & ", "
 
-                    ' Protocol and History_Detail have already been filled, so their standard rows
-                    ' (Standard_Flag -1) are moved here from the old counter to the new one.
-                    DC.Execute("Update Protocol set Exercise_Counter = " & WorkCode &
+                    ' Protocol and History_Detail have already been filled, so their copied standard
+                    ' rows (Standard_Flag -1) are moved here from the old counter to the negated new
+                    ' one, and the sign is cleared after the loop.
+                    DC.Execute("Update Protocol set Exercise_Counter = " & -WorkCode &
                                " where Standard_Flag = -1 and Exercise_Counter = " & CStr(Ex5.Fields(i).Value), DTrans, False)
-                    DC.Execute("Update History_Detail set Exercise_Counter = " & WorkCode &
-                               " where Standard_Flag = -1 and Exercise_Counter = " & CStr(Ex5.Fields(i).Value), DTrans, False)
+                    DC.Execute("Update History_Detail set Exercise_Counter = " & -WorkCode &
+                               " where Standard_Flag = -1 and History_Key >= " & HistoryShift & " and Exercise_Counter = " & CStr(Ex5.Fields(i).Value), DTrans, False)
                 ElseIf Ex5.Fields(i).Name = "FileName" Then
                     ' The FileName column and the copied document files are named from the new
                     ' counter, not from the old file name.
@@ -925,6 +928,8 @@ Partial Module MODULE11
             Ex5.MoveNext()
         Loop
         Ex5.Close()
+        DC.Execute("Update Protocol set Exercise_Counter = -Exercise_Counter where Standard_Flag = -1 and Exercise_Counter < 0", DTrans, False)
+        DC.Execute("Update History_Detail set Exercise_Counter = -Exercise_Counter where Standard_Flag = -1 and History_Key >= " & HistoryShift & " and Exercise_Counter < 0", DTrans, False)
 
         WhichTable += "Standard Text,"
 
