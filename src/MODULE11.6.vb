@@ -28,6 +28,7 @@ Partial Module MODULE11
         Dim intNewCodeOffsetTime As Integer
         Dim intNewCodeOffsetTimes As Integer
         Dim intNewCodeOffsetReps As Integer
+        Dim intHistoryKeyOffset As Integer
 
         Dim strPicNew As String
         Dim strPicOld As String
@@ -97,7 +98,7 @@ Partial Module MODULE11
             ' the existing ones.
             sql = sql & "[Default], Conversion, Locked, Other, ListOrder) Values (9, " & CStr(intNewCodeOffset)
             sql = sql & ", " & CStr(rs.Fields("LanguageCode").Value) & ", '"
-            sql = sql & rs.Fields("Description").Value & "', " & rs.Fields("SubList").value
+            sql = sql & DeQuote(rs.Fields("Description").Value, False) & "', " & rs.Fields("SubList").value
             sql = sql & ", " & rs.Fields("Default").value & ", " & rs.Fields("Conversion").value
             sql = sql & ", " & rs.Fields("Locked").value & ", " & rs.Fields("Other").valuetype
             sql = sql & ", " & CStr(intNewCodeOffset) & ")"
@@ -129,7 +130,7 @@ Partial Module MODULE11
             sql = "Insert into ListCode (ListCode, Code, LanguageCode, Description, SubList, "
             sql = sql & "[Default], Conversion, Locked, Other, ListOrder) Values (8, " & CStr(intNewCodeOffset)
             sql = sql & ", " & CStr(rs.Fields("LanguageCode").Value) & ", '"
-            sql = sql & rs.Fields("Description").Value & "', " & rs.Fields("SubList").value
+            sql = sql & DeQuote(rs.Fields("Description").Value, False) & "', " & rs.Fields("SubList").value
             sql = sql & ", " & rs.Fields("Default").value & ", " & rs.Fields("Conversion").value
             sql = sql & ", " & rs.Fields("Locked").value & ", " & rs.Fields("Other").valuetype
             sql = sql & ", " & CStr(intNewCodeOffset) & ")"
@@ -159,7 +160,7 @@ Partial Module MODULE11
             sql = "Insert into ListCode (ListCode, Code, LanguageCode, Description, SubList, "
             sql = sql & "[Default], Conversion, Locked, Other, ListOrder) Values (7, " & CStr(intNewCodeOffset)
             sql = sql & ", " & CStr(rs.Fields("LanguageCode").Value) & ", '"
-            sql = sql & rs.Fields("Description").Value & "', " & rs.Fields("SubList").value
+            sql = sql & DeQuote(rs.Fields("Description").Value, False) & "', " & rs.Fields("SubList").value
             sql = sql & ", " & rs.Fields("Default").value & ", " & rs.Fields("Conversion").value
             sql = sql & ", " & rs.Fields("Locked").value & ", " & rs.Fields("Other").valuetype
             sql = sql & ", " & CStr(intNewCodeOffset) & ")"
@@ -189,7 +190,7 @@ Partial Module MODULE11
             sql = "Insert into ListCode (ListCode, Code, LanguageCode, Description, SubList, "
             sql = sql & "[Default], Conversion, Locked, Other, ListOrder) Values (6, " & CStr(intNewCodeOffset)
             sql = sql & ", " & CStr(rs.Fields("LanguageCode").Value) & ", '"
-            sql = sql & rs.Fields("Description").Value & "', " & rs.Fields("SubList").value
+            sql = sql & DeQuote(rs.Fields("Description").Value, False) & "', " & rs.Fields("SubList").value
             sql = sql & ", " & rs.Fields("Default").value & ", " & rs.Fields("Conversion").value
             sql = sql & ", " & rs.Fields("Locked").value & ", " & rs.Fields("Other").ValueType
             sql = sql & ", " & CStr(intNewCodeOffset) & ")"
@@ -333,7 +334,7 @@ Partial Module MODULE11
         While rs.EOF = False
             sql = "Insert into ExerciseCriteria (ExerciseCriteriaId, Description) Values ("
             sql = sql & CStr(rs.Fields("ExerciseCriteriaId").Value) & ", '"
-            sql = sql & rs.Fields("Description").Value & "') "
+            sql = sql & DeQuote(rs.Fields("Description").Value, False) & "') "
             DC.Execute(sql, DTrans, False)
             rs.MoveNext()
         End While
@@ -427,7 +428,7 @@ Partial Module MODULE11
             sql = sql & "Rest_Code = " & CStr(IIf(rs.Fields("Rest_Code").Value > 4, rs.Fields("Rest_Code").Value + intNewCodeOffsetTime, rs.Fields("Rest_Code").Value)) & ", "
             sql = sql & "Hold = " & CStr(rs.Fields("Hold").Value) & ", "
             sql = sql & "Hold_Code = " & CStr(IIf(rs.Fields("Hold_Code").Value > 4, rs.Fields("Hold_Code").Value + intNewCodeOffsetTime, rs.Fields("Hold_Code").Value)) & ", "
-            sql = sql & "Update_Date = #" & rs.Fields("Update_Date").Value & "#, "
+            sql = sql & "Update_Date = #" & CDate(rs.Fields("Update_Date").Value).ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.GetCultureInfo("en-US").DateTimeFormat) & "#, "
             sql = sql & "Repetitions_Flag = " & CStr(rs.Fields("Repetitions_Flag").Value) & ", "
             sql = sql & "Rate = " & CStr(rs.Fields("Rate").Value) & ", "
             sql = sql & "Rate_Code = " & CStr(IIf(rs.Fields("Rate_Code").Value > 4, rs.Fields("Rate_Code").Value + intNewCodeOffsetTime, rs.Fields("Rate_Code").Value)) & ", "
@@ -453,15 +454,14 @@ Partial Module MODULE11
         rs.Open(sql, cn, True)
 
         While rs.EOF = False
-            sql = "Update Picture Set Update_Date = #" & rs.Fields("Update_Date").Value()
+            sql = "Update Picture Set Update_Date = #" & CDate(rs.Fields("Update_Date").Value()).ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.GetCultureInfo("en-US").DateTimeFormat)
             sql = sql & "#, Picture = '" & rs.Fields("Picture").Value() & "', Alignment = '"
             sql = sql & rs.Fields("Alignment").Value & "', OldPicture = '"
             sql = sql & rs.Fields("OldPicture").Value & "' "
             sql = sql & "Where Exercise_Counter = " & CStr(rs.Fields("Exercise_Counter").Value())
             sql = sql & " and Exercise_Code = '" & rs.Fields("Exercise_Code").Value & "' and "
-            ' Only the row with Picture_Seq 0 is updated. Other picture sequences of edited
-            ' standard exercises are left as they are.
-            sql = sql & "Picture_Seq = 0 "
+            ' Each source row updates the row with the same Picture_Seq.
+            sql = sql & "Picture_Seq = " & CStr(rs.Fields("Picture_Seq").Value) & " "
             DC.Execute(sql, DTrans, False)
 
             rs.MoveNext()
@@ -576,6 +576,7 @@ Partial Module MODULE11
             intNewCodeOffset = rs1.Fields(0).Value + 1
         End If
         rs1.Close()
+        intHistoryKeyOffset = intNewCodeOffset
 
         While rs.EOF = False
             If Not IsDBNull(rs.Fields("Date").value) Then
@@ -744,8 +745,9 @@ Partial Module MODULE11
                 If rs.Fields(intCounter).Name = "Text_Counter" Then
                     sql = sql & intNewCodeOffset & ", "
                     ' need to update Protocol.Exercise_Counter
-                    DC.Execute("Update Protocol set Exercise_Counter = " & intNewCodeOffset & " where Standard_Flag = -1 and Exercise_Counter = " & CStr(rs.Fields(intCounter).Value), DTrans, False)
-                    DC.Execute("Update History_Detail set Exercise_Counter = " & intNewCodeOffset & " where Standard_Flag = -1 and Exercise_Counter = " & CStr(rs.Fields(intCounter).Value), DTrans, False)
+                    ' References are held negated until every row is copied, then restored below.
+                    DC.Execute("Update Protocol set Exercise_Counter = " & CStr(-intNewCodeOffset) & " where Standard_Flag = -1 and Exercise_Counter = " & CStr(rs.Fields(intCounter).Value), DTrans, False)
+                    DC.Execute("Update History_Detail set Exercise_Counter = " & CStr(-intNewCodeOffset) & " where Standard_Flag = -1 and History_Key >= " & CStr(intHistoryKeyOffset) & " and Exercise_Counter = " & CStr(rs.Fields(intCounter).Value), DTrans, False)
                 ElseIf rs.Fields(intCounter).Name = "FileName" Then
                     ' The stored FileName is replaced with PE followed by the new counter. The
                     ' files are copied under that name when fromRestore is false.
@@ -792,6 +794,8 @@ Partial Module MODULE11
             rs.MoveNext()
         End While
         rs.Close()
+        DC.Execute("Update Protocol set Exercise_Counter = -Exercise_Counter where Standard_Flag = -1 and Exercise_Counter < 0", DTrans, False)
+        DC.Execute("Update History_Detail set Exercise_Counter = -Exercise_Counter where Standard_Flag = -1 and History_Key >= " & CStr(intHistoryKeyOffset) & " and Exercise_Counter < 0", DTrans, False)
 
 
         sql = "Select * from StockComments"
