@@ -177,6 +177,7 @@ Partial Module MODULE11
                 WriteEvent("Kindred Open SQLPOC: " & ex.Message)
             End Try
 
+            Try
             If Not IsDBNull(FDs.Fields("Facility_Name").value) And Not IsDBNull(FDs.Fields("Phone").value) Then
                 SetReg("FacilityInfo", DeQuote(FDs.Fields("Facility_Name").value & " " & CStr(FDs.Fields("Phone").value)))
                 SetReg("Facility", DeQuote(FDs.Fields("Facility_Name").value))
@@ -186,7 +187,7 @@ Partial Module MODULE11
             End If
 
             If Not IsDBNull(FDs.Fields("Address1").value) Then
-                SetReg("Address1", DeQuote(FDs.Fields("Address").value))
+                SetReg("Address1", DeQuote(FDs.Fields("Address1").value))
             Else
                 SetReg("Address1", "")
             End If
@@ -218,8 +219,10 @@ Partial Module MODULE11
                 SetReg("Fax", "")
             End If
 
-            FDs.Close()
-            DBase.Close()
+            Finally
+                FDs.Close()
+                DBase.Close()
+            End Try
         End If
 
         If IsKindredAdmin() = True Then
@@ -387,6 +390,9 @@ Partial Module MODULE11
             Console.WriteLine(ex.Message)
             WriteEvent("Physio Open SQLPOC - uspPTA_GetFacility_Profile: " & ex.Message)
             Return False
+        Finally
+            FDs.Close()
+            DBase.Close()
         End Try
 
     End Function
@@ -455,6 +461,9 @@ Partial Module MODULE11
                 End If
             End If
         Catch ex As Exception
+            If ShowMsg = True Then
+                MsgBox("Unable to check for updates: " & ex.Message, vbOKOnly, Security.Title)
+            End If
         End Try
     End Sub
 
