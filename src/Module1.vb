@@ -470,7 +470,11 @@ L0:
                         S = S & "Module" & Trim(CStr(I)) & " = True or "
                     End If
                 Next
-                ModuleSearchCriteria = S.Substring(0, Len(S) - 4) & ")"
+                If S = "and (" Then
+                    ModuleSearchCriteria = "and (1 = 0)"
+                Else
+                    ModuleSearchCriteria = S.Substring(0, Len(S) - 4) & ")"
+                End If
             Case Else
                 ModuleSearchCriteria = ""
         End Select
@@ -494,9 +498,9 @@ L0:
 
     Public Function ValidateNumberField(ByVal F As String, ByVal Min As Integer, ByVal Max As Integer) As Boolean
         If IsNumber(F) = False Then Return False
-        ' CInt rounds half to even before the range check: "2.5" becomes 2 and "3.5" becomes 4.
-        If CInt(F) < Min Then Return False
-        If CInt(F) > Max Then Return False
+        ' The value is rounded half to even before the range check: "2.5" becomes 2 and "3.5" becomes 4.
+        If Math.Round(CDbl(F)) < Min Then Return False
+        If Math.Round(CDbl(F)) > Max Then Return False
         Return True
     End Function
 
