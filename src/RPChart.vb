@@ -71,9 +71,13 @@ Partial Public Class RPChart
         ' match. A language code of 0 or less keeps the designer captions.
         If rptSettings.LanguageCode > 0 Then
             DsPrint.MoveFirst()
-            While Not (DsPrint.Fields("LanguageCode").Value = rptSettings.LanguageCode And DsPrint.Fields("Code").Value = 1)
+            While Not DsPrint.EOF AndAlso Not (DsPrint.Fields("LanguageCode").Value = rptSettings.LanguageCode And DsPrint.Fields("Code").Value = 1)
                 DsPrint.MoveNext()
             End While
+            If DsPrint.EOF Then
+                WriteEvent("Missing Print List Values")
+                Exit Sub
+            End If
             LTitle.Text = DsPrint.Fields("Description").Value
             DsPrint.MoveFirst()
             While Not (DsPrint.Fields("LanguageCode").Value = rptSettings.LanguageCode And DsPrint.Fields("Code").Value = 2)
@@ -291,16 +295,24 @@ Partial Public Class RPChart
         LFacility.Text = GetReg("FacilityInfo", "")
 
         DsPrint.MoveFirst()
-        While Not (DsPrint.Fields("LanguageCode").Value = rptSettings.LanguageCode And DsPrint.Fields("Code").Value = 6)
+        While Not DsPrint.EOF AndAlso Not (DsPrint.Fields("LanguageCode").Value = rptSettings.LanguageCode And DsPrint.Fields("Code").Value = 6)
             DsPrint.MoveNext()
         End While
+        If DsPrint.EOF Then
+            WriteEvent("Missing Print List Values")
+            Exit Sub
+        End If
         LWarning.Text = DsPrint.Fields("Description").Value
         ' The elastic warning, code 29, goes on a new line under warning code 6.
         If Exercises.HasElastic Then
             DsPrint.MoveFirst()
-            While Not (DsPrint.Fields("LanguageCode").Value = rptSettings.LanguageCode And DsPrint.Fields("Code").Value = 29)
+            While Not DsPrint.EOF AndAlso Not (DsPrint.Fields("LanguageCode").Value = rptSettings.LanguageCode And DsPrint.Fields("Code").Value = 29)
                 DsPrint.MoveNext()
             End While
+            If DsPrint.EOF Then
+                WriteEvent("Missing Print List Values")
+                Exit Sub
+            End If
             LWarning.Text = LWarning.Text + vbCrLf + DsPrint.Fields("Description").Value
         End If
         DsPrint.MoveFirst()
