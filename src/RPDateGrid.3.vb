@@ -22,9 +22,11 @@ Partial Public Class RPDateGrid
         Next
         ' Later steps treat Nothing as "no picture for this slot", so old images must be cleared
         ' here.
+        ImageA.Image = Nothing
         ImageB.Image = Nothing
         ImageC.Image = Nothing
         ImageD.Image = Nothing
+        ImPic.Image = Nothing
 
         If Not Exercise.HasColorPics Then ' no color pic(s)
             ImPic.Visible = True
@@ -63,16 +65,26 @@ Partial Public Class RPDateGrid
             BLine.Top = ImageB.Top + ImageB.Height + 0.05
         Else
             Try
-                ' An empty name leaves the slot Nothing. A failed load skips the loads after it.
+                ' An empty name leaves the slot Nothing. A failed load is ignored and the other
+                ' loads still run.
                 If Exercise.Image1.Length > 0 Then
                     Exercise.LoadColorPic(ImageA.Image, PicPath & Exercise.Image1, ImageA.Size)
                 End If
+            Catch ex As Exception
+            End Try
+            Try
                 If Exercise.Image2.Length > 0 Then
                     Exercise.LoadColorPic(ImageB.Image, PicPath & Exercise.Image2, ImageB.Size)
                 End If
+            Catch ex As Exception
+            End Try
+            Try
                 If Exercise.Image3.Length > 0 Then
                     Exercise.LoadColorPic(ImageC.Image, PicPath & Exercise.Image3, ImageC.Size)
                 End If
+            Catch ex As Exception
+            End Try
+            Try
                 If Exercise.Image4.Length > 0 Then
                     Exercise.LoadColorPic(ImageD.Image, PicPath & Exercise.Image4, ImageD.Size)
                 End If
@@ -243,7 +255,7 @@ Partial Public Class RPDateGrid
                     sh = DateAdd(DateInterval.Day, dayno - First.DayOfWeek, First)
                     ' Day/month is used when the culture's short date starts with "d", otherwise
                     ' month/day. No year is printed.
-                    If Globalization.CultureInfo.CurrentUICulture.DateTimeFormat.ShortDatePattern.Substring(0, 1) = "d" Then
+                    If Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortDatePattern.Substring(0, 1) = "d" Then
                         ctl.Text = CDate(sh).Day & "/" & CDate(sh).Month
                     Else
                         ctl.Text = CDate(sh).Month & "/" & CDate(sh).Day
