@@ -684,6 +684,7 @@ Public Class RPExercises1
         End If
         ' Stacks the special label, special text and sets/reps below the instructions with 0.02
         ' gaps; for example 5.252 + 0.262 + 0.02 puts LSpecial at 5.534.
+        EnInstructions.Top = 5.252!
         If Exercise.HasSpecial And rptSettings.PrintText Then
             LSpecial.Top = Me.EnInstructions.Top + Me.EnInstructions.Height + 0.02
             EnSpecial.Top = Me.LSpecial.Top + Me.LSpecial.Height + 0.02
@@ -701,6 +702,7 @@ Public Class RPExercises1
             ' The picture controls are shared by every detail record, so earlier images are
             ' cleared before this exercise's pictures load.
             ImPic.Visible = False
+            ImageA.Image = Nothing
             ImageB.Image = Nothing
             ImageC.Image = Nothing
             ImageD.Image = Nothing
@@ -746,7 +748,11 @@ Public Class RPExercises1
                     Exercise.LoadColorPic(ImageD.Image, PicPath & Exercise.Image4, ImageD.Size)
                 End If
             Catch ex As Exception
-
+                WriteEvent(ex.Message)
+                EnInstructions.Top = Me.ImageC.Top + Me.ImageC.Height + 0.05
+                LSpecial.Top = Me.EnInstructions.Top + Me.EnInstructions.Height
+                EnSpecial.Top = Me.LSpecial.Top + Me.LSpecial.Height
+                EnPerform.Top = Me.EnSpecial.Top + Me.EnSpecial.Height
             End Try
         Else
             ImPic.Visible = True
@@ -778,12 +784,13 @@ Public Class RPExercises1
             Else
                 ImPic.SizeMode = SectionReportModel.SizeModes.Zoom
             End If
+            ImPic.Image = Nothing
             Try
                 ' IIf evaluates both arguments, so both GetExportImage and GetImage run before one
                 ' result is chosen.
                 ImPic.Image = IIf(rptSettings.ExportFlag, Exercise.GetExportImage, Exercise.GetImage)
             Catch ex As Exception
-
+                WriteEvent(ex.Message)
             End Try
         End If
     End Sub
@@ -799,18 +806,18 @@ Public Class RPExercises1
         LIssuer.Text = rptSettings.IssuedBy
         LFacility.Text = GetReg("FacilityInfo", "")
         DsPrint.MoveFirst()
-        Do Until DsPrint.Fields("LanguageCode").Value = rptSettings.LanguageCode And DsPrint.Fields("Code").Value = 6
+        Do Until DsPrint.EOF OrElse (DsPrint.Fields("LanguageCode").Value = rptSettings.LanguageCode And DsPrint.Fields("Code").Value = 6)
             DsPrint.MoveNext()
         Loop
-        LWarning.Text = DsPrint.Fields("Description").Value
+        If Not DsPrint.EOF Then LWarning.Text = DsPrint.Fields("Description").Value
         ' The code 29 text is added on its own line only when the program includes elastic
         ' exercises.
         If Exercises.HasElastic Then
             DsPrint.MoveFirst()
-            Do Until DsPrint.Fields("LanguageCode").Value = rptSettings.LanguageCode And DsPrint.Fields("Code").Value = 29
+            Do Until DsPrint.EOF OrElse (DsPrint.Fields("LanguageCode").Value = rptSettings.LanguageCode And DsPrint.Fields("Code").Value = 29)
                 DsPrint.MoveNext()
             Loop
-            LWarning.Text = LWarning.Text + vbCrLf + DsPrint.Fields("Description").Value
+            If Not DsPrint.EOF Then LWarning.Text = LWarning.Text + vbCrLf + DsPrint.Fields("Description").Value
         End If
         DsPrint.MoveFirst()
         Do Until DsPrint.Fields("LanguageCode").Value = rptSettings.LanguageCode And DsPrint.Fields("Code").Value = 4
