@@ -18,6 +18,7 @@ Public Class RPExercises2
 	Private RecCounter As Short = 0
 	Private TotalCounter As Short = 0
     Private PrintCounter As Short = 0
+    Private ColourLefts() As Single
 
 
 #End Region
@@ -38,8 +39,15 @@ Public Class RPExercises2
         ' TotalCounter is what suppresses the rule after the last exercise. CShort throws
         ' OverflowException above 32767 exercises.
         Me.TotalCounter = CShort(Exercises.ExerciseCount())
+        ' Keep the designer left positions used by the colour picture layout.
+        ColourLefts = Array.ConvertAll(ColourControls(), Function(c) c.Left)
 
     End Sub
+
+    Private Function ColourControls() As GrapeCity.ActiveReports.SectionReportModel.ARControl()
+        Return New GrapeCity.ActiveReports.SectionReportModel.ARControl() {Me.EnExerTitle, Me.EnInstructions, Me.LSpecial, Me.EnSpecial, Me.EnPerform,
+            Me.ImageA, Me.LImageA, Me.ImageB, Me.LImageB, Me.ImageC, Me.LImageC, Me.ImageD, Me.LImageD}
+    End Function
 
     ''' <summary>
     ''' Counter advances even after EOF is reported. With zero exercises the first fetch ends the
@@ -230,6 +238,10 @@ Public Class RPExercises2
         'Can we print color pics
         If Exercise.HasColorPics() Then
             Me.ImPic.Visible = False
+            Dim Ctls() As GrapeCity.ActiveReports.SectionReportModel.ARControl = ColourControls()
+            For i As Integer = 0 To Ctls.Length - 1
+                Ctls(i).Left = ColourLefts(i)
+            Next
             Me.ImageB.Image = Nothing
             Me.ImageC.Image = Nothing
             Me.ImageD.Image = Nothing
@@ -272,8 +284,8 @@ Public Class RPExercises2
                 ' + 2.18 + 0.03 = 4.39.
                 If Not Me.ImageC.Visible Then
                     'Stretch image A
-                    Me.ImageA.Width = Me.ImageA.Width * 2
-                    Me.ImageA.Height = Me.ImageA.Height * 2
+                    Me.ImageA.Width = 3.88F
+                    Me.ImageA.Height = 2.18F
                     Me.ImageB.Top = Me.ImageA.Top + Me.ImageA.Height
                     Me.ImageB.Left = Me.ImageA.Left
                     Me.ImageB.Width = Me.ImageA.Width
@@ -351,8 +363,13 @@ Public Class RPExercises2
 
             'get the picture
             Try
-                Me.ImPic.Image = CType(IIf(rptSettings.ExportFlag, Exercise.GetExportImage(), Exercise.GetImage()), Image)
+                If rptSettings.ExportFlag Then
+                    Me.ImPic.Image = CType(Exercise.GetExportImage(), Image)
+                Else
+                    Me.ImPic.Image = CType(Exercise.GetImage(), Image)
+                End If
             Catch ex As Exception
+                Me.ImPic.Image = Nothing
 
             End Try
             
@@ -475,19 +492,19 @@ Public Class RPExercises2
 
         'Load the warning
         DsPrint.MoveFirst()
-        Do Until DsPrint.Fields("LanguageCode").Value = rptSettings.LanguageCode And DsPrint.Fields("Code").Value = 6
+        Do Until DsPrint.EOF OrElse (DsPrint.Fields("LanguageCode").Value = rptSettings.LanguageCode And DsPrint.Fields("Code").Value = 6)
             DsPrint.MoveNext()
         Loop
-        Me.LWarning.Text = DsPrint.Fields("Description").Value
+        If Not DsPrint.EOF Then Me.LWarning.Text = DsPrint.Fields("Description").Value
 
         If Exercises.HasElastic Then
             'Load the elastic warning
             DsPrint.MoveFirst()
-            Do Until DsPrint.Fields("LanguageCode").Value = rptSettings.LanguageCode And DsPrint.Fields("Code").Value = 29
+            Do Until DsPrint.EOF OrElse (DsPrint.Fields("LanguageCode").Value = rptSettings.LanguageCode And DsPrint.Fields("Code").Value = 29)
                 DsPrint.MoveNext()
             Loop
             ' The elastic warning goes on a new line below the general warning.
-            Me.LWarning.Text = Me.LWarning.Text + vbCrLf + DsPrint.Fields("Description").Value
+            If Not DsPrint.EOF Then Me.LWarning.Text = Me.LWarning.Text + vbCrLf + DsPrint.Fields("Description").Value
         End If
 
         'Load the issued and signed fields
