@@ -4,12 +4,17 @@ Partial Public Class RPExercises3
 
     'Class Variables moved to designer code section
 
+    ' Designer Left values of the text and colour picture controls, in the order they are restored
+    ' in Detail_Format.
+    Private ColorLefts() As Single
+
     Private Sub rptExercises3_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
 
         ' Margins come from the default printer's settings, applied to this report's PageSettings.
         rptSettings.GetMargins(New System.Drawing.Printing.PrinterSettings(), PageSettings)
         ' Kept so Detail_BeforePrint can leave out the separator line under the last exercise.
         TotalCounter = Exercises.ExerciseCount 'Set total number of exercises to be printed
+        ColorLefts = New Single() {EnExerTitle.Left, EnInstructions.Left, LSpecial.Left, EnSpecial.Left, EnPerform.Left, ImageA.Left, LImageA.Left, ImageB.Left, LImageB.Left, ImageC.Left, LImageC.Left, ImageD.Left, LImageD.Left}
     End Sub
 
     Private Sub rptExercises3_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
@@ -180,15 +185,33 @@ Partial Public Class RPExercises3
 
         If Exercise.HasColorPics = True Then
             ImPic.Visible = False
-            ' Slots B to D are cleared first, so an exercise with fewer pictures does not show the
+            ' All four slots are cleared first, so an exercise with fewer pictures does not show the
             ' previous exercise's images.
+            EnExerTitle.Left = ColorLefts(0)
+            EnInstructions.Left = ColorLefts(1)
+            LSpecial.Left = ColorLefts(2)
+            EnSpecial.Left = ColorLefts(3)
+            EnPerform.Left = ColorLefts(4)
+            ImageA.Left = ColorLefts(5)
+            LImageA.Left = ColorLefts(6)
+            ImageB.Left = ColorLefts(7)
+            LImageB.Left = ColorLefts(8)
+            ImageC.Left = ColorLefts(9)
+            LImageC.Left = ColorLefts(10)
+            ImageD.Left = ColorLefts(11)
+            LImageD.Left = ColorLefts(12)
+            ImageA.Image = Nothing
             ImageB.Image = Nothing
             ImageC.Image = Nothing
             ImageD.Image = Nothing
             Try
                 ImageA.Visible = True
                 LImageA.Visible = True
-                Exercise.LoadColorPic(ImageA.Image, PicPath & Exercise.Image1, ImageA.Size)
+                Try
+                    Exercise.LoadColorPic(ImageA.Image, PicPath & Exercise.Image1, ImageA.Size)
+                Catch ex As Exception
+                    WriteEvent(ex.Message)
+                End Try
 
                 ' A missing or empty file name hides the slot and its number label.
                 If Exercise.Image2 Is Nothing OrElse Exercise.Image2.Length = 0 Then
@@ -197,7 +220,11 @@ Partial Public Class RPExercises3
                 Else
                     ImageB.Visible = True
                     LImageB.Visible = True
-                    Exercise.LoadColorPic(ImageB.Image, PicPath & Exercise.Image2, ImageB.Size)
+                    Try
+                        Exercise.LoadColorPic(ImageB.Image, PicPath & Exercise.Image2, ImageB.Size)
+                    Catch ex As Exception
+                        WriteEvent(ex.Message)
+                    End Try
                 End If
 
                 If Exercise.Image3 Is Nothing OrElse Exercise.Image3.Length = 0 Then
@@ -206,7 +233,11 @@ Partial Public Class RPExercises3
                 Else
                     ImageC.Visible = True
                     LImageC.Visible = True
-                    Exercise.LoadColorPic(ImageC.Image, PicPath & Exercise.Image3, ImageC.Size)
+                    Try
+                        Exercise.LoadColorPic(ImageC.Image, PicPath & Exercise.Image3, ImageC.Size)
+                    Catch ex As Exception
+                        WriteEvent(ex.Message)
+                    End Try
                 End If
 
                 If Exercise.Image4 Is Nothing OrElse Exercise.Image4.Length = 0 Then
@@ -215,7 +246,11 @@ Partial Public Class RPExercises3
                 Else
                     ImageD.Visible = True
                     LImageD.Visible = True
-                    Exercise.LoadColorPic(ImageD.Image, PicPath & Exercise.Image4, ImageD.Size)
+                    Try
+                        Exercise.LoadColorPic(ImageD.Image, PicPath & Exercise.Image4, ImageD.Size)
+                    Catch ex As Exception
+                        WriteEvent(ex.Message)
+                    End Try
                 End If
 
             Catch ex As Exception
@@ -262,9 +297,11 @@ Partial Public Class RPExercises3
             EnPerform.Left = EnExerTitle.Left
             EnPerform.Width = EnInstructions.Width
 
+            ImPic.Image = Nothing
             Try
                 ImPic.Image = IIf(rptSettings.ExportFlag = True, Exercise.GetExportImage, Exercise.GetImage)
             Catch ex As Exception
+                WriteEvent(ex.Message)
             End Try
 
         End If
@@ -377,16 +414,16 @@ Partial Public Class RPExercises3
 
         ' Footer lookups run even when LanguageCode is 0, so DsPrint needs rows for language 0 as
         ' well.
-        DsPrint.MoveFirst() : Do Until DsPrint.Fields("LanguageCode").Value = rptSettings.LanguageCode And DsPrint.Fields("Code").Value = 6
+        DsPrint.MoveFirst() : Do Until DsPrint.EOF OrElse (DsPrint.Fields("LanguageCode").Value = rptSettings.LanguageCode And DsPrint.Fields("Code").Value = 6)
             DsPrint.MoveNext()
         Loop
-        LWarning.Text = DsPrint.Fields("Description").Value
+        If Not DsPrint.EOF Then LWarning.Text = DsPrint.Fields("Description").Value
         If Exercises.HasElastic Then
-            DsPrint.MoveFirst() : Do Until DsPrint.Fields("LanguageCode").Value = rptSettings.LanguageCode And DsPrint.Fields("Code").Value = 29
+            DsPrint.MoveFirst() : Do Until DsPrint.EOF OrElse (DsPrint.Fields("LanguageCode").Value = rptSettings.LanguageCode And DsPrint.Fields("Code").Value = 29)
                 DsPrint.MoveNext()
             Loop
             ' The elastic warning is added on its own line below the general warning.
-            LWarning.Text = LWarning.Text + vbCrLf + DsPrint.Fields("Description").Value
+            If Not DsPrint.EOF Then LWarning.Text = LWarning.Text + vbCrLf + DsPrint.Fields("Description").Value
         End If
 
 
