@@ -185,18 +185,23 @@ Public Class RPExercises4
             EnPerform.Visible = False
         End If
 
-        ' Section controls are reused from one exercise to the next, so slots B to D are cleared
+        ' Section controls are reused from one exercise to the next, so slots A to D are cleared
         ' first. Otherwise a previous exercise's pictures would remain.
         If Exercise.HasColorPics Then
             ImPic.Visible = False
             ImageB.Image = Nothing
             ImageC.Image = Nothing
             ImageD.Image = Nothing
+            ImageA.Image = Nothing
 
             Try
                 ImageA.Visible = True
                 LImageA.Visible = True
-                Exercise.LoadColorPic(ImageA.Image, PicPath & Exercise.Image1, ImageA.Size)
+                Try
+                    Exercise.LoadColorPic(ImageA.Image, PicPath & Exercise.Image1, ImageA.Size)
+                Catch exA As Exception
+                    ImageA.Image = Nothing
+                End Try
                 If Exercise.Image2 Is Nothing OrElse Exercise.Image2.Length = 0 Then
                     ImageB.Visible = False
                     LImageB.Visible = False
@@ -267,7 +272,7 @@ Public Class RPExercises4
                 ImPic.Image = IIf(rptSettings.ExportFlag, Exercise.GetExportImage, Exercise.GetImage)
 
             Catch ex As Exception
-
+                ImPic.Image = Nothing
             End Try
 
             EnInstructions.Top = ImPic.Top + ImPic.Height + 0.05
@@ -390,24 +395,24 @@ Public Class RPExercises4
         ' Footer lookups run for every language code, including 0. A missing code 4, 5 or 7 row
         ' logs an event and skips the remaining labels, which keep their earlier text.
         DsPrint.MoveFirst()
-        While Not (DsPrint.Fields("LanguageCode").Value = rptSettings.LanguageCode And DsPrint.Fields("Code").Value = 6)
+        While Not DsPrint.EOF AndAlso Not (DsPrint.Fields("LanguageCode").Value = rptSettings.LanguageCode And DsPrint.Fields("Code").Value = 6)
             DsPrint.MoveNext()
 
         End While
 
-        LWarning.Text = DsPrint.Fields("Description").Value
+        If Not DsPrint.EOF Then LWarning.Text = DsPrint.Fields("Description").Value
 
         If Exercises.HasElastic Then
 
             DsPrint.MoveFirst()
-            While Not (DsPrint.Fields("LanguageCode").Value = rptSettings.LanguageCode And DsPrint.Fields("Code").Value = 29)
+            While Not DsPrint.EOF AndAlso Not (DsPrint.Fields("LanguageCode").Value = rptSettings.LanguageCode And DsPrint.Fields("Code").Value = 29)
                 DsPrint.MoveNext()
 
             End While
 
             ' The elastic warning is added on a new line when any exercise in the program needs
             ' it.
-            LWarning.Text = LWarning.Text + vbCrLf + DsPrint.Fields("Description").Value
+            If Not DsPrint.EOF Then LWarning.Text = LWarning.Text + vbCrLf + DsPrint.Fields("Description").Value
         End If
 
         DsPrint.MoveFirst()
