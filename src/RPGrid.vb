@@ -1784,6 +1784,9 @@ Public Class RPGrid
         EnPerform.Top = EnExerTitle.Top + EnExerTitle.Height + 0.02
         LImageA.Top = ImPic.Top
         ImageA.Top = ImPic.Top
+        If Exercise IsNot Nothing AndAlso Exercise.Alignment <> "S" AndAlso Exercise.Alignment <> "V" Then
+            ImPic.Top += 0.25
+        End If
 
         ' Detail_Format has already loaded the images for this row. Without a third picture, B
         ' goes under A. Otherwise A and B share a row, and C and D sit on the row below.
@@ -1904,10 +1907,11 @@ Public Class RPGrid
                 Try
                     ' IIf evaluates both arguments, so GetExportImage and GetImage are both called
                     ' whichever one is used. An exception from either is swallowed, and ImPic
-                    ' keeps its prior Image.
+                    ' is left without an Image.
                     ImPic.Image = IIf(RptSettings.ExportFlag, Exercise.GetExportImage, Exercise.GetImage)
                 Catch ex As Exception
                     'Catch any problems with the picture file
+                    ImPic.Image = Nothing
                 End Try
             Else
                 ' The same Detail controls serve every row, so the previous exercise's pictures
@@ -1989,6 +1993,13 @@ Public Class RPGrid
                 Else
                     ImageC.Visible = True
                     LImageC.Visible = True
+
+                    ImageA.Width = 0.64
+                    ImageA.Height = 0.36
+                    ImageB.Width = ImageA.Width
+                    ImageB.Height = ImageA.Height
+                    ImageB.Left = ImageA.Left + ImageA.Width
+                    LImageB.Left = ImageB.Left
                 End If
 
                 If ImageD.Image Is Nothing Then
@@ -2047,18 +2058,22 @@ Public Class RPGrid
         ' Code 6 supplies the warning text for the report language. Code 29 is appended on its own
         ' line when Exercises.HasElastic is true.
         DsPrint.MoveFirst()
-        Do Until DsPrint.Fields("LanguageCode").Value = RptSettings.LanguageCode And _
-            DsPrint.Fields("Code").Value = 6
+        Do Until DsPrint.EOF OrElse (DsPrint.Fields("LanguageCode").Value = RptSettings.LanguageCode And _
+            DsPrint.Fields("Code").Value = 6)
             DsPrint.MoveNext()
         Loop
-        LWarning.Text = DsPrint.Fields("Description").Value
+        If Not DsPrint.EOF Then
+            LWarning.Text = DsPrint.Fields("Description").Value
+        End If
         If Exercises.HasElastic Then
             DsPrint.MoveFirst()
-            Do Until DsPrint.Fields("LanguageCode").Value = RptSettings.LanguageCode And _
-                DsPrint.Fields("Code").Value = 29
+            Do Until DsPrint.EOF OrElse (DsPrint.Fields("LanguageCode").Value = RptSettings.LanguageCode And _
+                DsPrint.Fields("Code").Value = 29)
                 DsPrint.MoveNext()
             Loop
-            LWarning.Text = LWarning.Text + ControlChars.NewLine + DsPrint.Fields("Description").Value
+            If Not DsPrint.EOF Then
+                LWarning.Text = LWarning.Text + ControlChars.NewLine + DsPrint.Fields("Description").Value
+            End If
         End If
         DsPrint.MoveFirst()
         Do Until DsPrint.Fields("LanguageCode").Value = RptSettings.LanguageCode And _
