@@ -46,6 +46,7 @@ Friend Class fmAddPas
 
                     If rs.Fields("Password").value.ToString().Trim() = ENPass1.Text.Trim() Then
                         MsgBox("You may not use the same password, it needs to be changed.", MsgBoxStyle.OKOnly, Security.Title)
+                        rs.Close()
                         Exit Sub
                     End If
 
