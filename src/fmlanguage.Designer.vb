@@ -97,6 +97,7 @@
 		Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
 		Me.BackColor = System.Drawing.Color.FromARGB(232, 236, 238)
 		Me.CancelButton = Me.PBCancel
+		Me.PBCancel.DialogResult = System.Windows.Forms.DialogResult.None
 		Me.ClientSize = New System.Drawing.Size(365, 228)
 		Me.Controls.Add(PBDelete)
 		Me.Controls.Add(PBHelp)
