@@ -40,6 +40,7 @@ Friend Class FmLanguage
         rs.Open(Code, DB, False)
 
         LMax = rs.Fields(0).Value
+        rs.Close()
 
         ' The new code is one above the current highest, e.g. codes 0 to 3 give 4.
         Code = "Insert Into ListCode (ListCode, Code, Description) Values (11, " & Trim(CStr(LMax + 1)) & ", '" & Replace(Trim(NewLanguage), "'", "''") & "')"
@@ -73,6 +74,7 @@ Friend Class FmLanguage
 			
 			rs.Open((Str), DB, False)
 			LNumber = rs.Fields(0).Value
+			rs.Close()
 			If TranslateFlag = True Then
 				' VB.Str puts a leading space before non-negative numbers, so 4 is saved as " 4".
 				SetReg("TranslateCode", VB.Str(LNumber))
