@@ -125,6 +125,7 @@ Public Class rptSubClientPrograms
                 DsPrograms = New CADORecordset
                 DsPrograms.Open(SqlStmt, DB, False)
             Catch
+                Throw
             End Try
         Else
             DsPrograms.MoveNext()
