@@ -18,7 +18,12 @@ Public Class ExerciseTests
 
     <Fact>
     Public Sub ViewEditSavesTextAndDosage()
-        Start()
+        OpenProgram()
+        ' A stored weight is loaded with the exercise, so saving the dosage keeps it.
+        Exec("Update Exercise_Text Set Weight = '5' where Exercise_Counter = 1 and Exercise_Code = 'E' and Language_Code = 0")
+        FStart.ShowLogin()
+        Pump()
+        FBase.AddExercises("E1")
         Dim Shown As String = ""
         Dim Msgs = Answer(Sub() FBase.ABViewEdit.PerformClick(),
             Work(Of FmView)(Sub(V)
@@ -43,6 +48,7 @@ Public Class ExerciseTests
         Assert.Equal(20, CInt(R("Rest")))
         Assert.Equal(1, CInt(R("Rest_Code")))
         Assert.Equal(10, CInt(R("Hold")))
+        Assert.Equal("5", R("Weight"))
     End Sub
 
     Private Shared Sub Tick(ByVal F As Form, ByVal ParamArray Names() As String)
