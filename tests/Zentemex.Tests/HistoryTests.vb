@@ -86,6 +86,10 @@ Public Class HistoryTests
         Search()
         Assert.Equal({"Smith", "Jones"}, Roots(Tr))
         Assert.Equal(2, Tr.Nodes(0).Nodes.Count)
+        ' A double-clicked standard text of a saved program goes into the program.
+        CType(CType(Tr.Nodes(0), UltraTreeNode).Nodes(1), UltraTreeNode).Selected = True
+        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tr, {EventArgs.Empty})
+        Assert.Equal({"Good sitting posture"}, FBase.LBSelect.Items.Cast(Of String))
         Status.CheckedIndex = 1
         Search()
         Assert.Equal({"Smith"}, Roots(Tr))
