@@ -317,6 +317,9 @@ Public Class PrintTests
         For Each S As String In {"Client: Jane Client", "Thera-Band® Exercise Band", "Thera-Band® Exercise Tubing", "12.50", "7.25", "19.75"}
             Assert.Contains(S, Text)
         Next
+        ' An amount that is not a number is refused with a message.
+        Boxes(4).Text = "12,50 EUR"
+        Assert.Equal({"A valid quantity and amount must be entered."}, Answer(Sub() AllControls(Page).OfType(Of Button).First(Function(X) X.Text = "Print").PerformClick(), Press("OK")))
         FBase.Dispose()
     End Sub
 End Class
