@@ -289,6 +289,12 @@ Public Class HistoryTests
         Dim Posture = AllControls(P).OfType(Of CheckBox).First(Function(X) X.Text = "Posture/Body Mech")
         Posture.Checked = True
         Assert.Equal({"Good sitting posture", "Shoulder care"}, LB.Items.Cast(Of Object).Select(Function(X) X.ToString).ToArray)
+        ' With two boxes ticked, topics of another language stay out.
+        Exec("insert into Standard_Text (Text_Counter, Language_Code, Description, FileName, Office_Code, Posture_Flag) values (6, 1, 'Postura sentada', 'PE10006', 'MASTER', -1)")
+        Dim ExBox = AllControls(P).OfType(Of CheckBox).First(Function(X) X.Text = "Exercise")
+        ExBox.Checked = True
+        Assert.Equal({"Good sitting posture", "Shoulder care"}, LB.Items.Cast(Of Object).Select(Function(X) X.ToString).ToArray)
+        ExBox.Checked = False
         LB.SelectedIndex = 1
         Dim Shown As String = Nothing
         Answer(Sub() Find(Of Button)(P, "PBView-6").PerformClick(),
