@@ -702,6 +702,9 @@ Public Class AdminTests
             ' The program is version 6.0.5.1, as About shows it: 6.051.
             Version = "6.051"
             Assert.Equal({"You already have the latest version."}, Answer(Sub() FBase.ABCheckForUpdate.PerformClick(), Press("OK")))
+            ' A check that cannot read the update file says so.
+            Version = ""
+            Assert.StartsWith("Unable to check for updates: ", Answer(Sub() FBase.ABCheckForUpdate.PerformClick(), Press("OK")).Single)
             L.Stop()
         End Using
         FBase.Dispose()
