@@ -82,6 +82,11 @@ Public Class SearchTests
         Find("Education Topics", "posture")
         Assert.Equal({"Good sitting posture"}, Items(P))
         Assert.Equal({"A valid number must be entered for the search to function."}, Answer(Sub() Find("Exercise Number", "x"), Press("OK")))
+        ' Shown by common name, an exercise without one is listed by its anatomical name.
+        Exec("Update Exercise set CommonName = Null where Exercise_Counter = 1 and Exercise_Code = 'E'")
+        Find("Anatomical Name", "cervical")
+        Ctl(Of RadioButton)(P, "Common").Checked = True
+        Assert.Equal({"Chin tuck", "Cervical rotation stretch"}, Items(P))
     End Sub
 
     <Fact>
