@@ -78,6 +78,19 @@ Public Class ProgramTests
         FBase.PBDelete.PerformClick()
         Assert.Equal({"Cervical retraction isometric", "Cool Down - Cervical retraction isometric"}, Program)
         Assert.Equal("M", FBase.Exercises.GetProgram(0))
+        ' A program holds at most 75 exercises, whichever tab they come from.
+        FBase.AddExercises(String.Join(",", Enumerable.Repeat("E1", 73)))
+        Dim Full = "Unable to add more than 75 exercises to an exercise program."
+        LB = AllControls(Start("Library", "Cervical", False)).OfType(Of ListBox).First
+        LB.SelectedIndex = 0
+        Assert.Equal({Full}, Answer(Sub() Raise(LB, "OnDoubleClick"), Press("OK")))
+        Dim P = Start("Find", Open:=False)
+        AllControls(P).OfType(Of TextBox).First.Text = "cervical"
+        AllControls(P).OfType(Of Button).First(Function(X) X.AccessibleDescription = "Search").PerformClick()
+        Dim FL = AllControls(P).OfType(Of ListBox).First
+        FL.SelectedIndex = 0
+        Assert.Equal({Full}, Answer(Sub() Raise(FL, "OnDoubleClick"), Press("OK")))
+        Assert.Equal(75, Program.Length)
         FBase.Dispose()
     End Sub
 
