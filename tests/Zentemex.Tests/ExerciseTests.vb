@@ -96,6 +96,8 @@ Public Class ExerciseTests
         Assert.True(E("Cervical_Flag") And E("Isometrics_Flag"))
         Assert.Equal("Press the palms together.", Text(1, "U")("Exercise_Text"))
         Assert.Equal(1, Query("select * from MELink where Exercise_Code = 'U' and Exercise_Counter = 1 and Muscle_Number = 1").Rows.Count)
+        ' The library exercise with the same number keeps its muscles.
+        Assert.Equal(1, Query("select * from MELink where Exercise_Code = 'E' and Exercise_Counter = 1").Rows.Count)
         Assert.Equal(1, Query("select * from ExerciseCriteriaLink where Exercise_Code = 'U' and Exercise_Counter = 1 and ExerciseCriteriaId = 1").Rows.Count)
         Assert.Equal("US0001AS", Query("select Picture from Picture where Exercise_Code = 'U' and Exercise_Counter = 1").Rows(0)(0))
         Assert.True(File.Exists(Folder & "pics/US0001AS.cmp"))
