@@ -293,6 +293,11 @@ Public Class PrintTests
         Before = Now.AddSeconds(-1)
         Answer(Sub() FBase.ABPrintWorksheet.PerformClick(), PrintOK)
         Assert.Contains("Exercise No.", Printed(Before))
+        ' With the per-page box on Color the handout prints in the default layouts.
+        FBase.CmPerPage.SelectedIndex = FBase.CmPerPage.Items.Count - 1
+        Before = Now.AddSeconds(-1)
+        Answer(Sub() FBase.ABQuickPrint.PerformClick(), PrintOK)
+        Assert.Contains("Cervical rotation stretch", Printed(Before))
     End Sub
 
     <Fact>
