@@ -328,7 +328,7 @@ Public Class HistoryTests
         Dim P = Start("TPEducationTopics")
         Exec("insert into ListCode (ListCode, Code, LanguageCode, Description, SubList, [Default], Conversion, Locked, Other, ListOrder) values (11, 1, 0, 'Spanish', 0, 0, 0, 0, '', 1)")
         DsLanguage.Requery()
-        Exec("insert into Standard_Text (Text_Counter, Language_Code, Description, FileName, Office_Code, Posture_Flag) values (5, 0, 'Desk posture', 'PE00005', 'MASTER', -1)")
+        Exec("insert into Standard_Text (Text_Counter, Language_Code, Description, FileName, Office_Code, Posture_Flag) values (5, 0, 'Desk posture', 'PE00005', 'MASTER', -1), (5, 1, 'Postura de escritorio', 'PE10005', 'MASTER', -1)")
         File.Copy(Folder & "pics/topic1.tx", Folder & "pics/PE00005.tx")
         File.WriteAllText(Folder & "es.rtf", "{\rtf1\ansi{\fonttbl{\f0 Arial;}}\f0\fs24 Postura en el escritorio\par Siente derecho con los pies en el suelo.\par}")
         AllControls(P).OfType(Of CheckBox).First(Function(X) X.Text = "Posture/Body Mech").Checked = True
@@ -341,9 +341,17 @@ Public Class HistoryTests
                    Texts.AddRange(Answer(Sub() MenuItem(E.Menu.MenuItems, "Spanish").PerformClick(), Press("Yes")))
                    Answer(Sub() MenuItem(E.Menu.MenuItems, "Import...").PerformClick(), FileReply(Folder & "es.rtf", "Open"))
                    Texts.AddRange(Answer(Sub() MenuItem(E.Menu.MenuItems, "Save").PerformClick(), Press("OK")))
+                   ' Renaming the topic in its criteria keeps the Spanish name.
+                   Answer(Sub() MenuItem(E.Menu.MenuItems, "Edit Criteria...").PerformClick(),
+                          Sub(C As Form)
+                              Find(Of TextBox)(C, "EnName").Text = "Desk posture at work"
+                              Find(Of Button)(C, "PBSave").PerformClick()
+                              Find(Of Button)(C, "PBOk").PerformClick()
+                          End Sub)
                    Answer(Sub() MenuItem(E.Menu.MenuItems, "Print...").PerformClick(), Accept)
                End Sub)
         Assert.Equal({"This Education Topic does not exist for this language. Would you like to add it?", "Education Topic Saved."}, Texts)
+        Assert.Equal({"Desk posture at work", "Postura de escritorio"}, Query("select Description from Standard_Text where Text_Counter = 5 order by Language_Code").Rows.Cast(Of DataRow).Select(Function(R) CStr(R(0))).ToArray)
         Assert.True(File.Exists(Folder & "pics/PE10005.tx"))
         Assert.Contains("Siente derecho", Printed(Before, "Postura en el escritorio"))
     End Sub
