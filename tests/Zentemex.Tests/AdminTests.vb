@@ -434,6 +434,29 @@ Public Class AdminTests
         FBase.Dispose()
     End Sub
 
+    <Fact>
+    Public Sub TranslateModeNeedsALanguageChosenBeforeDone()
+        Start()
+        Exec("Insert into ListCode (ListCode, Code, LanguageCode, Description, SubList, [Default], Conversion, Locked, Other, ListOrder) Values (11, 1, 0, 'Spanish', 0, 0, 0, 0, '', 1)")
+        DsLanguage.Requery()
+        Dim Results As New List(Of String)
+        Dim Texts As New List(Of String)
+        InSettings(Sub(S)
+                       Answer(Sub() S.CBTranslate.Checked = True, Sub(F)
+                                                                      Dim L As FmLanguage = F
+                                                                      Texts.AddRange(Answer(Sub() L.PBCancel.PerformClick(), Press("OK")))
+                                                                      Results.Add(L.DialogResult.ToString)
+                                                                      L.LBList.SelectedIndex = 0
+                                                                      L.PBCancel.PerformClick()
+                                                                  End Sub)
+                       S.PBCancel.PerformClick()
+                   End Sub)
+        Assert.Equal({"You must select a language to translate."}, Texts)
+        Assert.Equal({"None"}, Results)
+        Assert.Equal(" 1", GetReg("TranslateCode", ""))
+        FBase.Dispose()
+    End Sub
+
     ' --- 7. Facility menu ---
 
     <Fact>

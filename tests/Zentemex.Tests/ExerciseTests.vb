@@ -286,13 +286,16 @@ Public Class ExerciseTests
         For Each L In {DsLanguage, DsTime, DsWeight, DsTimes, DsRep}
             L.Requery()
         Next
+        Dim Title As String = ""
         Dim Msgs = Answer(Sub() FBase.ABTranslate.PerformClick(),
             Work(Of FmView)(Sub(V)
+                                Title = V.Text
                                 V.EnText.Text = "Siéntese derecho."
                                 V.PBNext.PerformClick()
                                 V.PBCancel.PerformClick()
                             End Sub), Press("OK"), Press("Yes"))
         Assert.Equal({"Valid Text information must be entered for the exercise.", "Do you wish to leave this exercise without saving it?"}, Msgs)
+        Assert.Equal("Translate Exercise", Title)
         Assert.Equal("Siéntese derecho.", Query("select Exercise_Text from Exercise_Text where Exercise_Code = 'E' and Exercise_Counter = 1 and Language_Code = 1").Rows(0)(0))
         Msgs = Answer(Sub() FBase.ABStatistics.PerformClick(), Press("OK"))
         Assert.Equal({"Statistics. Number of Exercises to Translate: 1 Translated: 0 English Words to Translate: 14 Total Words Translated: 0"}, Msgs)

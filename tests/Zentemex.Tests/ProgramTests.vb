@@ -315,6 +315,23 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
+    Public Sub TargetHeartRateTakesTheAgeOfTheClientChosenEvenWhenAnotherHasTheSameName()
+        Dim Ages As New List(Of String)
+        OnPrintScreen(Sub(P)
+                          Exec("Insert into Client (ClientId, Name, DOB) Values (?, ?, ?)", 1, "Smith", Today.AddYears(-30).AddDays(-1))
+                          Exec("Insert into Client (ClientId, Name, DOB) Values (?, ?, ?)", 2, "Smith", Today.AddYears(-60).AddDays(-1))
+                          P.ClientId = 2
+                          P.CmClient.Text = "Smith"
+                          Answer(Sub() P.PBTargetHeartRate.PerformClick(), Sub(F As Form)
+                                                                               Dim H As FmTargetHeart = F
+                                                                               Ages.Add(H.EnAge.Text)
+                                                                               H.PBCancel.PerformClick()
+                                                                           End Sub)
+                      End Sub)
+        Assert.Equal({"60"}, Ages)
+    End Sub
+
+    <Fact>
     Public Sub LeftAndRightSidesSetThePrintDirection()
         OnPrintScreen(Sub(P)
                           Answer(Sub() P.PBCustom.PerformClick(), Sub(F As Form)
