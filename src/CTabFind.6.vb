@@ -373,10 +373,9 @@ ErrPBView_Click:
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
 
-            ' The thumbnail number comes from the last two characters of its name. If these are
-            ' not numeric, only the final digit counts. For example, "...12" gives 12 and "...c7"
-            ' gives 7.
-            str = eventSender.Name.SubString(Len(eventSender.Name) - 2, 2)
+            ' The thumbnail number is everything after the letter of its name: "A12" gives 12 and
+            ' "A112" gives 112.
+            str = eventSender.Name.Substring(1)
 
             If IsNumeric(str) Then
                 ' The row dragged is the page offset plus the thumbnail number.
@@ -429,7 +428,7 @@ ErrPBView_Click:
     End Sub
 
     Private Sub ImPic_DblClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        Dim str As String = eventSender.Name.SubString(Len(eventSender.Name) - 2, 2)
+        Dim str As String = eventSender.Name.Substring(1)
 
         If IsNumeric(str) Then
             MoveSearchRow(CType(StartCounter + CType(str, Integer), String), -1)
@@ -444,7 +443,7 @@ ErrPBView_Click:
 
         If (eventArgs.KeyCode = Keys.Enter Or eventArgs.KeyCode = Keys.Space) Then
 
-            str = eventSender.Name.SubString(Len(eventSender.Name) - 2, 2)
+            str = eventSender.Name.Substring(1)
 
             If IsNumeric(str) Then
                 MoveSearchRow(CType(StartCounter + CType(str, Integer), String), -1)
