@@ -560,7 +560,7 @@ Public Class CTabProtocol
 		
 		
 		'Check and see if the maximum number of exercises has been exceeded before adding an exercise
-		If Exercises.ExerciseCount > 75 Then
+		If Exercises.ExerciseCount >= 75 Then
 			MsgBox("Unable to add more than 75 exercises to an exercise program.", MsgBoxStyle.OkOnly, Security.Title)
 			Exit Sub
 		End If
@@ -645,7 +645,7 @@ Public Class CTabProtocol
 		Dim SSQL As String
 		
 		'Check and see if the maximum number of exercises has been exceeded before adding an exercise
-		If Exercises.ExerciseCount > 75 Then
+		If Exercises.ExerciseCount >= 75 Then
 			MsgBox("Unable to add more than 75 exercises to an exercise program.", MsgBoxStyle.OkOnly, Security.Title)
 			Exit Sub
 		End If
@@ -664,14 +664,15 @@ Public Class CTabProtocol
 		Else
 			
 			' Without "|" S is a whole protocol. Its rows are added one by one in Exercise_Seq
-			' order, Standard_Flag rows as "P" text topics and the rest as exercises, all with the
-			' same Location.
+			' order, Standard_Flag rows as "P" text topics and the rest as exercises; a fixed
+			' Location advances by the rows added, so each goes after the one before.
 			SSQL = "Select Exercise_Code, Exercise_Counter, Standard_Flag, Exercise_Seq, Comment "
 			SSQL = SSQL & "from Protocol where Language_Code = 0 and Protocol_Counter = " & S.Substring(1)
 			SSQL = SSQL & " order by Exercise_Seq "
 			DB_Renamed.Open(SSQL, DB, False)
 			
 			Do While Not DB_Renamed.EOF
+				Dim Before As Integer = FBase.LBSelect.Items.Count
 				If DB_Renamed.Fields("Standard_Flag").Value Then
 					MoveProtocolItem("P" & DB_Renamed.Fields("Exercise_Counter").value, Location, CShort(S.Substring(1)))
 				Else
@@ -683,6 +684,7 @@ Public Class CTabProtocol
 				If Not IsDBNull(DB_Renamed.Fields("Comment").Value) Then
 					If Len(DB_Renamed.Fields("Comment").Value) > 0 Then Exercises.Comment = DB_Renamed.Fields("Comment").Value
 				End If
+				If Location <> -1 Then Location = CShort(Location + FBase.LBSelect.Items.Count - Before)
 				DB_Renamed.MoveNext()
 			Loop 
 		End If
@@ -1435,15 +1437,16 @@ Public Class CTabProtocol
 		End If
 		I = CInt(S.Substring(1))
 		S = S.Substring(0, 1)
-		' Item 0 is All Users and is stored as practitioner code -1. Any other item walks
-		' DsPractitioner Index - 1 rows on from the first and uses that row's code.
+		' Item 0 is All Users and is stored as practitioner code -1. Item n takes the nth row of
+		' DsPractitioner whose code is above 1, as the menu lists them.
 		If SS.Index = 0 Then
 			PractCode = -1
 		Else
 			DsPractitioner.MoveFirst()
 			Dim count As Integer = 0
-			Do While count <> SS.Index - 1
-				count = count + 1
+			Do
+				If DsPractitioner.Fields("Practitioner_Code").value > 1 Then count = count + 1
+				If count = SS.Index Then Exit Do
 				DsPractitioner.MoveNext()
 			Loop 
 			PractCode = DsPractitioner.Fields("Practitioner_Code").value
@@ -1494,10 +1497,13 @@ Public Class CTabProtocol
 				SSQL = "Update Exercise Set Exercise_Description = '"
 				S = Rs.Fields("Exercise_Description").value
 				S = S.Substring(1)
-				SSQL = SSQL & Replace(S, "'", "''") & "', CommonName = '"
-				S = Rs.Fields("CommonName").value
-				S = S.Substring(1)
-				SSQL = SSQL & Replace(S, "'", "''") & "' where Exercise_Counter = " & I.ToString
+				SSQL = SSQL & Replace(S, "'", "''") & "'"
+				If Not IsDBNull(Rs.Fields("CommonName").value) Then
+					S = Rs.Fields("CommonName").value
+					S = S.Substring(1)
+					SSQL = SSQL & ", CommonName = '" & Replace(S, "'", "''") & "'"
+				End If
+				SSQL = SSQL & " where Exercise_Counter = " & I.ToString
 				SSQL = SSQL & " and Exercise_Code = '" & Code & "'"
 			Else
 				Exit Sub
