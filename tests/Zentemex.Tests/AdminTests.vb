@@ -135,6 +135,12 @@ Public Class AdminTests
                                                             Answer(Sub() P.PBAdd.PerformClick(), Fill("Zoe", ""))
                                                             P.LBPract.SelectedIndex = 1
                                                             Answer(Sub() P.PBEdit.PerformClick(), Fill("Dr Watson", ""))
+                                                            ' Edited again, the renamed member shows the e-mail just written.
+                                                            P.LBPract.SelectedItem = "Dr Watson"
+                                                            Answer(Sub() P.PBEdit.PerformClick(), Sub(A As Form)
+                                                                                                      Texts.Add(CType(A, FmAddPra).EnEmail.Text)
+                                                                                                      Fill("Dr Watson", "")(A)
+                                                                                                  End Sub)
                                                             P.LBPract.SelectedIndex = 2
                                                             Answer(Sub() P.PBDelete.PerformClick(), Press("Yes"))
                                                             ' After the delete, Edit opens the person selected.
@@ -145,7 +151,7 @@ Public Class AdminTests
                                                                                                   End Sub)
                                                             P.PBCancel.PerformClick()
                                                         End Sub)
-        Assert.Equal({"If you decide to enter an email address it must be valid.", "pat.therapist@example.com"}, Texts)
+        Assert.Equal({"If you decide to enter an email address it must be valid.", "", "pat.therapist@example.com"}, Texts)
         Dim T As DataTable = Query("Select Practitioner_Name, Email, Office_Code from Practitioner order by Practitioner_Name")
         Assert.Equal(2, T.Rows.Count)
         Assert.Equal({"Dr Watson", "", "MASTER"}, T.Rows(0).ItemArray.Select(Function(X) X & ""))
