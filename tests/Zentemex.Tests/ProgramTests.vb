@@ -259,6 +259,9 @@ Public Class ProgramTests
                           Assert.Equal("2", Row.Cells("GRSets").Text)
                           Assert.Equal(Activation.AllowEdit, Row.Cells("GRReps").Activation)
                           Assert.Equal({"You must select and Exercise with Pyramids to remove them."}, Answer(Sub() P.PBRemovePyramids.PerformClick(), Press("OK")))
+                          ' The empty warm-up tab has no exercise to give pyramids.
+                          P.TBProgram.SelectedTab = P.TBProgram.Tabs(0)
+                          Assert.Equal({"No Exercise Selected"}, Answer(Sub() P.PBPyramids.PerformClick(), Press("OK")))
                       End Sub)
     End Sub
 
