@@ -201,9 +201,13 @@ Public Class HistoryTests
                           End Sub)
                    Assert.Equal("MASTER", Query("select Office_Code from Exercise where Exercise_Code = 'P' and Exercise_Counter = 2").Rows(0)(0))
                    Assert.Equal({"E3", "E1"}, Query("select Exercise_Code || Exercise_Counter from Protocol where Protocol_Counter = 2 order by Exercise_Seq").Rows.Cast(Of DataRow).Select(Function(R) R(0).ToString).ToArray)
+                   ' Moving an exercise to the warm-up is a change that OK offers to save.
+                   Find(Of ListBox)(F, "LBExercise").SelectedIndex = 0
+                   CType(F, FmProt1).ABWarmUp.PerformClick()
+                   Texts.AddRange(Answer(Sub() Find(Of Button)(F, "PBOk").PerformClick(), Press("Cancel")))
                    Answer(Sub() Find(Of Button)(F, "PBDiskDelete").PerformClick(), Press("Yes"))
                End Sub)
-        Assert.Equal({"You must select a body area for protocol search criteria before exercises can be added or modified.", "Protocol Saved.", "|2"}, Texts)
+        Assert.Equal({"You must select a body area for protocol search criteria before exercises can be added or modified.", "Protocol Saved.", "|2", "This protocol has changed to you wish to save the changes?"}, Texts)
         Assert.Equal(0, Query("select * from Exercise where Exercise_Code = 'P' and Exercise_Counter = 2").Rows.Count)
         Assert.Equal(0, Query("select * from Protocol where Protocol_Counter = 2").Rows.Count)
     End Sub
