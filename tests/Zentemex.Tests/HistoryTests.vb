@@ -352,6 +352,9 @@ Public Class HistoryTests
                               Find(Of Button)(C, "PBSave").PerformClick()
                               Find(Of Button)(C, "PBOk").PerformClick()
                           End Sub)
+                   ' Choosing the language already shown keeps it.
+                   MenuItem(E.Menu.MenuItems, "Spanish").PerformClick()
+                   Assert.True(MenuItem(E.Menu.MenuItems, "Spanish").Checked)
                    Answer(Sub() MenuItem(E.Menu.MenuItems, "Print...").PerformClick(), Accept)
                End Sub)
         Assert.Equal({"This Education Topic does not exist for this language. Would you like to add it?", "Education Topic Saved."}, Texts)
