@@ -355,11 +355,14 @@ Public Class HistoryTests
                    ' Choosing the language already shown keeps it.
                    MenuItem(E.Menu.MenuItems, "Spanish").PerformClick()
                    Assert.True(MenuItem(E.Menu.MenuItems, "Spanish").Checked)
-                   Answer(Sub() MenuItem(E.Menu.MenuItems, "Print...").PerformClick(), Accept)
+                   ' Edits not yet saved are offered for saving before printing.
+                   Find(Of TXTextControl.TextControl)(E, "TXMain").Text &= " Mesa baja."
+                   Texts.AddRange(Answer(Sub() MenuItem(E.Menu.MenuItems, "Print...").PerformClick(), Press("Yes"), Accept))
                End Sub)
-        Assert.Equal({"This Education Topic does not exist for this language. Would you like to add it?", "Education Topic Saved."}, Texts)
+        Assert.Equal({"This Education Topic does not exist for this language. Would you like to add it?", "Education Topic Saved.", "The text has been changed. Do you wish to save the changes?"}, Texts)
         Assert.Equal({"Desk posture at work", "Postura de escritorio"}, Query("select Description from Standard_Text where Text_Counter = 5 order by Language_Code").Rows.Cast(Of DataRow).Select(Function(R) CStr(R(0))).ToArray)
         Assert.True(File.Exists(Folder & "pics/PE10005.tx"))
+        Assert.Contains("Mesa baja.", File.ReadAllText(Folder & "pics/PE10005.tx"))
         Assert.Contains("Siente derecho", Printed(Before, "Postura en el escritorio"))
     End Sub
 End Class
