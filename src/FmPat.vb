@@ -158,6 +158,7 @@ ERROR_Renamed:
         RptSettings.EndDate = EnEnd.Text
         fm.RptSettings = RptSettings
         fm.ShowDialog(Me)
+        fm.Dispose()
 
     End Sub
 
