@@ -64,7 +64,7 @@ Err_Renamed:
 			SaveFile.AddExtension = True
 			SaveFile.DefaultExt = ".dat"
 			SaveFile.FileName = "Archive.dat"
-			SaveFile.Filter = "Archive Files (*.dat)|.dat"
+			SaveFile.Filter = "Archive Files (*.dat)|*.dat"
 			SaveFile.OverwritePrompt = True
 			SaveFile.Title = "Specify where to save the archive file:"
 			SaveFile.ValidateNames = True
