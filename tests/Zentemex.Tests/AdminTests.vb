@@ -135,6 +135,12 @@ Public Class AdminTests
                                                             Answer(Sub() P.PBAdd.PerformClick(), Fill("Zoe", ""))
                                                             P.LBPract.SelectedIndex = 1
                                                             Answer(Sub() P.PBEdit.PerformClick(), Fill("Dr Watson", ""))
+                                                            ' Edited again, the renamed member shows the e-mail just written.
+                                                            P.LBPract.SelectedItem = "Dr Watson"
+                                                            Answer(Sub() P.PBEdit.PerformClick(), Sub(A As Form)
+                                                                                                      Texts.Add(CType(A, FmAddPra).EnEmail.Text)
+                                                                                                      Fill("Dr Watson", "")(A)
+                                                                                                  End Sub)
                                                             P.LBPract.SelectedIndex = 2
                                                             Answer(Sub() P.PBDelete.PerformClick(), Press("Yes"))
                                                             ' After the delete, Edit opens the person selected.
@@ -145,7 +151,7 @@ Public Class AdminTests
                                                                                                   End Sub)
                                                             P.PBCancel.PerformClick()
                                                         End Sub)
-        Assert.Equal({"If you decide to enter an email address it must be valid.", "pat.therapist@example.com"}, Texts)
+        Assert.Equal({"If you decide to enter an email address it must be valid.", "", "pat.therapist@example.com"}, Texts)
         Dim T As DataTable = Query("Select Practitioner_Name, Email, Office_Code from Practitioner order by Practitioner_Name")
         Assert.Equal(2, T.Rows.Count)
         Assert.Equal({"Dr Watson", "", "MASTER"}, T.Rows(0).ItemArray.Select(Function(X) X & ""))
@@ -434,6 +440,29 @@ Public Class AdminTests
         FBase.Dispose()
     End Sub
 
+    <Fact>
+    Public Sub TranslateModeNeedsALanguageChosenBeforeDone()
+        Start()
+        Exec("Insert into ListCode (ListCode, Code, LanguageCode, Description, SubList, [Default], Conversion, Locked, Other, ListOrder) Values (11, 1, 0, 'Spanish', 0, 0, 0, 0, '', 1)")
+        DsLanguage.Requery()
+        Dim Results As New List(Of String)
+        Dim Texts As New List(Of String)
+        InSettings(Sub(S)
+                       Answer(Sub() S.CBTranslate.Checked = True, Sub(F)
+                                                                      Dim L As FmLanguage = F
+                                                                      Texts.AddRange(Answer(Sub() L.PBCancel.PerformClick(), Press("OK")))
+                                                                      Results.Add(L.DialogResult.ToString)
+                                                                      L.LBList.SelectedIndex = 0
+                                                                      L.PBCancel.PerformClick()
+                                                                  End Sub)
+                       S.PBCancel.PerformClick()
+                   End Sub)
+        Assert.Equal({"You must select a language to translate."}, Texts)
+        Assert.Equal({"None"}, Results)
+        Assert.Equal(" 1", GetReg("TranslateCode", ""))
+        FBase.Dispose()
+    End Sub
+
     ' --- 7. Facility menu ---
 
     <Fact>
@@ -702,6 +731,9 @@ Public Class AdminTests
             ' The program is version 6.0.5.1, as About shows it: 6.051.
             Version = "6.051"
             Assert.Equal({"You already have the latest version."}, Answer(Sub() FBase.ABCheckForUpdate.PerformClick(), Press("OK")))
+            ' A check that cannot read the update file says so.
+            Version = ""
+            Assert.StartsWith("Unable to check for updates: ", Answer(Sub() FBase.ABCheckForUpdate.PerformClick(), Press("OK")).Single)
             L.Stop()
         End Using
         FBase.Dispose()

@@ -18,7 +18,12 @@ Public Class ExerciseTests
 
     <Fact>
     Public Sub ViewEditSavesTextAndDosage()
-        Start()
+        OpenProgram()
+        ' A stored weight is loaded with the exercise, so saving the dosage keeps it.
+        Exec("Update Exercise_Text Set Weight = '5' where Exercise_Counter = 1 and Exercise_Code = 'E' and Language_Code = 0")
+        FStart.ShowLogin()
+        Pump()
+        FBase.AddExercises("E1")
         Dim Shown As String = ""
         Dim Msgs = Answer(Sub() FBase.ABViewEdit.PerformClick(),
             Work(Of FmView)(Sub(V)
@@ -43,6 +48,7 @@ Public Class ExerciseTests
         Assert.Equal(20, CInt(R("Rest")))
         Assert.Equal(1, CInt(R("Rest_Code")))
         Assert.Equal(10, CInt(R("Hold")))
+        Assert.Equal("5", R("Weight"))
     End Sub
 
     Private Shared Sub Tick(ByVal F As Form, ByVal ParamArray Names() As String)
@@ -90,6 +96,8 @@ Public Class ExerciseTests
         Assert.True(E("Cervical_Flag") And E("Isometrics_Flag"))
         Assert.Equal("Press the palms together.", Text(1, "U")("Exercise_Text"))
         Assert.Equal(1, Query("select * from MELink where Exercise_Code = 'U' and Exercise_Counter = 1 and Muscle_Number = 1").Rows.Count)
+        ' The library exercise with the same number keeps its muscles.
+        Assert.Equal(1, Query("select * from MELink where Exercise_Code = 'E' and Exercise_Counter = 1").Rows.Count)
         Assert.Equal(1, Query("select * from ExerciseCriteriaLink where Exercise_Code = 'U' and Exercise_Counter = 1 and ExerciseCriteriaId = 1").Rows.Count)
         Assert.Equal("US0001AS", Query("select Picture from Picture where Exercise_Code = 'U' and Exercise_Counter = 1").Rows(0)(0))
         Assert.True(File.Exists(Folder & "pics/US0001AS.cmp"))
@@ -278,13 +286,16 @@ Public Class ExerciseTests
         For Each L In {DsLanguage, DsTime, DsWeight, DsTimes, DsRep}
             L.Requery()
         Next
+        Dim Title As String = ""
         Dim Msgs = Answer(Sub() FBase.ABTranslate.PerformClick(),
             Work(Of FmView)(Sub(V)
+                                Title = V.Text
                                 V.EnText.Text = "Siéntese derecho."
                                 V.PBNext.PerformClick()
                                 V.PBCancel.PerformClick()
                             End Sub), Press("OK"), Press("Yes"))
         Assert.Equal({"Valid Text information must be entered for the exercise.", "Do you wish to leave this exercise without saving it?"}, Msgs)
+        Assert.Equal("Translate Exercise", Title)
         Assert.Equal("Siéntese derecho.", Query("select Exercise_Text from Exercise_Text where Exercise_Code = 'E' and Exercise_Counter = 1 and Language_Code = 1").Rows(0)(0))
         Msgs = Answer(Sub() FBase.ABStatistics.PerformClick(), Press("OK"))
         Assert.Equal({"Statistics. Number of Exercises to Translate: 1 Translated: 0 English Words to Translate: 14 Total Words Translated: 0"}, Msgs)

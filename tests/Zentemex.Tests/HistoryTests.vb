@@ -86,6 +86,10 @@ Public Class HistoryTests
         Search()
         Assert.Equal({"Smith", "Jones"}, Roots(Tr))
         Assert.Equal(2, Tr.Nodes(0).Nodes.Count)
+        ' A double-clicked standard text of a saved program goes into the program.
+        CType(CType(Tr.Nodes(0), UltraTreeNode).Nodes(1), UltraTreeNode).Selected = True
+        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tr, {EventArgs.Empty})
+        Assert.Equal({"Good sitting posture"}, FBase.LBSelect.Items.Cast(Of String))
         Status.CheckedIndex = 1
         Search()
         Assert.Equal({"Smith"}, Roots(Tr))
@@ -197,9 +201,13 @@ Public Class HistoryTests
                           End Sub)
                    Assert.Equal("MASTER", Query("select Office_Code from Exercise where Exercise_Code = 'P' and Exercise_Counter = 2").Rows(0)(0))
                    Assert.Equal({"E3", "E1"}, Query("select Exercise_Code || Exercise_Counter from Protocol where Protocol_Counter = 2 order by Exercise_Seq").Rows.Cast(Of DataRow).Select(Function(R) R(0).ToString).ToArray)
+                   ' Moving an exercise to the warm-up is a change that OK offers to save.
+                   Find(Of ListBox)(F, "LBExercise").SelectedIndex = 0
+                   CType(F, FmProt1).ABWarmUp.PerformClick()
+                   Texts.AddRange(Answer(Sub() Find(Of Button)(F, "PBOk").PerformClick(), Press("Cancel")))
                    Answer(Sub() Find(Of Button)(F, "PBDiskDelete").PerformClick(), Press("Yes"))
                End Sub)
-        Assert.Equal({"You must select a body area for protocol search criteria before exercises can be added or modified.", "Protocol Saved.", "|2"}, Texts)
+        Assert.Equal({"You must select a body area for protocol search criteria before exercises can be added or modified.", "Protocol Saved.", "|2", "This protocol has changed to you wish to save the changes?"}, Texts)
         Assert.Equal(0, Query("select * from Exercise where Exercise_Code = 'P' and Exercise_Counter = 2").Rows.Count)
         Assert.Equal(0, Query("select * from Protocol where Protocol_Counter = 2").Rows.Count)
     End Sub
@@ -285,6 +293,12 @@ Public Class HistoryTests
         Dim Posture = AllControls(P).OfType(Of CheckBox).First(Function(X) X.Text = "Posture/Body Mech")
         Posture.Checked = True
         Assert.Equal({"Good sitting posture", "Shoulder care"}, LB.Items.Cast(Of Object).Select(Function(X) X.ToString).ToArray)
+        ' With two boxes ticked, topics of another language stay out.
+        Exec("insert into Standard_Text (Text_Counter, Language_Code, Description, FileName, Office_Code, Posture_Flag) values (6, 1, 'Postura sentada', 'PE10006', 'MASTER', -1)")
+        Dim ExBox = AllControls(P).OfType(Of CheckBox).First(Function(X) X.Text = "Exercise")
+        ExBox.Checked = True
+        Assert.Equal({"Good sitting posture", "Shoulder care"}, LB.Items.Cast(Of Object).Select(Function(X) X.ToString).ToArray)
+        ExBox.Checked = False
         LB.SelectedIndex = 1
         Dim Shown As String = Nothing
         Answer(Sub() Find(Of Button)(P, "PBView-6").PerformClick(),
@@ -318,7 +332,7 @@ Public Class HistoryTests
         Dim P = Start("TPEducationTopics")
         Exec("insert into ListCode (ListCode, Code, LanguageCode, Description, SubList, [Default], Conversion, Locked, Other, ListOrder) values (11, 1, 0, 'Spanish', 0, 0, 0, 0, '', 1)")
         DsLanguage.Requery()
-        Exec("insert into Standard_Text (Text_Counter, Language_Code, Description, FileName, Office_Code, Posture_Flag) values (5, 0, 'Desk posture', 'PE00005', 'MASTER', -1)")
+        Exec("insert into Standard_Text (Text_Counter, Language_Code, Description, FileName, Office_Code, Posture_Flag) values (5, 0, 'Desk posture', 'PE00005', 'MASTER', -1), (5, 1, 'Postura de escritorio', 'PE10005', 'MASTER', -1)")
         File.Copy(Folder & "pics/topic1.tx", Folder & "pics/PE00005.tx")
         File.WriteAllText(Folder & "es.rtf", "{\rtf1\ansi{\fonttbl{\f0 Arial;}}\f0\fs24 Postura en el escritorio\par Siente derecho con los pies en el suelo.\par}")
         AllControls(P).OfType(Of CheckBox).First(Function(X) X.Text = "Posture/Body Mech").Checked = True
@@ -331,10 +345,24 @@ Public Class HistoryTests
                    Texts.AddRange(Answer(Sub() MenuItem(E.Menu.MenuItems, "Spanish").PerformClick(), Press("Yes")))
                    Answer(Sub() MenuItem(E.Menu.MenuItems, "Import...").PerformClick(), FileReply(Folder & "es.rtf", "Open"))
                    Texts.AddRange(Answer(Sub() MenuItem(E.Menu.MenuItems, "Save").PerformClick(), Press("OK")))
-                   Answer(Sub() MenuItem(E.Menu.MenuItems, "Print...").PerformClick(), Accept)
+                   ' Renaming the topic in its criteria keeps the Spanish name.
+                   Answer(Sub() MenuItem(E.Menu.MenuItems, "Edit Criteria...").PerformClick(),
+                          Sub(C As Form)
+                              Find(Of TextBox)(C, "EnName").Text = "Desk posture at work"
+                              Find(Of Button)(C, "PBSave").PerformClick()
+                              Find(Of Button)(C, "PBOk").PerformClick()
+                          End Sub)
+                   ' Choosing the language already shown keeps it.
+                   MenuItem(E.Menu.MenuItems, "Spanish").PerformClick()
+                   Assert.True(MenuItem(E.Menu.MenuItems, "Spanish").Checked)
+                   ' Edits not yet saved are offered for saving before printing.
+                   Find(Of TXTextControl.TextControl)(E, "TXMain").Text &= " Mesa baja."
+                   Texts.AddRange(Answer(Sub() MenuItem(E.Menu.MenuItems, "Print...").PerformClick(), Press("Yes"), Accept))
                End Sub)
-        Assert.Equal({"This Education Topic does not exist for this language. Would you like to add it?", "Education Topic Saved."}, Texts)
+        Assert.Equal({"This Education Topic does not exist for this language. Would you like to add it?", "Education Topic Saved.", "The text has been changed. Do you wish to save the changes?"}, Texts)
+        Assert.Equal({"Desk posture at work", "Postura de escritorio"}, Query("select Description from Standard_Text where Text_Counter = 5 order by Language_Code").Rows.Cast(Of DataRow).Select(Function(R) CStr(R(0))).ToArray)
         Assert.True(File.Exists(Folder & "pics/PE10005.tx"))
+        Assert.Contains("Mesa baja.", File.ReadAllText(Folder & "pics/PE10005.tx"))
         Assert.Contains("Siente derecho", Printed(Before, "Postura en el escritorio"))
     End Sub
 End Class

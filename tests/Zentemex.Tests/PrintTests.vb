@@ -293,6 +293,11 @@ Public Class PrintTests
         Before = Now.AddSeconds(-1)
         Answer(Sub() FBase.ABPrintWorksheet.PerformClick(), PrintOK)
         Assert.Contains("Exercise No.", Printed(Before))
+        ' With the per-page box on Color the handout prints in the default layouts.
+        FBase.CmPerPage.SelectedIndex = FBase.CmPerPage.Items.Count - 1
+        Before = Now.AddSeconds(-1)
+        Answer(Sub() FBase.ABQuickPrint.PerformClick(), PrintOK)
+        Assert.Contains("Cervical rotation stretch", Printed(Before))
     End Sub
 
     <Fact>
@@ -317,6 +322,9 @@ Public Class PrintTests
         For Each S As String In {"Client: Jane Client", "Thera-Band® Exercise Band", "Thera-Band® Exercise Tubing", "12.50", "7.25", "19.75"}
             Assert.Contains(S, Text)
         Next
+        ' An amount that is not a number is refused with a message.
+        Boxes(4).Text = "12,50 EUR"
+        Assert.Equal({"A valid quantity and amount must be entered."}, Answer(Sub() AllControls(Page).OfType(Of Button).First(Function(X) X.Text = "Print").PerformClick(), Press("OK")))
         FBase.Dispose()
     End Sub
 End Class

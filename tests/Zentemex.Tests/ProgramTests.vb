@@ -78,6 +78,19 @@ Public Class ProgramTests
         FBase.PBDelete.PerformClick()
         Assert.Equal({"Cervical retraction isometric", "Cool Down - Cervical retraction isometric"}, Program)
         Assert.Equal("M", FBase.Exercises.GetProgram(0))
+        ' A program holds at most 75 exercises, whichever tab they come from.
+        FBase.AddExercises(String.Join(",", Enumerable.Repeat("E1", 73)))
+        Dim Full = "Unable to add more than 75 exercises to an exercise program."
+        LB = AllControls(Start("Library", "Cervical", False)).OfType(Of ListBox).First
+        LB.SelectedIndex = 0
+        Assert.Equal({Full}, Answer(Sub() Raise(LB, "OnDoubleClick"), Press("OK")))
+        Dim P = Start("Find", Open:=False)
+        AllControls(P).OfType(Of TextBox).First.Text = "cervical"
+        AllControls(P).OfType(Of Button).First(Function(X) X.AccessibleDescription = "Search").PerformClick()
+        Dim FL = AllControls(P).OfType(Of ListBox).First
+        FL.SelectedIndex = 0
+        Assert.Equal({Full}, Answer(Sub() Raise(FL, "OnDoubleClick"), Press("OK")))
+        Assert.Equal(75, Program.Length)
         FBase.Dispose()
     End Sub
 
@@ -246,6 +259,9 @@ Public Class ProgramTests
                           Assert.Equal("2", Row.Cells("GRSets").Text)
                           Assert.Equal(Activation.AllowEdit, Row.Cells("GRReps").Activation)
                           Assert.Equal({"You must select and Exercise with Pyramids to remove them."}, Answer(Sub() P.PBRemovePyramids.PerformClick(), Press("OK")))
+                          ' The empty warm-up tab has no exercise to give pyramids.
+                          P.TBProgram.SelectedTab = P.TBProgram.Tabs(0)
+                          Assert.Equal({"No Exercise Selected"}, Answer(Sub() P.PBPyramids.PerformClick(), Press("OK")))
                       End Sub)
     End Sub
 
@@ -299,6 +315,23 @@ Public Class ProgramTests
                           Assert.Matches("^Ice for 10 minutes after exercising.\r\nWhile exercising maintain a heart rate of 126 beats per minute.\r\n" &
                                          "If the directions are followed exactly this program should take approximately \d+ minutes.$", P.EnComment.Text)
                       End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TargetHeartRateTakesTheAgeOfTheClientChosenEvenWhenAnotherHasTheSameName()
+        Dim Ages As New List(Of String)
+        OnPrintScreen(Sub(P)
+                          Exec("Insert into Client (ClientId, Name, DOB) Values (?, ?, ?)", 1, "Smith", Today.AddYears(-30).AddDays(-1))
+                          Exec("Insert into Client (ClientId, Name, DOB) Values (?, ?, ?)", 2, "Smith", Today.AddYears(-60).AddDays(-1))
+                          P.ClientId = 2
+                          P.CmClient.Text = "Smith"
+                          Answer(Sub() P.PBTargetHeartRate.PerformClick(), Sub(F As Form)
+                                                                               Dim H As FmTargetHeart = F
+                                                                               Ages.Add(H.EnAge.Text)
+                                                                               H.PBCancel.PerformClick()
+                                                                           End Sub)
+                      End Sub)
+        Assert.Equal({"60"}, Ages)
     End Sub
 
     <Fact>
