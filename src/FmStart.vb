@@ -7,7 +7,7 @@ Imports System.IO
 ''' <summary>
 ''' The start form: owns the message loop, runs the licence check, opens the database, logs the
 ''' user in when setting PPassword is on, takes a seat and opens FmBase. It stays hidden behind
-''' FmBase and is shown again on log-out (fmBase.6.vb), when it offers the log-in again.
+''' FmBase and is shown again on log-out (FmBase.Closing.vb), when it offers the log-in again.
 ''' </summary>
 Partial Class FmStart
     Inherits System.Windows.Forms.Form
