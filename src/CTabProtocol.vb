@@ -73,7 +73,7 @@ Public Class CTabProtocol
 	Public Sub New(ByVal TabId As Short, ByRef TB As Infragistics.Win.UltraWinTabControl.UltraTab, ByRef Exers As CExercises)
 		MyBase.New()
 
-		Dim DB_Renamed As New CADORecordset
+		Dim ADORs As New CADORecordset
 		
 		
 		TP = TB.TabPage
@@ -97,15 +97,15 @@ Public Class CTabProtocol
 		SSQL = SSQL & "PictureFlag, ProtocolFlag, MusclesGroupFlag, DefaultNameType "
 		SSQL = SSQL & "from Tabs where "
 		SSQL = SSQL & "TabId = " & TabId
-		DB_Renamed.Open(SSQL, DB, False)
+		ADORs.Open(SSQL, DB, False)
 		
 		' IIf evaluates both value arguments, so the Tabs fields are read whatever the sign of
 		' TabId; a negative TabId only decides which value is kept.
-		NameType = IIf(TabId < 0, "A", DB_Renamed.Fields("DefaultNameType").Value)
+		NameType = IIf(TabId < 0, "A", ADORs.Fields("DefaultNameType").Value)
 		
 		'Set the name of the Tab Page
-		TP.Name = IIf(TabId < 0, "TPProtocols", "TP" & DB_Renamed.Fields("Name").Value)
-		TP.Text = IIf(TabId < 0, "Protocols", DB_Renamed.Fields("Name").Value)
+		TP.Name = IIf(TabId < 0, "TPProtocols", "TP" & ADORs.Fields("Name").Value)
+		TP.Text = IIf(TabId < 0, "Protocols", ADORs.Fields("Name").Value)
 		TB.Text = TP.Text
 		TP.Tag = CStr(TabId)
 		
@@ -554,7 +554,7 @@ Public Class CTabProtocol
 	''' appends, other values insert there.
 	''' </summary>
 	Private Sub MoveProtocolItem(ByVal S As String, ByVal Location As Short, ByVal ProtNum As Short)
-		Dim DB_Renamed As New CADORecordset
+		Dim ADORs As New CADORecordset
 		Dim Exer As CExercise
 		Dim Topic As CTopic = Nothing
 		
@@ -570,20 +570,20 @@ Public Class CTabProtocol
 		If S.Substring(0, 1) = "P" Then
 			Dim SSQL As String = "Select Description, Text_Counter from Standard_Text Where "
 			SSQL = SSQL & "Text_Counter = " & S.Substring(1)
-			DB_Renamed.Open(SSQL, DB, False)
+			ADORs.Open(SSQL, DB, False)
 			
 			If Location = -1 Then
 				
-				BForm.LBSelect.Items.Add(DB_Renamed.Fields("Description").Value)
-				Topic = Exercises.AddTopic(DB_Renamed.Fields("Text_Counter").Value)
+				BForm.LBSelect.Items.Add(ADORs.Fields("Description").Value)
+				Topic = Exercises.AddTopic(ADORs.Fields("Text_Counter").Value)
 				BForm.LBSelect.SelectedIndex = BForm.LBSelect.Items.Count - 1
 			Else
 				
-				BForm.LBSelect.Items.Insert(Location, DB_Renamed.Fields("Description").Value)
-				Topic = Exercises.InsertTopic(DB_Renamed.Fields("Text_Counter").Value, Location)
+				BForm.LBSelect.Items.Insert(Location, ADORs.Fields("Description").Value)
+				Topic = Exercises.InsertTopic(ADORs.Fields("Text_Counter").Value, Location)
 				BForm.LBSelect.SelectedIndex = Location
 			End If
-			Topic.Description = DB_Renamed.Fields("Description").value
+			Topic.Description = ADORs.Fields("Description").value
 		Else
 			Dim SSQL As String = "Select Exercise.Exercise_Counter, Exercise.Exercise_Code, Exercise_Description, "
 			SSQL = SSQL & "CommonName, Picture, Alignment "
@@ -591,39 +591,39 @@ Public Class CTabProtocol
 			SSQL = SSQL & "' and Exercise.Exercise_Counter = " & S.Substring(1) & " and "
 			SSQL = SSQL & "Exercise.Exercise_Counter = Picture.Exercise_Counter and "
 			SSQL = SSQL & "Exercise.Exercise_Code = Picture.Exercise_Code "
-			DB_Renamed.Open(SSQL, DB, False)
+			ADORs.Open(SSQL, DB, False)
 			' An exercise without a matching Picture row is skipped silently, before anything is
 			' added to either list.
-			If DB_Renamed.EOF Then Exit Sub
+			If ADORs.EOF Then Exit Sub
 			
 			If Location = -1 Then
-				Exer = Exercises.AddExercise(DB_Renamed.Fields("Exercise_Counter").value, DB_Renamed.Fields("Exercise_Code").value, IIf(NameType = "A", False, True), "M", ProtNum)
+				Exer = Exercises.AddExercise(ADORs.Fields("Exercise_Counter").value, ADORs.Fields("Exercise_Code").value, IIf(NameType = "A", False, True), "M", ProtNum)
 			Else
-				Exer = Exercises.InsertExercise(DB_Renamed.Fields("Exercise_Counter").value, DB_Renamed.Fields("Exercise_Code").value, Location, IIf(NameType = "A", False, True), "M", ProtNum)
+				Exer = Exercises.InsertExercise(ADORs.Fields("Exercise_Counter").value, ADORs.Fields("Exercise_Code").value, Location, IIf(NameType = "A", False, True), "M", ProtNum)
 			End If
-			Exer.Picture = DB_Renamed.Fields("Picture").Value & ".cmp"
-			Exer.Alignment = DB_Renamed.Fields("Alignment").Value
+			Exer.Picture = ADORs.Fields("Picture").Value & ".cmp"
+			Exer.Alignment = ADORs.Fields("Alignment").Value
 			Exer.Exercise_Description = ""
 			Exer.Sets = CStr(0)
 			Exer.Repetitions = CStr(0)
 			
 			
 			''Has to be DbLen not len due to possible jibberish chracters in CommonName
-			If NameType = "C" And DBLen(DB_Renamed.Fields("CommonName").Value) > 1 Then
+			If NameType = "C" And DBLen(ADORs.Fields("CommonName").Value) > 1 Then
 				If Location = -1 Then
-					BForm.LBSelect.Items.Add(DB_Renamed.Fields("CommonName").value)
+					BForm.LBSelect.Items.Add(ADORs.Fields("CommonName").value)
 					BForm.LBSelect.SelectedIndex = BForm.LBSelect.Items.Count - 1
 				Else
-					BForm.LBSelect.Items.Insert(Location, DB_Renamed.Fields("CommonName").value)
+					BForm.LBSelect.Items.Insert(Location, ADORs.Fields("CommonName").value)
 					BForm.LBSelect.SelectedIndex = Location
 				End If
 				
 			Else
 				If Location = -1 Then
-					BForm.LBSelect.Items.Add(DB_Renamed.Fields("Exercise_Description").value)
+					BForm.LBSelect.Items.Add(ADORs.Fields("Exercise_Description").value)
 					BForm.LBSelect.SelectedIndex = BForm.LBSelect.Items.Count - 1
 				Else
-					BForm.LBSelect.Items.Insert(Location, DB_Renamed.Fields("Exercise_Description").value)
+					BForm.LBSelect.Items.Insert(Location, ADORs.Fields("Exercise_Description").value)
 					BForm.LBSelect.SelectedIndex = Location
 				End If
 				
@@ -640,7 +640,7 @@ Public Class CTabProtocol
 	End Sub
 	
 	Public Sub MoveProtocolRow(ByVal S As String, ByVal Location As Short)
-		Dim DB_Renamed As New CADORecordset
+		Dim ADORs As New CADORecordset
 		Dim TabId As Short
 		Dim SSQL As String
 		
@@ -669,23 +669,23 @@ Public Class CTabProtocol
 			SSQL = "Select Exercise_Code, Exercise_Counter, Standard_Flag, Exercise_Seq, Comment "
 			SSQL = SSQL & "from Protocol where Language_Code = 0 and Protocol_Counter = " & S.Substring(1)
 			SSQL = SSQL & " order by Exercise_Seq "
-			DB_Renamed.Open(SSQL, DB, False)
+			ADORs.Open(SSQL, DB, False)
 			
-			Do While Not DB_Renamed.EOF
+			Do While Not ADORs.EOF
 				Dim Before As Integer = FBase.LBSelect.Items.Count
-				If DB_Renamed.Fields("Standard_Flag").Value Then
-					MoveProtocolItem("P" & DB_Renamed.Fields("Exercise_Counter").value, Location, CShort(S.Substring(1)))
+				If ADORs.Fields("Standard_Flag").Value Then
+					MoveProtocolItem("P" & ADORs.Fields("Exercise_Counter").value, Location, CShort(S.Substring(1)))
 				Else
-					MoveProtocolItem(DB_Renamed.Fields("Exercise_Code").Value & DB_Renamed.Fields("Exercise_Counter").Value, Location, CShort(S.Substring(1)))
+					MoveProtocolItem(ADORs.Fields("Exercise_Code").Value & ADORs.Fields("Exercise_Counter").Value, Location, CShort(S.Substring(1)))
 				End If
 				
 				' Exercises.Comment is overwritten by each non-empty row comment, so the last
 				' non-empty one in sequence order wins.
-				If Not IsDBNull(DB_Renamed.Fields("Comment").Value) Then
-					If Len(DB_Renamed.Fields("Comment").Value) > 0 Then Exercises.Comment = DB_Renamed.Fields("Comment").Value
+				If Not IsDBNull(ADORs.Fields("Comment").Value) Then
+					If Len(ADORs.Fields("Comment").Value) > 0 Then Exercises.Comment = ADORs.Fields("Comment").Value
 				End If
 				If Location <> -1 Then Location = CShort(Location + FBase.LBSelect.Items.Count - Before)
-				DB_Renamed.MoveNext()
+				ADORs.MoveNext()
 			Loop 
 		End If
 		
@@ -740,7 +740,7 @@ Public Class CTabProtocol
 	End Sub
 	
 	Private Sub Search(Optional ByVal NoMessage As Boolean = False)
-		Dim DB_Renamed As New CADORecordset
+		Dim ADORs As New CADORecordset
 		Dim Temp As String
 		Dim Temp2 As String
 		Dim Temp3 As String
@@ -812,13 +812,13 @@ Public Class CTabProtocol
 				SSQL = SSQL & "Standard_Flag <> 0 And Protocol_Counter = "
 				SSQL = SSQL & DsProtocols.Fields("Exercise_Counter").Value & " order by Exercise_Seq"
 				
-				DB_Renamed.Open(SSQL, DB, False)
+				ADORs.Open(SSQL, DB, False)
 				
-				Do While Not DB_Renamed.EOF
+				Do While Not ADORs.EOF
 					' Field 7 is Program: "U" and "C" prefix the label with Warm Up or Cool Down.
-					If DB_Renamed.Fields(7).Value = "U" Then
+					If ADORs.Fields(7).Value = "U" Then
 						Temp = "Warm Up - "
-					ElseIf DB_Renamed.Fields(7).Value = "C" Then 
+					ElseIf ADORs.Fields(7).Value = "C" Then 
 						Temp = "Cool Down - "
 					Else
 						Temp = ""
@@ -826,21 +826,21 @@ Public Class CTabProtocol
 					
 					
 					''Has to be DbLen not len due to possible jibberish chracters in CommonName
-					If NameType = "C" And DBLen(DB_Renamed.Fields(1).Value) > 1 Then
-						Temp = Temp + DB_Renamed.Fields(1).Value
+					If NameType = "C" And DBLen(ADORs.Fields(1).Value) > 1 Then
+						Temp = Temp + ADORs.Fields(1).Value
 					Else
-						Temp = Temp + DB_Renamed.Fields(0).Value
+						Temp = Temp + ADORs.Fields(0).Value
 					End If
 					
 					''Add the picture name for the picture list
-					Temp3 = DB_Renamed.Fields("Exercise_Code").Value & DB_Renamed.Fields("Exercise_Counter").Value & "|" & DB_Renamed.Fields("Picture").Value
+					Temp3 = ADORs.Fields("Exercise_Code").Value & ADORs.Fields("Exercise_Counter").Value & "|" & ADORs.Fields("Picture").Value
 					
 					N1 = New System.Windows.Forms.TreeNode(Temp)
 					N1.Tag = Temp3
 					N.Nodes.Add(N1)
-					DB_Renamed.MoveNext()
+					ADORs.MoveNext()
 				Loop 
-				DB_Renamed.Close()
+				ADORs.Close()
 				DsProtocols.MoveNext()
 			Loop 
 			
@@ -853,48 +853,48 @@ Public Class CTabProtocol
 	End Function
 	
 	Private Function GetTabCriteria() As String
-		Dim Searches_Renamed As String
+		Dim SearchSQL As String
 		Dim Temp As String
 		' Protocols are Exercise rows with Exercise_Code 'P'. Column 0 joins short and full
 		' description and becomes the node text, shown as MISSING when null.
-		Searches_Renamed = "Select Exercise_Short_Description + ' - '+ "
-		Searches_Renamed = Searches_Renamed & "Exercise_Description, Exercise_Counter,"
-		Searches_Renamed = Searches_Renamed & "Exercise_Code from Exercise where "
-		Searches_Renamed = Searches_Renamed & "Exercise_Code = 'P' "
+		SearchSQL = "Select Exercise_Short_Description + ' - '+ "
+		SearchSQL = SearchSQL & "Exercise_Description, Exercise_Counter,"
+		SearchSQL = SearchSQL & "Exercise_Code from Exercise where "
+		SearchSQL = SearchSQL & "Exercise_Code = 'P' "
 		
 		'Add Search criteria
 		Temp = GetCriteria
 		' The criteria text from CSearchGroups is inserted as raw SQL after "and".
 		If Len(Trim(Temp)) > 0 Then
-			Searches_Renamed = Searches_Renamed & " and " & Temp & " "
+			SearchSQL = SearchSQL & " and " & Temp & " "
 		End If
 		
 		'Exclude the new Physio Protocols
-		If Security.Program = "B" Or GetReg("APTA", "False") = "True" Then Searches_Renamed = Searches_Renamed & "and Exercise_Counter > 1216 "
-		If Security.Program = "E" Or Security.Program = "T" Then Searches_Renamed = Searches_Renamed & "and Exercise_Counter > 1200 "
+		If Security.Program = "B" Or GetReg("APTA", "False") = "True" Then SearchSQL = SearchSQL & "and Exercise_Counter > 1216 "
+		If Security.Program = "E" Or Security.Program = "T" Then SearchSQL = SearchSQL & "and Exercise_Counter > 1200 "
 		
 		'Exclude Theraband if necessary
 		If GetReg("Theraband", "False") = "False" And Not Security.Program = "B" Then
-			Searches_Renamed = Searches_Renamed & "and Exercise_Short_Description not like 'Thera-Band®%' "
-			Searches_Renamed = Searches_Renamed & "and Exercise_Description not like 'Pro-Series%' "
-			Searches_Renamed = Searches_Renamed & "and Exercise_Description not like 'Stability Trainer%' "
-			Searches_Renamed = Searches_Renamed & "and Exercise_Description not like 'Balance Board%' "
-			Searches_Renamed = Searches_Renamed & "and Exercise_Description not like 'Thera-Band®%' "
+			SearchSQL = SearchSQL & "and Exercise_Short_Description not like 'Thera-Band®%' "
+			SearchSQL = SearchSQL & "and Exercise_Description not like 'Pro-Series%' "
+			SearchSQL = SearchSQL & "and Exercise_Description not like 'Stability Trainer%' "
+			SearchSQL = SearchSQL & "and Exercise_Description not like 'Balance Board%' "
+			SearchSQL = SearchSQL & "and Exercise_Description not like 'Thera-Band®%' "
 		End If
 		
 		
 		If GetReg("Kindred", "False") = "True" Or GetReg("Physio", "False") = "True" Then
 			' Single quotes in the Office registry value are doubled before it goes into the SQL
 			' literal.
-			Searches_Renamed = Searches_Renamed & "and Office_Code in ('MASTER', '" & Replace(GetReg("Office", "MASTER"), "'", "''") & "') "
+			SearchSQL = SearchSQL & "and Office_Code in ('MASTER', '" & Replace(GetReg("Office", "MASTER"), "'", "''") & "') "
 		ElseIf GetReg("Matrix", "False") = "True" Then
-			Searches_Renamed = Searches_Renamed & "and Office_Code in (" & GetMatrixOffice() & ") "
+			SearchSQL = SearchSQL & "and Office_Code in (" & GetMatrixOffice() & ") "
 		End If
 		
 		
-		Searches_Renamed = Searches_Renamed & " order by Exercise_Short_Description, Exercise_Description"
+		SearchSQL = SearchSQL & " order by Exercise_Short_Description, Exercise_Description"
 		
-		GetTabCriteria = Searches_Renamed
+		GetTabCriteria = SearchSQL
 	End Function
 	
 	Private Sub PopulateProtocolPics(ByRef N As System.Windows.Forms.TreeNode)
@@ -1080,26 +1080,26 @@ Public Class CTabProtocol
 			PHolder.Visible = False
 			IMList.Visible = False
 			
-			Dim DB_Renamed As New CADORecordset
+			Dim ADORs As New CADORecordset
 			Dim TTT As String
 			
 			TTT = e.Node.Tag
 			TTT = TTT.Substring(0, InStr(TTT, "|") - 1)
 			Dim SSQL As String = "Select HasVideo from Exercise Where Exercise_Counter = " & TTT.Substring(1) & " and Exercise_Code = '" & TTT.Substring(0, 1) & "'"
-			DB_Renamed.Open(SSQL, DB, False)
-			If DB_Renamed.EOF Then
+			ADORs.Open(SSQL, DB, False)
+			If ADORs.EOF Then
 				PBIM.Visible = False
 			Else
 				' The colour picture button appears only for exercises whose HasVideo is true, 27
 				' px in from the resized IM's right and bottom edges.
-				If IM.Visible = True And DB_Renamed(0).Value Then
+				If IM.Visible = True And ADORs(0).Value Then
 					PBIM.Top = IM.Height - 27
 					PBIM.Left = IM.Width - 27
 					PBIM.Visible = True
 				Else
 					PBIM.Visible = False
 				End If
-				DB_Renamed.Close()
+				ADORs.Close()
 			End If
 		End If
 	End Sub
@@ -1264,19 +1264,19 @@ Public Class CTabProtocol
 			Else
 				S1 = TR.SelectedNode.Tag
 			End If
-			Dim DB_Renamed As New CADORecordset
+			Dim ADORs As New CADORecordset
 			Dim SSQL As String
 			SSQL = "Select Exercise_Description, CommonName from Exercise Where Exercise_Counter = " & S1.Substring(0, InStr(S1, "|") - 1).Substring(1) & " and Exercise_Code = '" & S1.Substring(0, InStr(S1, "|") - 1).Substring(0, 1) & "'"
-			DB_Renamed.Open(SSQL, DB, False)
-			If DB_Renamed.EOF Then Exit Sub
+			ADORs.Open(SSQL, DB, False)
+			If ADORs.EOF Then Exit Sub
 			' The description follows the name type: CommonName for "C", Exercise_Description
 			' otherwise.
 			If NameType = "C" Then
-				FmColorPics.Exercise_Description = DB_Renamed(1).Value
+				FmColorPics.Exercise_Description = ADORs(1).Value
 			Else
-				FmColorPics.Exercise_Description = DB_Renamed(0).Value
+				FmColorPics.Exercise_Description = ADORs(0).Value
 			End If
-			DB_Renamed.Close()
+			ADORs.Close()
 		Else
 			TabNum = CInt(TR.SelectedNode.Parent.Tag.substring(1))
 			FmColorPics.Exercise_Description = TR.SelectedNode.Text

@@ -43,7 +43,7 @@ Friend Class FmEPRestore
 		Dim RecordSet As New CADORecordset
 		Dim SQLString As String
 		
-		On Error GoTo Error_Renamed
+		On Error GoTo ErrorHandler
 		
 		BackDataBase.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & DBMPath & "backup\velviza4.mdb;"
 		BackDataBase.Open()
@@ -121,7 +121,7 @@ Friend Class FmEPRestore
 		BackRecordSet.Close()
 		BackDataBase.Close()
 		Exit Sub
-Error_Renamed: 
+ErrorHandler: 
 		' A 3021 error is skipped with Resume Next, so an empty result leaves the list short
 		' instead of closing the form.
 		If Err.Number = 3021 Then
@@ -172,7 +172,7 @@ Error_Renamed:
 		Dim PicDBRecordSet As New CADORecordset
 		Dim BackPicRecordSet As New CADORecordset
 
-		On Error GoTo Error_Renamed
+		On Error GoTo ErrorHandler
 		System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 		
 		If LBList.SelectedIndex = -1 Or LBList.Items.Count = 0 Then
@@ -316,7 +316,7 @@ Error_Renamed:
 		MsgBox("Successfully restored data.", MsgBoxStyle.OkOnly, Security.Title)
 		Me.Close()
 		Exit Sub
-Error_Renamed: 
+ErrorHandler: 
 		If Err.Number = 3021 Then
 			' Reached when the backup has no row for a selection, for example a protocol that did
 			' not ship. All deletes are undone.

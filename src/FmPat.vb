@@ -8,7 +8,7 @@ Friend Class FmPat
         Dim rec As New CADORecordset
         Dim Text As String
 
-        On Error GoTo ERROR_Renamed
+        On Error GoTo ErrorHandler
 
         ' Client Name is the default filter; the flags below repeat the index-1 branch of
         ' RBCriteria_CheckedChanged, so keep the two in step.
@@ -45,7 +45,7 @@ Friend Class FmPat
 
         Exit Sub
 
-ERROR_Renamed: 
+ErrorHandler: 
         ' Errors 3021 and 91 resume at the next statement, so loading carries on past them; any
         ' other error shows its number, and End then stops the whole program.
         If Err.Number = 3021 Then Resume Next

@@ -9,7 +9,7 @@ Friend Class FmPatHistory
 	Private Sub FmPatHistory_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		' Error 68 is resumed past. Any other error shows a message and End stops the whole
 		' application.
-		On Error GoTo Err_Renamed
+		On Error GoTo ErrorHandler
 
         RBHistory.CheckedIndex = 0
 		
@@ -30,7 +30,7 @@ Friend Class FmPatHistory
 		
 		Exit Sub
 		
-Err_Renamed: 
+ErrorHandler: 
 		If Err.Number = 68 Then Resume Next
 		MsgBox("Error in FmPatHistory Load.  Error - " & Str(Err.Number) & ": " & ErrorToString())
 		End
@@ -69,9 +69,9 @@ Err_Renamed:
 			SaveFile.Title = "Specify where to save the archive file:"
 			SaveFile.ValidateNames = True
 			
-			If SaveFile.ShowDialog() = DialogResult.Cancel Then GoTo Exit_Renamed
+			If SaveFile.ShowDialog() = DialogResult.Cancel Then GoTo ExitHere
 			' An empty file name leaves the form open without closing it.
-			If SaveFile.FileName = "" Then GoTo Exit_Renamed
+			If SaveFile.FileName = "" Then GoTo ExitHere
 			
 			Try
 				
@@ -142,7 +142,7 @@ Err_Renamed:
 			OpenFile.Filter = "Archive Files (*.dat)|*.dat"
 			
 			OpenFile.ShowDialog()
-			If OpenFile.FileName = "" Then GoTo Exit_Renamed
+			If OpenFile.FileName = "" Then GoTo ExitHere
 			
 			Try
 				
@@ -275,7 +275,7 @@ Err_Renamed:
 		Cursor.Current = Cursors.Default
 		Me.Close()
 		
-Exit_Renamed: 
+ExitHere: 
 	End Sub
 
     ''' <summary>

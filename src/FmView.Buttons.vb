@@ -3,7 +3,7 @@ Partial Friend Class FmView
 	
     Private Sub PBModify_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles PBModify.Click
 
-        On Error GoTo Error_Renamed
+        On Error GoTo ErrorHandler
 
         ' ** Original exercises may only be changed in the MASTER office.
         If IIf(GetReg("Matrix", "False") = "True", True, False) And Not (GetReg("Office", "MASTER") = "MASTER") And Exercise.Exercise_Code = "E" Then
@@ -42,7 +42,7 @@ Partial Friend Class FmView
 
         Exit Sub
 
-Error_Renamed:
+ErrorHandler:
         ' After this message the End statement below terminates the whole application, not just
         ' this form.
         MsgBox("Error in Modify. Error - " & Str(Err.Number) & ": " & ErrorToString(), MsgBoxStyle.OkOnly, Security.Title)
@@ -52,7 +52,7 @@ Error_Renamed:
     Private Sub PBNext_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles PBNext.Click
 
         ' ** First things first - check if the screen is valid and get the exercise fields
-        On Error GoTo Error_Renamed
+        On Error GoTo ErrorHandler
 
         ' The name is captured before the exercise can be advanced, so the error handler reports
         ' the exercise that was on screen when Next was pressed.
@@ -142,7 +142,7 @@ Error_Renamed:
 
         Exit Sub
 
-Error_Renamed:
+ErrorHandler:
         MsgBox(sCurExercise, MsgBoxStyle.OkOnly, Security.Title)
         MsgBox("Error in View Next. Error - " & Str(Err.Number) & ": " & ErrorToString(), MsgBoxStyle.OkOnly, Security.Title)
         End

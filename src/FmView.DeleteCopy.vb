@@ -116,7 +116,7 @@ ErrorHandler:
         Dim ExCounter As Short
         Dim sqlstring As String
         Dim SaveCode As String
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrorHandler
         ' Exercise_Code is overwritten with the target code further down. SaveCode lets a
         ' cancelled name dialog put the original code back.
         SaveCode = Exercise.Exercise_Code
@@ -347,7 +347,7 @@ ErrorHandler:
         DeleteFlag = True
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
         Exit Sub
-Err_Renamed:
+ErrorHandler:
         MsgBox("Error in View Copy. Error - " & Str(Err.Number) & ": " & ErrorToString(), MsgBoxStyle.OkOnly, Security.Title)
         End
     End Sub
