@@ -42,7 +42,7 @@ Partial Public Class RPChart
         MyBase.Dispose(disposing)
     End Sub
 
-    Private Sub RP3Exercises_ReportStart(ByVal sender As Object, ByVal e As EventArgs) Handles Me.ReportStart
+    Private Sub RPChart_ReportStart(ByVal sender As Object, ByVal e As EventArgs) Handles Me.ReportStart
         ' A 0.25-inch margin on 8.5-inch paper leaves 8.0 inches, which is wide enough for the
         ' 7.74-inch print width.
         PageSettings.Margins.Top = 0.25
@@ -52,7 +52,7 @@ Partial Public Class RPChart
 
     End Sub
 
-    Private Sub RP3Exercises_FetchData(ByVal sender As Object, ByVal eArgs As FetchEventArgs) Handles Me.FetchData
+    Private Sub RPChart_FetchData(ByVal sender As Object, ByVal eArgs As FetchEventArgs) Handles Me.FetchData
 
         ' Counter is the next index to fetch. After a fetch it is one past the current row, so
         ' Detail1_Format uses Counter as the 1-based display number and Counter - 1 as the index.

@@ -90,7 +90,7 @@ Partial Public Class RPDateGrid
   ''' ReportStart runs before any page is laid out, so these margins apply to every page. The values
   ''' are in inches: 0.25F is a quarter inch.
   ''' </summary>
-  Private Sub RP3Exercises_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
+  Private Sub RPDateGrid_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
     Me.PageSettings.Margins.Top = 0.25F
     Me.PageSettings.Margins.Bottom = 0.25F
     Me.PageSettings.Margins.Left = 0.25F
@@ -101,7 +101,7 @@ Partial Public Class RPDateGrid
   ''' FetchData runs once per detail record. EOF False yields one more record built from Exercise,
   ''' and EOF True ends the report.
   ''' </summary>
-  Private Sub RP3Exercises_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
+  Private Sub RPDateGrid_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
     ' The test uses equality, so Counter must climb by exactly one per record to stop on
     ' ExerciseCount. If Counter equals ExerciseCount at the first call, as with zero exercises and
     ' a zero start, no detail records print.
