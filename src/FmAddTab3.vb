@@ -106,7 +106,7 @@ Public Class FmAddTab3
         Next
     End Sub
 
-    Private Sub FmTabCriteria_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FmAddTab3_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         CSGroups = New CSearchGroups(-8, Me, 1, 25, 788, 590, False)
         ' AddSelectAll only sees groups already in Me.Controls, so it must run after CSearchGroups
         ' is built with this form.

@@ -82,7 +82,7 @@ Public Class FmAddTab4
 
     End Sub
 
-    Private Sub FmTabFilter_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub FmAddTab4_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         'initalize R and RS on the Database
         Dim rs As New CADORecordset
 
