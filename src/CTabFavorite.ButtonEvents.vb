@@ -324,7 +324,7 @@ PBViewError:
         Dim X As String
         If e.Button = Windows.Forms.MouseButtons.Left Then
             ' The row number is everything after the first character of the control name.
-            X = CStr(eventSender.Name.SubString(1))
+            X = eventSender.Name.SubString(1)
             If IsNumeric(X) Then
                 eventSender.DoDragDrop(CStr(StartCounter + CInt(X)), DragDropEffects.Copy)
             Else

@@ -304,7 +304,7 @@ Partial Public Class CTabFavorite
 
             ' Uses the same name-suffix rule as ImPic_DblClick to find the picture's row.
             TopicNumber = CStr(sender.SourceControl.Name)
-            TopicNumber = CStr(TopicNumber.Substring(1))
+            TopicNumber = TopicNumber.Substring(1)
             If Not IsNumber(TopicNumber) Then TopicNumber = CStr(TopicNumber.Substring(Len(TopicNumber) - 1, 1))
             ImageNumber = StartCounter + CInt(TopicNumber)
             DsExercises.MoveFirst()

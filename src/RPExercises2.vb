@@ -364,9 +364,9 @@ Public Class RPExercises2
             'get the picture
             Try
                 If rptSettings.ExportFlag Then
-                    Me.ImPic.Image = CType(Exercise.GetExportImage(), Image)
+                    Me.ImPic.Image = Exercise.GetExportImage()
                 Else
-                    Me.ImPic.Image = CType(Exercise.GetImage(), Image)
+                    Me.ImPic.Image = Exercise.GetImage()
                 End If
             Catch ex As Exception
                 Me.ImPic.Image = Nothing
