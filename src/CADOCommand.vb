@@ -3,7 +3,7 @@ Imports System.Data.OleDb
 ''' <summary>
 ''' Runs statements and stored procedures on an OLE DB connection, rewriting Access-style SQL when
 ''' the SQLServer setting is "True". Errors are logged and not rethrown, so callers cannot see a
-''' failure.
+''' failure; only ExecuteOrThrow passes one on.
 ''' </summary>
 Public Class CADOCommand
 
@@ -109,6 +109,23 @@ Public Class CADOCommand
 
 
         End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Runs a statement on DB like Execute, but leaves a failure to the caller and rolls nothing back.
+    ''' </summary>
+    Public Sub ExecuteOrThrow(ByVal SQLQ As String, Optional ByVal Tran As OleDbTransaction = Nothing)
+
+        If GetReg("SQLServer", "False") = "True" Then
+
+            SQLQ = ConvertToSQL(SQLQ)
+
+        End If
+
+        Command = New OleDbCommand(SQLQ, DB, Tran)
+
+        Command.ExecuteNonQuery()
 
     End Sub
 

@@ -500,8 +500,7 @@ Public Class CExercises
                 SQL &= "'" & ClientGuid.ToString & "', "
             End If
             SQL &= "False) "
-            Dim Cmd As New OleDb.OleDbCommand(IIf(GetReg("SQLServer", "False") = "True", DC.ConvertToSQL(SQL), SQL), DB, DTrans)
-            Cmd.ExecuteNonQuery()
+            DC.ExecuteOrThrow(SQL, DTrans)
         Catch ex As Exception
             WriteEvent("CExercises.SaveHistory: " & ex.Message)
             MsgBox("Error in Save History - " & ex.Message, , Security.Title)

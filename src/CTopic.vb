@@ -98,8 +98,7 @@ Public Class CTopic
             "''" & ",'', 0, 0, 0, 0, '', 0, 0, 0, 0, 0, #" & Now.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.GetCultureInfo("en-US").DateTimeFormat) & "#)"
         ' An insert failure is logged and passed on to the caller; the row deleted above stays removed.
         Try
-            Dim Cmd As New OleDb.OleDbCommand(IIf(GetReg("SQLServer", "False") = "True", DC.ConvertToSQL(SQLStr), SQLStr), DB)
-            Cmd.ExecuteNonQuery()
+            DC.ExecuteOrThrow(SQLStr)
         Catch e As Exception
             WriteEvent("CTopic.SaveToProtocolDB: " & e.Message)
             Throw
