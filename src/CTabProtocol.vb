@@ -1324,6 +1324,12 @@ Public Class CTabProtocol
 				ABFavorite.Enabled = True
 				Dim S As String
 				S = RLI.Tag.Substring(0, InStr(RLI.Tag, "|") - 1)
+				' A standard text item ("P45|") holds a text counter, not an exercise, so it has
+				' no bookmark and is no favorite.
+				If S.Substring(0, 1) = "P" Then
+					ABBookmark.Enabled = False
+					ABFavorite.Enabled = False
+				End If
 				Dim SQL As String
 				SQL = "Select Exercise_Description, HasVideo from Exercise Where Exercise_Counter = " & S.Substring(1) & " and Exercise_Code = '" & S.Substring(0, 1) & "'"
 				RS.Open(SQL, DB, False)
@@ -1360,13 +1366,19 @@ Public Class CTabProtocol
 				Dim S As String
 				S = TR.SelectedNode.Tag
 				S = S.Substring(0, InStr(S, "|") - 1)
-				If TR.SelectedNode.Text.Substring(0, 1) = "*" Then
-					ABBookmark.Text = "Remove Bookmark"
+				If S.Substring(0, 1) = "P" Then
+					ABBookmark.Enabled = False
+					ABFavorite.Enabled = False
 				End If
 				Dim SQL As String
 				SQL = "Select Exercise_Description, HasVideo from Exercise Where Exercise_Counter = " & S.Substring(1) & " and Exercise_Code = '" & S.Substring(0, 1) & "'"
 				RS.Open(SQL, DB, False)
 				If RS.EOF = False Then
+					' The stored description tells a bookmark, as a Warm Up or Cool Down label
+					' starts with its prefix.
+					If RS.Fields(0).value.substring(0, 1) = "*" Then
+						ABBookmark.Text = "Remove Bookmark"
+					End If
 					If RS(1).Value Then
 						ABColor.Enabled = True
 					Else
@@ -1385,7 +1397,7 @@ Public Class CTabProtocol
 		Dim RLI As RasterImageListItem
 		
 		IMList.SelectAll(False)
-		If sender.SourceControl.Name = IMList.Name Then
+		If Menu.SourceControl.Name = IMList.Name Then
 			Dim e1 As System.Drawing.Point = IMList.PointToClient(System.Windows.Forms.Control.MousePosition)
 			RLI = IMList.HitTest(e1.X, e1.Y)
 			S = RLI.Tag.Substring(0, InStr(RLI.Tag, "|") - 1)

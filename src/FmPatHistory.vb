@@ -75,17 +75,19 @@ ErrorHandler:
 			
 			Try
 				
-                ' The editor text goes inside # date delimiters, so it must be in a date form the
-                ' database can parse.
-                strSQL = "Select * from History where Date >= #" & EnStart.Text
-				strSQL = strSQL & "# and Date <= #" & EnEnd.Text & "#"
+                ' The database reads a date inside # delimiters month first, so the range goes in
+                ' as en-US dates whatever the machine's culture is.
+                Dim FromDate As String = EnStart.DateTime.ToString("MM/dd/yyyy", CultureInfo.GetCultureInfo("en-US").DateTimeFormat)
+                Dim ToDate As String = EnEnd.DateTime.ToString("MM/dd/yyyy", CultureInfo.GetCultureInfo("en-US").DateTimeFormat)
+                strSQL = "Select * from History where Date >= #" & FromDate
+				strSQL = strSQL & "# and Date <= #" & ToDate & "#"
 				
                 da = New System.Data.OleDb.OleDbDataAdapter(strSQL, DB.ConnectionString)
 				da.Fill(dsHistory, "History")
 				
                 strSQL = "Select * from History_Detail where History_Key in "
-                strSQL = strSQL & "(Select History_Key from History where Date >= #" & EnStart.Text
-				strSQL = strSQL & "# and Date <= #" & EnEnd.Text & "#)"
+                strSQL = strSQL & "(Select History_Key from History where Date >= #" & FromDate
+				strSQL = strSQL & "# and Date <= #" & ToDate & "#)"
 				
                 da = New System.Data.OleDb.OleDbDataAdapter(strSQL, DB.ConnectionString)
 				da.Fill(dsHistory, "History_Detail")
@@ -96,14 +98,14 @@ ErrorHandler:
 				' from History. If History were deleted first, these statements would match
 				' nothing.
 				strSQL = "Delete from History_Detail where History_Key in "
-                strSQL = strSQL & "(Select History_Key from History where Date >= #" & EnStart.Text
-				strSQL = strSQL & "# and Date <= #" & EnEnd.Text & "#)"
+                strSQL = strSQL & "(Select History_Key from History where Date >= #" & FromDate
+				strSQL = strSQL & "# and Date <= #" & ToDate & "#)"
 				
 				DC.Execute(strSQL)
 				
                 strSQL = "Select * From Pyramids where History_Key in "
-                strSQL = strSQL & "(Select History_Key from History where Date >= #" & EnStart.Text
-				strSQL = strSQL & "# and Date <= #" & EnEnd.Text & "#)"
+                strSQL = strSQL & "(Select History_Key from History where Date >= #" & FromDate
+				strSQL = strSQL & "# and Date <= #" & ToDate & "#)"
 				
                 da = New System.Data.OleDb.OleDbDataAdapter(strSQL, DB.ConnectionString)
 				da.Fill(dsHistory, "Pyramids")
@@ -113,13 +115,13 @@ ErrorHandler:
                 dsHistory.WriteXml(SaveFile.FileName, System.Data.XmlWriteMode.WriteSchema)
 				
 				strSQL = "Delete from Pyramids where History_Key in "
-                strSQL = strSQL & "(Select History_Key from History where Date >= #" & EnStart.Text
-				strSQL = strSQL & "# and Date <= #" & EnEnd.Text & "#)"
+                strSQL = strSQL & "(Select History_Key from History where Date >= #" & FromDate
+				strSQL = strSQL & "# and Date <= #" & ToDate & "#)"
 				
 				DC.Execute(strSQL)
 				
-                strSQL = "Delete From History where Date >= #" & EnStart.Text
-				strSQL = strSQL & "# and Date <= #" & EnEnd.Text & "#"
+                strSQL = "Delete From History where Date >= #" & FromDate
+				strSQL = strSQL & "# and Date <= #" & ToDate & "#"
 				
 				DC.Execute(strSQL)
 				
@@ -228,6 +230,8 @@ ErrorHandler:
                 cb = New System.Data.OleDb.OleDbCommandBuilder(da)
 
                 da.InsertCommand = cb.GetInsertCommand()
+                ' A row that fails, such as one whose key is already there, is skipped and the rest go in.
+                da.ContinueUpdateOnError = True
 
                 Try
                     da.Update(dsHistory, "History_Detail")
@@ -255,6 +259,7 @@ ErrorHandler:
                 cb = New System.Data.OleDb.OleDbCommandBuilder(da)
 
                 da.InsertCommand = cb.GetInsertCommand()
+                da.ContinueUpdateOnError = True
 
                 Try
                     da.Update(dsHistory, "Pyramids")

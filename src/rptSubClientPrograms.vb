@@ -114,7 +114,7 @@ Public Class rptSubClientPrograms
             SqlStmt = SqlStmt & "union all Select Date, Description from "
             SqlStmt = SqlStmt & "Standard_Text, History, History_Detail where History_Detail.Exercise_Counter = "
             SqlStmt = SqlStmt & "Standard_Text.Text_Counter and History.History_Key = History_Detail.History_Key "
-            SqlStmt = SqlStmt & "and Standard_Flag = True and Standard_Flag = True and Last_Name = '" & Replace(LastName, "'", "''")
+            SqlStmt = SqlStmt & "and Standard_Flag = True and Standard_Text.Language_Code = 0 and Last_Name = '" & Replace(LastName, "'", "''")
             SqlStmt = SqlStmt & "' and Date >= #" & StartDate.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.GetCultureInfo("en-US").DateTimeFormat) & "# and Date <= #"
             SqlStmt = SqlStmt & EndDate.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.GetCultureInfo("en-US").DateTimeFormat) & " 11:59:59 PM# "
             If Len(IssuedBy) > 0 Then SqlStmt = SqlStmt & "and Practitioner_Name = '" & Replace(IssuedBy, "'", "''") & "' "

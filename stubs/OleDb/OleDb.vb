@@ -175,6 +175,7 @@ Namespace Global.System.Data.OleDb
         Public Property InsertCommand As OleDbCommand
         Public Property UpdateCommand As OleDbCommand
         Public Property DeleteCommand As OleDbCommand
+        Public Property ContinueUpdateOnError As Boolean
         Friend Builder As OleDbCommandBuilder
 
         Public Sub New()
@@ -251,7 +252,13 @@ Namespace Global.System.Data.OleDb
                 For Each P As OleDbParameter In Cmd.Parameters
                     If P.SourceColumn <> "" Then P.Value = Row(P.SourceColumn, If(State = DataRowState.Deleted, DataRowVersion.Original, P.SourceVersion))
                 Next
-                If Cmd.ExecuteNonQuery() = 0 AndAlso State <> DataRowState.Added Then Throw New DBConcurrencyException("Concurrency violation: the " & If(State = DataRowState.Deleted, "DeleteCommand", "UpdateCommand") & " affected 0 of the expected 1 records.")
+                Try
+                    If Cmd.ExecuteNonQuery() = 0 AndAlso State <> DataRowState.Added Then Throw New DBConcurrencyException("Concurrency violation: the " & If(State = DataRowState.Deleted, "DeleteCommand", "UpdateCommand") & " affected 0 of the expected 1 records.")
+                Catch ex As Exception When ContinueUpdateOnError
+                    ' The row keeps its error and its state, and the next row goes on.
+                    Row.RowError = ex.Message
+                    Continue For
+                End Try
                 Row.AcceptChanges()
                 N += 1
             Next

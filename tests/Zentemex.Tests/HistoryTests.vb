@@ -4,9 +4,11 @@ Imports Infragistics.Win.UltraWinEditors
 ''' <summary>Client history, protocols and education topics, driven from the main window.</summary>
 Public Class HistoryTests
     ' Opens the main window with the search tab whose page has this name (if any) selected.
-    Private Function Start(Optional ByVal Page As String = "", Optional ByVal Settings As String = "") As Control
-        OpenProgram("TNoMessage=True" & vbLf & Settings)
-        FStart.ShowLogin()
+    Private Function Start(Optional ByVal Page As String = "", Optional ByVal Settings As String = "", Optional ByVal Open As Boolean = True) As Control
+        If Open Then
+            OpenProgram("TNoMessage=True" & vbLf & Settings)
+            FStart.ShowLogin()
+        End If
         Pump()
         If Page = "" Then Return Nothing
         Dim T = FBase.TBMain2.Tabs.Cast(Of Infragistics.Win.UltraWinTabControl.UltraTab).First(Function(X) X.TabPage.Name = Page)
@@ -126,6 +128,8 @@ Public Class HistoryTests
     <Fact>
     Public Sub ClientHistoryReportPrintsTheClientsPrograms()
         Start()
+        ' A translation of the topic is not listed beside it.
+        Exec("Insert into Standard_Text (Text_Counter, Language_Code, Description) Values (1, 1, 'Buena postura sentado')")
         Dim Before As DateTime = Now
         Answer(Sub() FBase.ABExerPat.PerformClick(),
                Sub(F As Form)
@@ -137,6 +141,7 @@ Public Class HistoryTests
         Dim T As String = Printed(Before, "Smith")
         Assert.Contains("Cervical rotation stretch", T)
         Assert.Contains("Good sitting posture", T)
+        Assert.DoesNotContain("Buena postura", T)
         Assert.DoesNotContain("Jones", T)
     End Sub
 
@@ -153,12 +158,19 @@ Public Class HistoryTests
                End Sub, Press("Cancel"))
         Assert.Equal(1, Query("select * from History where Last_Name = 'Smith'").Rows.Count)
         Assert.Equal(2, Query("select * from History_Detail where History_Key = 1").Rows.Count)
-        Answer(Sub() FBase.ABPatientHistory.PerformClick(),
-               Sub(F As Form)
-                   Find(Of UltraDateTimeEditor)(F, "EnStart").Value = #3/1/2024#
-                   Find(Of UltraDateTimeEditor)(F, "EnEnd").Value = #3/5/2024#
-                   Later(F, "PBOk")
-               End Sub, FileReply(Archive, "Save"))
+        ' On a day-first machine the range is the same.
+        Dim Culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Try
+            Answer(Sub() FBase.ABPatientHistory.PerformClick(),
+                   Sub(F As Form)
+                       Find(Of UltraDateTimeEditor)(F, "EnStart").Value = #3/1/2024#
+                       Find(Of UltraDateTimeEditor)(F, "EnEnd").Value = #3/5/2024#
+                       Later(F, "PBOk")
+                   End Sub, FileReply(Archive, "Save"))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Culture
+        End Try
         Assert.True(File.Exists(Archive))
         Assert.Equal({"Jones"}, Query("select Last_Name from History").Rows.Cast(Of DataRow).Select(Function(R) R(0).ToString).ToArray)
         Assert.Equal(0, Query("select * from History_Detail where History_Key = 1").Rows.Count)
@@ -226,6 +238,39 @@ Public Class HistoryTests
         Search()
         Assert.Equal("Neck - Neck pain protocol", Tr.Nodes(0).Text)
         Assert.Equal({"Cervical rotation stretch", "Cervical retraction isometric", "Good sitting posture"}, Tr.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(N) N.Text).ToArray)
+        ' The tree's menu: a standard text is no exercise to bookmark or to make a favourite.
+        Dim M = Tr.ContextMenu.MenuItems
+        Tr.SelectedNode = Tr.Nodes(0).Nodes(2)
+        Popup(Tr)
+        Assert.False(M(0).Enabled Or M(1).Enabled)
+        ' A bookmarked warm-up exercise offers to remove the bookmark.
+        Exec("Update Protocol set Program = 'U' where Exercise_Counter = 1 and Exercise_Code = 'E'")
+        For Each Expected In {"Bookmark", "Remove Bookmark"}
+            Tr.SelectedNode = Tr.Nodes(0).Nodes(0)
+            Popup(Tr)
+            Assert.Equal(Expected, M(0).Text)
+            M(0).PerformClick()
+        Next
+        Assert.Equal("Cervical rotation stretch", Query("select Exercise_Description from Exercise where Exercise_Counter = 1 and Exercise_Code = 'E'").Rows(0)(0))
+        ' With one Add to Favorites item (Physio), the chosen exercise becomes a favourite.
+        OpenProgram("TNoMessage=True")
+        SetReg("Physio", "True")
+        FStart.ShowLogin()
+        P = Start("TPProtocols", Open:=False)
+        Tr = Find(Of TreeView)(P, "TRProtocol-13")
+        Box("Cervical").Checked = True
+        Search()
+        Tr.SelectedNode = Tr.Nodes(0).Nodes(1)
+        Popup(Tr)
+        Tr.ContextMenu.MenuItems(1).PerformClick()
+        Assert.Equal(1, Query("select * from Favorites where Practitioner_Code = 0 and Exercise_Counter = 2 and Exercise_Code = 'E'").Rows.Count)
+    End Sub
+
+    ' Opens the tree's context menu as a right-click on the tree does.
+    Private Sub Popup(ByVal Tr As TreeView)
+        Dim Flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        GetType(ContextMenu).GetField("src_control", Flags).SetValue(Tr.ContextMenu, Tr)
+        GetType(ContextMenu).GetMethod("OnPopup", Flags).Invoke(Tr.ContextMenu, {EventArgs.Empty})
     End Sub
 
     <Fact>
