@@ -52,7 +52,7 @@ Partial Public Class CTabFavorite
 
     Private Sub IM_DoubleClick(ByVal eventSender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         If CmSearch.SelectedIndex = 1 Then 'treeview
-            MoveSearchRow(TR.SelectedNode.Tag)
+            If TR.SelectedNode IsNot Nothing Then MoveSearchRow(TR.SelectedNode.Tag)
         Else
             MoveSearchRow(LB.SelectedIndex, -1)
         End If

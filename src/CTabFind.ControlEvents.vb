@@ -400,7 +400,7 @@ ErrPBView_Click:
         ' row index.
         If RBFindType.CheckedIndex = 3 Then
             If e.Button = Windows.Forms.MouseButtons.Left Then
-                IM.DoDragDrop(TR.SelectedNode.Tag, DragDropEffects.Copy)
+                If TR.SelectedNode IsNot Nothing Then IM.DoDragDrop(TR.SelectedNode.Tag, DragDropEffects.Copy)
             End If
         Else
             If e.Button = Windows.Forms.MouseButtons.Left Then
@@ -420,7 +420,7 @@ ErrPBView_Click:
     Private Sub Im_DblClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
 
         If RBFindType.CheckedIndex = 3 Then
-            MoveSearchRow(CStr(TR.SelectedNode.Tag), -1)
+            If TR.SelectedNode IsNot Nothing Then MoveSearchRow(CStr(TR.SelectedNode.Tag), -1)
         Else
             MoveSearchRow(CType(LB.SelectedIndex, String), -1)
         End If

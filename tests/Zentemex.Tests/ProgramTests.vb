@@ -140,6 +140,11 @@ Public Class ProgramTests
         Assert.Equal({"No exercises with this search criteria found."}, Answer(Sub() Button("Remove").PerformClick(), Press("OK")))
         Assert.Equal(0, Fav.Items.Count)
         Assert.Equal(1, Query("select * from Favorites").Rows.Count)
+        ' In the protocol view a double press on the picture with no protocol chosen adds nothing.
+        AllControls(P).OfType(Of ComboBox).First(Function(X) X.Items.Contains("Protocols")).SelectedIndex = 1
+        Dim Picture = AllControls(P).OfType(Of Leadtools.WinForms.RasterImageViewer).First(Function(X) CStr(X.Tag) = "ImView")
+        GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Picture, {New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0)})
+        Assert.Equal(1, FBase.Exercises.GetCount)
         FBase.Dispose()
     End Sub
 

@@ -79,6 +79,11 @@ Public Class SearchTests
         Dim Tree = Ctl(Of TreeView)(P, "TRProtocol-1")
         Find("Protocols", "neck")
         Assert.Equal({"Neck - Neck pain protocol"}, Tree.Nodes.Cast(Of TreeNode).Select(Function(N) N.Text))
+        ' A double press on the picture with no protocol chosen adds nothing.
+        Tree.SelectedNode = Nothing
+        Dim Picture = AllControls(P).OfType(Of Leadtools.WinForms.RasterImageViewer).First(Function(X) CStr(X.Tag) = "ImView")
+        GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Picture, {New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0)})
+        Assert.Equal(0, FBase.Exercises.GetCount)
         Find("Education Topics", "posture")
         Assert.Equal({"Good sitting posture"}, Items(P))
         Assert.Equal({"A valid number must be entered for the search to function."}, Answer(Sub() Find("Exercise Number", "x"), Press("OK")))
