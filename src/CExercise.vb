@@ -1182,9 +1182,10 @@ Public Class CExercise
                 u = u & SqlNumber(Rest) & ", " & Rest_Code & ", " & SqlNumber(Hold) & ", "
                 u = u & Hold_Code & ", #" & Update_Date.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.GetCultureInfo("en-US").DateTimeFormat) & "#, " & "0, " & SqlNumber(RateVal)
                 u = u & ", " & SqlNumber(Rate2) & ", " & Rate_Code & ")"
-                DC.Execute(u)
+                DC.ExecuteOrThrow(u)
             Catch ex As Exception
                 WriteEvent("CExercise.SaveToDB: " & ex.Message)
+                MsgBox("Error in Save Exercise - " & ex.Message, , Security.Title)
             End Try
 
         Else
@@ -1200,10 +1201,10 @@ Public Class CExercise
                 u = u & "#, Rate = " & SqlNumber(RateVal) & ", Rate2 = " & SqlNumber(Rate2) & ", Rate_Code = "
                 u = u & Rate_Code & " Where Language_Code = 0 And Exercise_Counter = " & Exercise_Counter
                 u = u & " and Exercise_Code = '" & Exercise_Code & "'"
-                DC.Execute(u)
+                DC.ExecuteOrThrow(u)
             Catch ex As Exception
                 WriteEvent("CExercise.SaveToDB: " & ex.Message)
-
+                MsgBox("Error in Save Exercise - " & ex.Message, , Security.Title)
             End Try
         End If
         If LanguageCode > 0 Then

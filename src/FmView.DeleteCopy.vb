@@ -289,6 +289,8 @@ ErrorHandler:
             DataRow3("Weight") = 0
             DataRow3("Weight_Code") = 0
         Else
+            ' With pyramids EnUse shows "Pyr", so the stored weight is kept, as ViewSave does.
+            DataRow3("Weight") = IIf(Exercise.HasPyramids(), Exercise.Weight, EnUse.Text)
             DsWeight.MoveFirst()
             Do While CmWeight.Text <> DsWeight.Fields("Description").Value
                 DsWeight.MoveNext()

@@ -129,6 +129,7 @@ Public Class ExerciseTests
     Public Sub CopyChangeCriteriaAndDeleteFromTheSearchTab()
         Dim P = SearchAsAdmin()
         Dim Named As String = ""
+        Exec("Update Exercise_Text Set Weight = '5', Weight_Code = 1 where Exercise_Counter = 2 and Exercise_Code = 'E'")
         View(P, "Cervical retraction isometric",
              Work(Of FmView)(Sub(V)
                                  V.PBCopy.PerformClick()
@@ -150,10 +151,21 @@ Public Class ExerciseTests
         Assert.Equal({"Chin tuck lying", "Lying chin tuck"}, {E("Exercise_Description"), E("CommonName")})
         Assert.True(E("Cervical_Flag") And E("Isometrics_Flag") And E("Stretch_Flag"))
         Assert.Equal("Sit tall. Draw your chin straight back without tipping your head.", Text(1, "U")("Exercise_Text"))
+        Assert.Equal({"5", "1"}, {Text(1, "U")("Weight").ToString, Text(1, "U")("Weight_Code").ToString})
         Assert.Equal("Blank", Query("select Picture from Picture where Exercise_Code = 'U' and Exercise_Counter = 1").Rows(0)(0))
         Assert.Equal(1, Query("select * from MELink where Exercise_Code = 'U' and Exercise_Counter = 1").Rows.Count)
         Assert.False(CBool(Query("select Stretch_Flag from Exercise where Exercise_Code = 'E' and Exercise_Counter = 2").Rows(0)(0)))
         Assert.Contains("Chin tuck lying", AllControls(P).OfType(Of ListBox).First(Function(X) X.Name = "LBSearch1").Items.Cast(Of String))
+
+        ' Saved on closing, a rest that is not a number is not stored and the user is told.
+        View(P, "Cervical rotation stretch",
+             Work(Of FmView)(Sub(V)
+                                 V.CBRest.Checked = True
+                                 V.EnRest.Text = "ten"
+                                 V.CmRest.Text = "seconds"
+                                 V.Close()
+                             End Sub), Press("Yes"), Press("OK"))
+        Assert.Equal(0, CInt(Text(1)("Rest")))
 
         ' Deleting an exercise that a protocol uses asks twice and removes it from the protocol too.
         View(P, "Cervical rotation stretch", Work(Of FmView)(Sub(V) V.PBDelete.PerformClick()), Press("Yes"), Press("Yes"))
