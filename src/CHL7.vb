@@ -48,7 +48,8 @@ Public Class CHL7
         Dim Path As String
 
         Path = GetReg("SaveHL7Directory", "")
-        ' An empty SaveHL7Directory setting throws here, before the Try.
+        ' An empty SaveHL7Directory setting (HL7 unticked in Settings) writes no message.
+        If Path = "" Then Exit Sub
         If Path.Substring(Path.Length - 1) <> "\" Then Path = Path & "\"
         ' Fixed file name, and the writer does not append, so each call replaces the previous
         ' message.

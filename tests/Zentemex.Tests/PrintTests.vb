@@ -132,6 +132,11 @@ Public Class PrintTests
         Dim R As DataTable = Query("Select FileName from FileResult where MRN = ? and Encounter = ? and ProviderID = ?", "MRN3", "ENC5", "PRV2")
         Assert.Equal(1, R.Rows.Count)
         AssertProgram(PdfText(Dir & "alsatix/" & R.Rows(0)(0)))
+        ' With HL7 unticked in the settings no message is written.
+        SetIni("ElteTo", "SaveHL7Directory", Folder & "ElteTo.ini", "")
+        File.Delete(Dir & "hl7/NextGenMsg.txt")
+        Call New CHL7("HL7|PR1|PAT9|Smith|Ann|19600101|20261215|DR7|Jones|Pat").GenerateMsg("a.pdf")
+        Assert.False(File.Exists(Dir & "hl7/NextGenMsg.txt"))
     End Sub
 
     <Fact>
