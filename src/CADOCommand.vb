@@ -45,12 +45,11 @@ Public Class CADOCommand
 
         Catch ex As Exception
 
-            ' This matches the provider's exact message text. Only then is the shared DTrans
-            ' rolled back and the statement run again; any other error is only logged.
+            ' This matches the provider's exact message text. Only then is the statement run again
+            ' inside the pending shared DTrans, whose work is kept; any other error is only logged.
             If ex.Message = "ExecuteNonQuery requires the command to have a transaction when the connection assigned to the command is in a pending local transaction.  The Transaction property of the command has not been initialized." Then
 
-                DTrans.Rollback()
-                Execute(SQLQ)
+                Execute(SQLQ, DTrans, True)
 
             Else
 
@@ -147,8 +146,7 @@ Public Class CADOCommand
 
             If ex.Message = "ExecuteNonQuery requires the command to have a transaction when the connection assigned to the command is in a pending local transaction.  The Transaction property of the command has not been initialized." Then
 
-                DTrans.Rollback()
-                Execute(SQLQ, DB2)
+                Execute(SQLQ, DTrans, True)
 
             Else
 

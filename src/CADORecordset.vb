@@ -164,7 +164,7 @@ Public Class CADORecordset
 
             If ex.Message = "ExecuteReader requires the command to have a transaction when the connection assigned to the command is in a pending local transaction.  The Transaction property of the command has not been initialized." Then
 
-                DTrans.Rollback()
+                DA.SelectCommand.Transaction = DTrans
                 DA.Fill(Ds)
 
             Else
@@ -231,7 +231,7 @@ Public Class CADORecordset
 
             If ex.Message = "ExecuteReader requires the command to have a transaction when the connection assigned to the command is in a pending local transaction.  The Transaction property of the command has not been initialized." Then
 
-                DTrans.Rollback()
+                DA.SelectCommand.Transaction = DTrans
                 DA.Fill(Ds)
 
             Else
