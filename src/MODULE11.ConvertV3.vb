@@ -593,8 +593,7 @@ Function ConvertData3(Section As String, FileName As String, Optional fromRestor
         SQL &= "[Comment], History_Key, Office_Code, GridStart, GridDays, ChartComment, "
         SQL &= "ClientId, Email, Inactive, ClientGuid) Values ('"
         SQL = SQL & DeQuote(RS.Fields("First_Name").Value, False) & "', '"
-        ' Last_Name receives the first and last name joined by a space.
-        SQL += DeQuote(RS.Fields("First_Name").Value, False) & " " & DeQuote(RS.Fields("Last_Name").Value, False) & "', '"
+        SQL += DeQuote(RS.Fields("Last_Name").Value, False) & "', '"
         SQL &= DeQuote(RS.Fields("Practitioner_Name").Value, False) & "', "
         ' Jet reads #...# literals month first, so the date is formatted as MM/dd/yyyy in en-US
         ' whatever the machine culture is.

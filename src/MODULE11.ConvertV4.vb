@@ -70,7 +70,7 @@ Partial Module MODULE11
         End If
 
         ' Old Data Folder
-        cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=d:\temp\velviza4.mdb;"
+        cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & Trim(GetSetting(strTheraBand, strVelviZaDesc, "DBMPath")) & "velviza4.mdb;"
 
         cn.Open()
         ' All writes below run in this one transaction. Nothing is committed until every step,
@@ -90,6 +90,10 @@ Partial Module MODULE11
         ' max is 12 and the old codes are 5 (languages 0 and 1) and 7, the new codes are 13, 13
         ' and 14.
         intNewCodeOffset = rs1.Fields(0).Value + 1
+        ' Edited exercise texts copied below still hold the old codes, so they are moved by the
+        ' same shift: with the example above, old code 5 becomes 13. One shift per list is exact
+        ' while the old codes above the bound have no gaps.
+        intNewCodeOffsetReps = intNewCodeOffset - 5
         rs1.Close()
 
         Do While rs.EOF = False
@@ -124,6 +128,7 @@ Partial Module MODULE11
         sql = "Select Max(Code) from ListCode where ListCode = 8"
         rs1.Open(sql, DB, DTrans)
         intNewCodeOffset = rs1.Fields(0).Value + 1
+        intNewCodeOffsetTimes = intNewCodeOffset - 10
         rs1.Close()
 
         Do While rs.EOF = False
@@ -154,6 +159,7 @@ Partial Module MODULE11
         sql = "Select Max(Code) from ListCode where ListCode = 7"
         rs1.Open(sql, DB, DTrans)
         intNewCodeOffset = rs1.Fields(0).Value + 1
+        intNewCodeOffsetTime = intNewCodeOffset - 7
         rs1.Close()
 
         Do While rs.EOF = False
@@ -184,6 +190,7 @@ Partial Module MODULE11
         sql = "Select Max(Code) from ListCode where ListCode = 6"
         rs1.Open(sql, DB, DTrans)
         intNewCodeOffset = rs1.Fields(0).Value + 1
+        intNewCodeOffsetWeight = intNewCodeOffset - 26
         rs1.Close()
 
         Do While rs.EOF = False
@@ -421,17 +428,17 @@ Partial Module MODULE11
             sql = sql & "', Exercise_Special_Instructions = '" & DeQuote(rs.Fields("Exercise_Special_Instructions").Value, False)
             sql = sql & "', Sets = " & CStr(rs.Fields("Sets").Value) & ", "
             sql = sql & "Repetitions = " & CStr(rs.Fields("Repetitions").Value) & ", "
-            sql = sql & "Times_Code = " & CStr(IIf(rs.Fields("Times_Code").Value > 5, rs.Fields("Times_Code").Value + intNewCodeOffsetTimes, rs.Fields("Times_Code").Value)) & ", "
+            sql = sql & "Times_Code = " & CStr(IIf(rs.Fields("Times_Code").Value > 9, rs.Fields("Times_Code").Value + intNewCodeOffsetTimes, rs.Fields("Times_Code").Value)) & ", "
             sql = sql & "Weight = '" & rs.Fields("Weight").Value & "', "
-            sql = sql & "Weight_Code = " & CStr(IIf(rs.Fields("Weight_Code").Value > 17, rs.Fields("Weight_Code").Value + intNewCodeOffsetWeight, rs.Fields("Weight_Code").Value)) & ", "
+            sql = sql & "Weight_Code = " & CStr(IIf(rs.Fields("Weight_Code").Value > 25, rs.Fields("Weight_Code").Value + intNewCodeOffsetWeight, rs.Fields("Weight_Code").Value)) & ", "
             sql = sql & "Rest = " & CStr(rs.Fields("Rest").Value) & ", "
-            sql = sql & "Rest_Code = " & CStr(IIf(rs.Fields("Rest_Code").Value > 4, rs.Fields("Rest_Code").Value + intNewCodeOffsetTime, rs.Fields("Rest_Code").Value)) & ", "
+            sql = sql & "Rest_Code = " & CStr(IIf(rs.Fields("Rest_Code").Value > 6, rs.Fields("Rest_Code").Value + intNewCodeOffsetTime, rs.Fields("Rest_Code").Value)) & ", "
             sql = sql & "Hold = " & CStr(rs.Fields("Hold").Value) & ", "
-            sql = sql & "Hold_Code = " & CStr(IIf(rs.Fields("Hold_Code").Value > 4, rs.Fields("Hold_Code").Value + intNewCodeOffsetTime, rs.Fields("Hold_Code").Value)) & ", "
+            sql = sql & "Hold_Code = " & CStr(IIf(rs.Fields("Hold_Code").Value > 6, rs.Fields("Hold_Code").Value + intNewCodeOffsetTime, rs.Fields("Hold_Code").Value)) & ", "
             sql = sql & "Update_Date = #" & CDate(rs.Fields("Update_Date").Value).ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.GetCultureInfo("en-US").DateTimeFormat) & "#, "
             sql = sql & "Repetitions_Flag = " & CStr(rs.Fields("Repetitions_Flag").Value) & ", "
             sql = sql & "Rate = " & CStr(rs.Fields("Rate").Value) & ", "
-            sql = sql & "Rate_Code = " & CStr(IIf(rs.Fields("Rate_Code").Value > 4, rs.Fields("Rate_Code").Value + intNewCodeOffsetTime, rs.Fields("Rate_Code").Value)) & ", "
+            sql = sql & "Rate_Code = " & CStr(IIf(rs.Fields("Rate_Code").Value > 6, rs.Fields("Rate_Code").Value + intNewCodeOffsetTime, rs.Fields("Rate_Code").Value)) & ", "
             sql = sql & "Rate2 = " & CStr(rs.Fields("Rate2").Value) & ", "
             ' A null Repetition_Code in the old row is written as 1.
             If IsDBNull(rs.Fields("Repetition_Code").Value) Then

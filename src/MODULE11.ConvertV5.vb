@@ -116,6 +116,10 @@ Partial Module MODULE11
         ' New codes continue after the current highest code, and ListOrder is given the same
         ' value.
         WorkCode = Ex5T.Fields(0).Value + 1
+        ' Edited exercise texts copied below still hold the old codes, so they are moved by the
+        ' same shift: with the example below, old code 5 becomes 13. One shift per list is exact
+        ' while the old codes above the bound have no gaps.
+        RepetitionLoc = WorkCode - 5
         Ex5T.Close()
 
         Do While Not Ex5.EOF
@@ -153,6 +157,7 @@ Partial Module MODULE11
         CS = "Select Max(Code) from ListCode where ListCode = 8"
         Ex5T.Open(CS, DB, DTrans)
         WorkCode = Ex5T.Fields(0).Value + 1
+        TimesLoc = WorkCode - 10
         Ex5T.Close()
 
         Do While Not Ex5.EOF
@@ -185,6 +190,7 @@ Partial Module MODULE11
         CS = "Select Max(Code) from ListCode where ListCode = 7"
         Ex5T.Open(CS, DB, DTrans)
         WorkCode = Ex5T.Fields(0).Value + 1
+        DayAdd = WorkCode - 7
         Ex5T.Close()
 
         Do While Not Ex5.EOF
@@ -217,6 +223,7 @@ Partial Module MODULE11
         CS = "Select Max(Code) from ListCode where ListCode = 6"
         Ex5T.Open(CS, DB, DTrans)
         WorkCode = Ex5T.Fields(0).Value + 1
+        CategoryLoc = WorkCode - 26
         Ex5T.Close()
 
         Do While Not Ex5.EOF
@@ -531,7 +538,7 @@ Partial Module MODULE11
             If IsDBNull(Ex5.Fields("Times_Code").Value) Then
                 CS += "Times_Code = 0, "
             Else
-                CS += "Times_Code = " & CStr(IIf(Ex5.Fields("Times_Code").ValueType > 5,
+                CS += "Times_Code = " & CStr(IIf(Ex5.Fields("Times_Code").ValueType > 9,
                 Ex5.Fields("Times_Code").Value + TimesLoc, Ex5.Fields("Times_Code").ValueType)) & ", "
             End If
 
@@ -544,7 +551,7 @@ Partial Module MODULE11
             If IsDBNull(Ex5.Fields("Weight_Code").Value) Then
                 CS += "Weight_Code = 0, "
             Else
-                CS += "Weight_Code = " & CStr(IIf(Ex5.Fields("Weight_Code").Valuetype > 17,
+                CS += "Weight_Code = " & CStr(IIf(Ex5.Fields("Weight_Code").Valuetype > 25,
                 Ex5.Fields("Weight_Code").Value + CategoryLoc, Ex5.Fields("Weight_Code").ValueType)) & ", "
             End If
 
@@ -557,7 +564,7 @@ Partial Module MODULE11
             If IsDBNull(Ex5.Fields("Rest_Code").Value) Then
                 CS += "Rest_Code = 0, "
             Else
-                CS += "Rest_Code = " & CStr(IIf(Ex5.Fields("Rest_Code").Valuetype > 4,
+                CS += "Rest_Code = " & CStr(IIf(Ex5.Fields("Rest_Code").Valuetype > 6,
                 Ex5.Fields("Rest_Code").Value + DayAdd, Ex5.Fields("Rest_Code").Valuetype)) & ", "
             End If
 
@@ -570,7 +577,7 @@ Partial Module MODULE11
             If IsDBNull(Ex5.Fields("Hold_Code").Value) Then
                 CS += "Hold_Code = 0, "
             Else
-                CS += "Hold_Code = " & CStr(IIf(Ex5.Fields("Hold_Code").Valuetype > 4,
+                CS += "Hold_Code = " & CStr(IIf(Ex5.Fields("Hold_Code").Valuetype > 6,
                 Ex5.Fields("Hold_Code").Value + DayAdd, Ex5.Fields("Hold_Code").Valuetype)) & ", "
             End If
 
@@ -596,7 +603,7 @@ Partial Module MODULE11
             If IsDBNull(Ex5.Fields("Rate_Code").Value) Then
                 CS += "Rate_Code = 0, "
             Else
-                CS += "Rate_Code = " & CStr(IIf(Ex5.Fields("Rate_Code").Valuetype > 4,
+                CS += "Rate_Code = " & CStr(IIf(Ex5.Fields("Rate_Code").Valuetype > 6,
                 Ex5.Fields("Rate_Code").Value + DayAdd, Ex5.Fields("Rate_Code").Valuetype)) & ", "
             End If
 
