@@ -119,6 +119,8 @@ Module PIC
     Public Declare Function GetLastError Lib "kernel32" Alias "GetLastError" () As Integer
     Public Declare Function FormatMessage Lib "kernel32" Alias "FormatMessageA" (ByVal dwFlags As Integer, ByRef lpSource As Integer, ByVal dwMessageId As Integer, ByVal dwLanguageId As Integer, ByVal lpBuffer As String, ByVal nSize As Integer, ByRef Arguments As Integer) As Integer
     Public Declare Function LoadLibrary Lib "kernel32" Alias "LoadLibraryA" (ByVal lpLibFileName As String) As Integer
+    Private Declare Function GetLocaleInfoA Lib "kernel32" (ByVal Locale As Integer, ByVal LCType As Integer, ByVal lpLCData As String, ByVal cchData As Integer) As Integer
+    Private Const LOCALE_USER_DEFAULT As Integer = &H400
     Public Declare Function WTSFreeMemory Lib "wtsapi32" (ByVal ppBuffer As IntPtr) As Integer
     Public Declare Function WTSQueryUserConfig Lib "wtsapi32" Alias "WTSQueryUserConfigA" (ByVal pServerName As String, ByVal pUserName As String, ByVal WTSConfigClass As WTS_CONFIG_CLASS, ByRef ppBuffer As Integer, ByRef pBytesReturned As Integer) As Integer
     Public Declare Function WTSQuerySessionInformation Lib "wtsapi32" Alias "WTSQuerySessionInformationA" (ByVal hServer As Integer, ByVal SessionID As Integer, ByVal WTSInfoClass As WTS_INFO_CLASS, ByRef lpReturnValue As IntPtr, ByRef pBytesReturned As Integer) As Integer
@@ -178,10 +180,11 @@ Module PIC
     Public Function GetLocaleInfo(ByVal LocaleType As Integer) As String
         Dim nLenth As Short
         Dim sLocale As String
-        sLocale = New String(" ", 0, 100)
+        sLocale = New String(Chr(0), 100)
+        GetLocaleInfoA(LOCALE_USER_DEFAULT, LocaleType, sLocale, Len(sLocale))
         nLenth = InStr(sLocale, Chr(0))
         If nLenth > 0 Then
-            GetLocaleInfo = Left(sLocale, nLenth)
+            GetLocaleInfo = Left(sLocale, nLenth - 1)
         Else
             GetLocaleInfo = sLocale
         End If
@@ -205,10 +208,8 @@ Module PIC
 
         If Not (RetVal = 0) Then
             nValue = WTSQuerySessionInformation(0, lSession, PIC.WTS_INFO_CLASS.WTSUserName, pointer, bytesreturned)
-            ' The returned byte count includes the terminating null, so the string is made one
-            ' character shorter.
-            WTSUserID = Space(bytesreturned - 1)
-            CopyMemory(WTSUserID, pointer, bytesreturned)
+            ' The returned ANSI text ends at its terminating null.
+            WTSUserID = System.Runtime.InteropServices.Marshal.PtrToStringAnsi(pointer)
             nValue = WTSFreeMemory(pointer)
         Else
             WTSUserID = "Not running terminal server!"
@@ -353,6 +354,7 @@ L0:
             Pic.Dispose()
         Catch ex As Exception
             WriteEvent("Unable to perform picture resize on " & S & ". Error: " & ex.Message)
+            Return Nothing
         End Try
 
         gammaTool = New Leadtools.ImageProcessing.Color.GammaCorrectCommand
