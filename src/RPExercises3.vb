@@ -4,8 +4,8 @@ Partial Public Class RPExercises3
 
     'Class Variables moved to designer code section
 
-    ' Designer Left values of the text and colour picture controls, in the order they are restored
-    ' in Detail_Format.
+    ' Designer Left values of the text and colour picture controls (ColorControls), restored for
+    ' each exercise with colour pictures.
     Private ColorLefts() As Single
 
     Private Sub rptExercises3_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
@@ -14,8 +14,13 @@ Partial Public Class RPExercises3
         rptSettings.GetMargins(New System.Drawing.Printing.PrinterSettings(), PageSettings)
         ' Kept so Detail_BeforePrint can leave out the separator line under the last exercise.
         TotalCounter = Exercises.ExerciseCount 'Set total number of exercises to be printed
-        ColorLefts = New Single() {EnExerTitle.Left, EnInstructions.Left, LSpecial.Left, EnSpecial.Left, EnPerform.Left, ImageA.Left, LImageA.Left, ImageB.Left, LImageB.Left, ImageC.Left, LImageC.Left, ImageD.Left, LImageD.Left}
+        ColorLefts = Array.ConvertAll(ColorControls(), Function(c) c.Left)
     End Sub
+
+    Private Function ColorControls() As GrapeCity.ActiveReports.SectionReportModel.ARControl()
+        Return New GrapeCity.ActiveReports.SectionReportModel.ARControl() {EnExerTitle, EnInstructions, LSpecial, EnSpecial, EnPerform,
+            ImageA, LImageA, ImageB, LImageB, ImageC, LImageC, ImageD, LImageD}
+    End Function
 
     Private Sub rptExercises3_FetchData(ByVal sender As Object, ByVal eArgs As GrapeCity.ActiveReports.SectionReport.FetchEventArgs) Handles Me.FetchData
 
@@ -187,19 +192,10 @@ Partial Public Class RPExercises3
             ImPic.Visible = False
             ' All four slots are cleared first, so an exercise with fewer pictures does not show the
             ' previous exercise's images.
-            EnExerTitle.Left = ColorLefts(0)
-            EnInstructions.Left = ColorLefts(1)
-            LSpecial.Left = ColorLefts(2)
-            EnSpecial.Left = ColorLefts(3)
-            EnPerform.Left = ColorLefts(4)
-            ImageA.Left = ColorLefts(5)
-            LImageA.Left = ColorLefts(6)
-            ImageB.Left = ColorLefts(7)
-            LImageB.Left = ColorLefts(8)
-            ImageC.Left = ColorLefts(9)
-            LImageC.Left = ColorLefts(10)
-            ImageD.Left = ColorLefts(11)
-            LImageD.Left = ColorLefts(12)
+            Dim Ctls() As GrapeCity.ActiveReports.SectionReportModel.ARControl = ColorControls()
+            For i As Integer = 0 To Ctls.Length - 1
+                Ctls(i).Left = ColorLefts(i)
+            Next
             ImageA.Image = Nothing
             ImageB.Image = Nothing
             ImageC.Image = Nothing
