@@ -71,8 +71,6 @@ Public Class CHL7
             sw.WriteLine(Msg)
             sw.Flush()
             sw.Close()
-        Catch ex As Exception
-            Throw
         Finally
             If sw IsNot Nothing Then sw.Close()
         End Try
