@@ -143,7 +143,7 @@ Public Class ProgramTests
         ' In the protocol view a double press on the picture with no protocol chosen adds nothing.
         AllControls(P).OfType(Of ComboBox).First(Function(X) X.Items.Contains("Protocols")).SelectedIndex = 1
         Dim Picture = AllControls(P).OfType(Of Leadtools.WinForms.RasterImageViewer).First(Function(X) CStr(X.Tag) = "ImView")
-        GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Picture, {New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0)})
+        Raise(Picture, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
         Assert.Equal(1, FBase.Exercises.GetCount)
         FBase.Dispose()
     End Sub
